@@ -16,6 +16,9 @@ namespace ZenriTec
             List<BeamexDevice> lsDevices = new List<BeamexDevice>();
             foreach (BeamexUsbPids eUsbPid in Enum.GetValues(typeof(BeamexUsbPids)))
             {
+                // Family values (above 16 bits) stand for PIDs that are asked for one by one
+                // anyway, so a device would be listed twice.
+                if ((uint)eUsbPid > 0xFFFF) continue;
                 string error;
                 StringCollection strAvail;
                 strAvail = MyBeamexUtils.GetAvailableDevices(eUsbPid, out error);

@@ -137,6 +137,11 @@ namespace ZenriTec
         MM_IPM1 = ((0)),
 
         /// <summary>
+        /// The internal pressure module, the same module as MM_IPM1.
+        /// </summary>
+        PressureInternal = MM_IPM1,
+
+        /// <summary>
         /// M m_ ipm2.
         /// </summary>
         MM_IPM2,
@@ -350,5 +355,16 @@ namespace ZenriTec
         /// M m_ en u m_ sizer.
         /// </summary>
         MM_ENUM_SIZER = 305419896
+    }
+
+    /// <summary>
+    /// Display numbers for BeamexDevice.GetDisplayedValue; display n shows measuring channel n
+    /// (MGS_CHANNEL_n). The program's pressure reading selects the internal pressure on
+    /// MGS_CHANNEL_2, so it is display 2; the module temperature is the display after it.
+    /// </summary>
+    public enum BeamexMeasurementDisplayIndex
+    {
+        PressureInternal = 2,
+        ModulTemperature = 3
     }
 }

@@ -313,50 +313,50 @@ namespace ZenriTec
 
             switch (iUnitCode)
             {
-                case (byte)BeamexUnit_Pressure.kPa:
+                case (byte)BeamexUnit_Pressure.P_UNIT_kPa:
                     sUnit = "kPa";
                     break;
-                case (byte)BeamexUnit_Pressure.Pa:
+                case (byte)BeamexUnit_Pressure.P_UNIT_Pa:
                     sUnit = "Pa";
                     dValue *= 1e3;
                     break;
-                case (byte)BeamexUnit_Pressure.hPa:
+                case (byte)BeamexUnit_Pressure.P_UNIT_hPa:
                     sUnit = "hPa";
                     dValue *= 1e1;
                     break;
-                case (byte)BeamexUnit_Pressure.mbar:
+                case (byte)BeamexUnit_Pressure.P_UNIT_mbar:
                     sUnit = "mbar";
                     dValue *= 1e1;
                     break;
-                case (byte)BeamexUnit_Pressure.bar:
+                case (byte)BeamexUnit_Pressure.P_UNIT_bar:
                     sUnit = "bar";
                     dValue *= 1e-2;
                     break;
-                case (byte)BeamexUnit_Pressure.MPa:
+                case (byte)BeamexUnit_Pressure.P_UNIT_MPa:
                     sUnit = "MPa";
                     dValue *= 1e-3;
                     break;
-                case (byte)BeamexUnit_Pressure.psi:
+                case (byte)BeamexUnit_Pressure.P_UNIT_psi:
                     sUnit = "psi";
                     dValue *= 0.14503774;
                     break;
-                case (byte)BeamexUnit_Pressure.at:
+                case (byte)BeamexUnit_Pressure.P_UNIT_at:
                     sUnit = "at";
                     dValue *= .0098692327;
                     break;
-                case (byte)BeamexUnit_Pressure.mH2O:
+                case (byte)BeamexUnit_Pressure.P_UNIT_mH2O:
                     sUnit = "mH2O";
                     dValue *= 0.10197162;
                     break;
-                case (byte)BeamexUnit_Pressure.ftH2O:
+                case (byte)BeamexUnit_Pressure.P_UNIT_ftH2O:
                     sUnit = "ftH2O";
                     dValue *= 0.33455256;
                     break;
-                case (byte)BeamexUnit_Pressure.mmHg:
+                case (byte)BeamexUnit_Pressure.P_UNIT_mmHg:
                     sUnit = "mmHg";
                     dValue *= 7.5006168;
                     break;
-                case (byte)BeamexUnit_Pressure.inHg:
+                case (byte)BeamexUnit_Pressure.P_UNIT_inHg:
                     sUnit = "inHg";
                     dValue *= 0.29529987;
                     break;
@@ -371,23 +371,23 @@ namespace ZenriTec
 
             switch (iUnitCode)
             {
-                case (byte)BeamexUnit_Temperature.C:
+                case (byte)BeamexUnit_Temperature.T_UNIT_DEG_C:
                     sUnit = "°C";
                     break;
-                case (byte)BeamexUnit_Temperature.F:
+                case (byte)BeamexUnit_Temperature.T_UNIT_DEG_F:
                     sUnit = "°F";
                     dValue = dValue * 9 / 5;
                     dValue += 32;
                     break;
-                case (byte)BeamexUnit_Temperature.K:
+                case (byte)BeamexUnit_Temperature.T_UNIT_K:
                     sUnit = "K";
                     dValue += 273.15;
                     break;
-                case (byte)BeamexUnit_Temperature.R:
+                case (byte)BeamexUnit_Temperature.T_UNIT_DEG_REAMUR:
                     sUnit = "°R";
                     dValue = dValue * 4 / 5;
                     break;
-                case (byte)BeamexUnit_Temperature.r:
+                case (byte)BeamexUnit_Temperature.T_UNIT_RANKINE:
                     sUnit = "R";
                     dValue = dValue * 9 / 5;
                     dValue += 491.67;

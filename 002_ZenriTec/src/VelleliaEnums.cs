@@ -6,7 +6,7 @@ namespace ZenriTec
 	/// are all 0. Enum.ToString on such a value may return any of the names that share it, so
 	/// compare numbers rather than names.
 	/// </summary>
-	public enum VelleliaMsgFunction
+	public enum BeamexMsgFunction
 	{
 		// Channels, functions and CMW references
 		MGS_CHANNEL_1 = 0x00,
@@ -82,7 +82,7 @@ namespace ZenriTec
 	/// <summary>
 	/// The enum is uint so UNKNOWN_PID can be 0xFFFFFFFF. Product PIDs fit in 16 bits.
 	/// </summary>
-	public enum VelleliaUsbPids : uint
+	public enum BeamexUsbPids : uint
 	{
 		MC2PE_NORMAL_PID = 0x00000200, // MC2-PE normal USB PID
 		MC2PE_BOOTBLOCK_PID = 0x00000201, // MC2-PE bootloader USB PID
@@ -121,7 +121,7 @@ namespace ZenriTec
 	/// In each unit enum below, the *_MAX member is the number of defined units and an exclusive
 	/// upper bound, e.g. temperature codes run from 0 to 4.
 	/// </summary>
-	public enum VelleliaUnit_Temperature : byte
+	public enum BeamexUnit_Temperature : byte
 	{
 		T_UNIT_DEG_C = 0,
 		T_UNIT_DEG_F = 1,
@@ -133,7 +133,7 @@ namespace ZenriTec
 	} // enum VelleliaUnit_Temperature
 
 
-	public enum VelleliaUnit_Pressure : byte
+	public enum BeamexUnit_Pressure : byte
 	{
 		P_UNIT_Pa = 0,
 		P_UNIT_hPa = 1,
@@ -266,7 +266,7 @@ namespace ZenriTec
 	/// Message codes are 24-bit values written as six hex digits. The numbering has gaps, so
 	/// unlisted codes in between are not defined here.
 	/// </summary>
-	public enum VelleliaMsg : uint
+	public enum BeamexMsgType : uint
 	{
 		// General server messages:
 		MSG_LOOPBACK = 0x000000,
@@ -344,6 +344,8 @@ namespace ZenriTec
 		MSG_IS_FUNCTION_AVAILABLE = 0x000034,
 		MSG_GET_MODULE_CAPABILITIES = 0x000035,
 		MSG_GET_FUNCTION_PORT_INFO_DATA = 0x000036,
+		CHECK_IF_FUNCTION_PORT_MODE_IS_SUPPORTED = MSG_IS_FUNCTION_AVAILABLE,	// request: function, port mode; reply: 1 byte, 1 = supported
+		GET_PORT_MODES = MSG_GET_MODULE_CAPABILITIES,	// request: function, module; reply: one port mode per byte
 		MSG_SET_LINE_FREQUENCY_REJECTION	= 0x000037, // sets up rejection of 50-60-100-120 Hz (by using integration time of 20-16.666-10-8.3333 ms, or multiple of these) noise
 
 		// Analog functions:
@@ -543,7 +545,7 @@ namespace ZenriTec
 	};
 
 
-	public enum VelleliaPressureTypes : byte
+	public enum BeamexPressureTypes : byte
 	{
 		PT_ABSOLUTE = 0,
 		PT_GAUGE = 1,

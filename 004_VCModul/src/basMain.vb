@@ -715,7 +715,7 @@ Module basMain
 
         Dim MyModen As MySerialCom = MymdiVC.FCOMVC
         Dim ports As New List(Of String)
-        For Each port As String In My.Computer.Ports.SerialPortNames
+        For Each port As String In MySerialCom.GetPortNames()
             ports.Add(port)
         Next
 

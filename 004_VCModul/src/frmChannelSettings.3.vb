@@ -186,7 +186,7 @@ Partial Friend Class frmChannelSettings
         Dim i, j As Short
         Dim index As Short
         Dim iPMaxIndex, iTRangeIndex As Short
-        Dim rPmax, rTMin, rK As Double
+        Dim rPmax, rTMin, rK, TNorm As Double
         Dim aControls As New List(Of Control)
         MyHelper.FindAllControls(aControls, Me)
 

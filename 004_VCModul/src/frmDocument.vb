@@ -192,6 +192,7 @@ Partial Friend Class frmDocument
     Public MeasurePlace As String
     Public key As String
     Public Eichzertifikat As Boolean
+    Private ReadOnly InputTypes() As String = {"Reed IG", "Namur IG", "Encoder", "Ho.n", "Ho.n + rho.n", "SCR-Encoder"}
 
 
     Private Sub cmdCancel_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdCancel.Click

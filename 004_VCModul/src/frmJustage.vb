@@ -28,6 +28,7 @@ Friend Class frmJustage
 
     Private TPoints As Short
     Private Temperatures() As TValues
+    Private PValues() As TValues
 
     Private offsetT As Double
     Private gainT As Double

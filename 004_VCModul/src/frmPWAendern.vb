@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports VCModul.basConstants.FLanguageUtils
+Imports VCModul.LanguageUtils
 Imports VCModul.MyHelper
 Friend Class frmPWAendern
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports VCModul.basConstants.FLanguageUtils
+Imports VCModul.LanguageUtils
 Imports VCModul.MyHelper
 Friend Class frmProgress
     Inherits System.Windows.Forms.Form

@@ -131,6 +131,8 @@ namespace Utilities
             FDocument.Info.Keywords = sInfoKey;
 
             FPageSetup = FDocument.DefaultPageSetup.Clone();
+            // The clone carries the portrait width and height, which would override Orientation.
+            FPageSetup.ResetPageSize();
             FPageSetup.PageFormat = PageFormat.A4;
             FPageSetup.Orientation = FPageOrientation;
 
@@ -199,7 +201,7 @@ namespace Utilities
             FMainContent = FDocument.AddSection();
             // The section gets its own copy of the page setup, so later changes to FPageSetup do
             // not reach the section. The margins below are copied again from FPageSetup.
-            FMainContent.pageSetup = FPageSetup.Clone();
+            FMainContent.PageSetup = FPageSetup.Clone();
             FMainContent.PageSetup.Orientation = FPageOrientation;
             // With separate odd and even headers, MigraDoc uses Primary on odd pages and EvenPage
             // on even pages. That is why AddHeader and AddFooter fill both.
@@ -817,7 +819,7 @@ namespace Utilities
 
                                         if (pElement is Table)
                                         {
-                                            pCell.Add(pElement as Table);
+                                            pCell.Elements.Add(pElement as Table);
                                         }
                                         else if (pElement is Paragraph)
                                         {
@@ -880,7 +882,7 @@ namespace Utilities
 
                                             if (pDocIt is Table)
                                             {
-                                                pCell.Add(pDocIt as Table);
+                                                pCell.Elements.Add(pDocIt as Table);
                                             }
                                             else if (pDocIt is Paragraph)
                                             {
@@ -914,7 +916,7 @@ namespace Utilities
                 // Each column gets 4 points of padding on the left and on the right, and each row
                 // gets 2 points at the top and bottom. These values are applied after the cells
                 // are filled and replace any earlier padding.
-                foreach (Column pIt in pTbl.columns)
+                foreach (Column pIt in pTbl.Columns)
                 {
                     pIt.LeftPadding = pIt.RightPadding = (Unit)((float)dTblMarging * 2);
                 }
@@ -995,9 +997,15 @@ namespace Utilities
                                     }
                                 }
                             }
-                            else
+                            else if (GetElement(pSubIt) is Paragraph pSub)
                             {
-                                pParagraph.Add(GetElement(pSubIt) as DocumentObject);
+                                // A paragraph cannot hold a paragraph: the nested one's content
+                                // goes in as formatted text with the nested font.
+                                FormattedText pText = pParagraph.AddFormattedText(pSub.Format.Font.Clone());
+                                foreach (DocumentObject pObj in pSub.Elements)
+                                {
+                                    pText.Elements.Add((DocumentObject)pObj.Clone());
+                                }
                             }
                         }
                     }

@@ -110,16 +110,17 @@ namespace Utilities
 
 
         /// <summary>
-        /// convert HTML color code to MigraDoc.DocumentObjectModel.MigraColor type
+        /// convert HTML color code to MigraDoc.DocumentObjectModel.Color type
         /// </summary>
         /// <param name="sColor">HTML color name</param>
         /// <returns>MigraDoc color</returns>
-        public static MigraDoc.DocumentObjectModel.MigraColor GetColor(string sColor)
+        public static MigraDoc.DocumentObjectModel.Color GetColor(string sColor)
         {
-            // Only names known to System.Drawing.Color resolve. An unknown name yields A, R, G and
-            // B all zero, so the result has zero alpha.
+            // Only names known to System.Drawing.Color resolve. An unknown name, such as the
+            // default "Blank", gives no colour (Color.Empty), so the style's colour applies.
             System.Drawing.Color pColor = System.Drawing.Color.FromName(sColor);
-            return new MigraDoc.DocumentObjectModel.MigraColor(pColor.A, pColor.R, pColor.G, pColor.B);
+            if (!pColor.IsKnownColor) return MigraDoc.DocumentObjectModel.Color.Empty;
+            return new MigraDoc.DocumentObjectModel.Color(pColor.A, pColor.R, pColor.G, pColor.B);
         }
 
         /// <summary>
@@ -246,8 +247,8 @@ namespace Utilities
             // Get the predefined style Header.
             style = document.Styles["Header"];
             AddStyleTabs(style, pageOrientation);
-            // Get the style Footer_Page.
-            style = document.Styles["Footer_Page"];
+            // Get the style Footer_Page. It is not predefined, so it is added, based on Footer.
+            style = document.Styles["Footer_Page"] ?? document.Styles.AddStyle("Footer_Page", "Footer");
             style.Font.Size = 10;
             style.ParagraphFormat.SpaceBefore = 6;
             style.ParagraphFormat.SpaceAfter = 3;
@@ -296,6 +297,12 @@ namespace Utilities
         public static PdfDocument RenderPdfDocument(Document document, Orientation pageOrientation, int iPagesOnOnePage)
         {
             if (document == null) return null;
+            // Windows fonts where there are, DejaVu elsewhere; set once, before the first font is used.
+            if (PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver == null)
+            {
+                PdfSharp.Fonts.GlobalFontSettings.UseWindowsFontsUnderWindows = true;
+                PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver = new DejaVuFontResolver();
+            }
             PdfDocument pdfDocument = new PdfDocument();
             pdfDocument.Info.Title = document.Info.Title;
             pdfDocument.Info.Author = document.Info.Author;

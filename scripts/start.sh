@@ -1,0 +1,24 @@
+#!/usr/bin/env bash
+# Starts VCModul under Mono, as an installer would leave it: where the data folder lacks
+# FirmwareDB.mdb or Daten.mdb, they are first made from the shipped schema (004_VCModul/db/*.sql).
+# Uses the display in $DISPLAY, or Xvfb when there is none. Arguments are passed to the program
+# (e.g. CONNECT 127.0.0.1:4001).
+set -euo pipefail
+root="$(cd "$(dirname "$0")/.." && pwd)"
+exe="$root/004_VCModul/src/bin/Debug/net48/VCModul.exe"
+[ -f "$exe" ] || dotnet build "$root/004_VCModul/src/VCModul.vbproj" -v q -nologo
+# Mono gives CommonApplicationData as /usr/share; the program adds MIROZO/<assembly name>.
+data="${VCMODUL_DATADIR:-/usr/share/MIROZO/VCModul}"
+mkdir -p "$data"
+for db in FirmwareDB Daten; do
+  if [ ! -f "$data/$db.mdb" ]; then
+    sqlite3 "$data/$db.mdb" < "$root/004_VCModul/db/$db.sql"
+  fi
+done
+export MONO_IOMAP=all
+cd "$(dirname "$exe")"
+if [ -n "${DISPLAY:-}" ]; then
+  exec mono --debug "$exe" "$@"
+else
+  exec xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$exe" "$@"
+fi
