@@ -31,7 +31,8 @@ namespace MiraRen
 
             if (m_Device == null)
             {
-                m_Device = new MC6WinUSBDevice();
+                // A USB stand-in (UsbStandIn) gives its own WinUSB layer under the same framing.
+                m_Device = UsbStandIn.Current != null ? UsbStandIn.Current.CreateMC6WinUSBDevice() : new MC6WinUSBDevice();
             }
 
             return m_Device.Open(device_interface_path);

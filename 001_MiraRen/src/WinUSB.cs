@@ -159,7 +159,7 @@ namespace MiraRen
         /// reservation goes through CleanupClose, which frees what was acquired and drops the
         /// reservation. An already open object is closed first.
         /// </summary>
-        public Win.ReturnCodes Open(string prefixed_device_interface_path)
+        public virtual Win.ReturnCodes Open(string prefixed_device_interface_path)
         {
             if (prefixed_device_interface_path == null)
             {
@@ -447,13 +447,13 @@ namespace MiraRen
         /// True between a successful Open() and the next Close(), and briefly during the drain
         /// inside Open().
         /// </summary>
-        public bool IsOpen()
+        public virtual bool IsOpen()
         {
             return m_Initialized;
         }
 
 
-        public string GetName()
+        public virtual string GetName()
         {
             return m_PrefixedDeviceInterfacePath;
         }
@@ -463,7 +463,7 @@ namespace MiraRen
         /// Returns ERROR_BUSY instead of waiting if a read or write is running. After success the
         /// object can be opened again.
         /// </summary>
-        public Win.ReturnCodes Close()
+        public virtual Win.ReturnCodes Close()
         {
             // Take read and write data mutexes to block any transfers.
             // If transfer mutexes are busy here, there's some thread (supposedly waiting for time out) that
@@ -531,19 +531,19 @@ namespace MiraRen
         }
 
 
-        public uint GetReadPipePacketSize()
+        public virtual uint GetReadPipePacketSize()
         {
             return m_BulkInPipe.MaximumPacketSize;
         }
 
 
-        public uint GetWritePipePacketSize()
+        public virtual uint GetWritePipePacketSize()
         {
             return m_BulkOutPipe.MaximumPacketSize;
         }
 
 
-        public uint GetReadPipeTransferSize()
+        public virtual uint GetReadPipeTransferSize()
         {
             return m_MaximumReadTransferSize;
         }
@@ -560,7 +560,7 @@ namespace MiraRen
         /// stops at a short or zero-length packet, so bytes_read can be less than bytes. On failure
         /// or timeout, bytes_read still counts the chunks that completed earlier.
         /// </summary>
-        public unsafe Win.ReturnCodes ReadRawData(byte[] buf, uint buf_offset, uint bytes, out uint bytes_read, int timeout_ms)
+        public virtual unsafe Win.ReturnCodes ReadRawData(byte[] buf, uint buf_offset, uint bytes, out uint bytes_read, int timeout_ms)
         {
             bytes_read = 0;
 
@@ -718,7 +718,7 @@ namespace MiraRen
         /// timeout_ms for each chunk. With bytes = 0 the loop still issues one zero-length write,
         /// which Write uses to end a transfer.
         /// </summary>
-        public unsafe Win.ReturnCodes WriteRawData(byte[] buf, uint buf_offset, uint bytes, int timeout_ms)
+        public virtual unsafe Win.ReturnCodes WriteRawData(byte[] buf, uint buf_offset, uint bytes, int timeout_ms)
         {
             if (buf == null || buf_offset + bytes > buf.Length || timeout_ms < 0)
             {

@@ -20,7 +20,7 @@ Friend Class CFTLKomm
         End Get
     End Property
 
-    Default Private ReadOnly Property CBaseKomm_Field(ByVal Name As String) As Object Implements _CBaseKomm.[Field]
+    Default Public ReadOnly Property CBaseKomm_Field(ByVal Name As String) As Object Implements _CBaseKomm.Item
         Get
             Dim i As Short
             Dim Value As Object = Nothing

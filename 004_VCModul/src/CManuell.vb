@@ -195,7 +195,7 @@ Partial Friend Class CManuell
 
     Private Sub _CBaseKomm_Fetch(Optional ByRef TelNr As String = "") Implements _CBaseKomm.Fetch
         Dim listNr As String = ""
-        CBaseKomm_Read(listNr)
+        _CBaseKomm_Read(listNr)
     End Sub
 
     Public Function ReadParameter(ByVal sDEA As String) As String Implements _CBaseKomm.ReadParameter

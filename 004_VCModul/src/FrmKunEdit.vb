@@ -34,11 +34,20 @@ Friend Class FrmKunEdit
             cboSr.Items.Add(SrAnschlTab(i))
         Next i
 
+        ' Offered are the devices of the list's filter (all filters and the devices already in the
+        ' table when it has none) that the device configuration knows; any known name may be typed.
         If FFrmKunden IsNot Nothing Then sFilter = FFrmKunden.FGerFilter
-        If sFilter = "" Then sFilter = MoteKundenListe.MoTeKuLi.C_VCModul_Filter & MoteKundenListe.MoTeKuLi.C_TDSModul_Filter
+        If sFilter = "" Then
+            sFilter = MoteKundenListe.MoTeKuLi.C_VCModul_Filter & MoteKundenListe.MoTeKuLi.C_TDSModul_Filter
+            If KunTab IsNot Nothing Then
+                For Each kd As KundenTyp In KunTab
+                    sFilter &= Trim(kd.Ger) & "|"
+                Next
+            End If
+        End If
         cboGer.Items.Clear()
         For Each sGer As String In sFilter.Split("|"c)
-            If sGer <> "" AndAlso Not cboGer.Items.Contains(sGer) Then cboGer.Items.Add(sGer)
+            If sGer <> "" AndAlso Not cboGer.Items.Contains(sGer) AndAlso FGerCfg.GerNameToIndex(sGer) >= 0 Then cboGer.Items.Add(sGer)
         Next
 
         With _pKunde

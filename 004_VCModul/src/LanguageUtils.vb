@@ -56,8 +56,9 @@ Public Class LanguageUtils
         Dim sText As String = sDefault
         Dim sFields As String() = Nothing
 
-        If _iActiveLanguage <> C_LngGerman AndAlso _Texts IsNot Nothing AndAlso
-                _Texts.TryGetValue(CStr(id), sFields) Then
+        ' FLanguageUtils.GetItem does not evaluate FLanguageUtils, so the texts may not be loaded yet.
+        If _Texts Is Nothing Then _Texts = LoadTexts(GetLanguageFile())
+        If _iActiveLanguage <> C_LngGerman AndAlso _Texts.TryGetValue(CStr(id), sFields) Then
             If sFields.Length > _iActiveLanguage AndAlso sFields(_iActiveLanguage) <> "" Then
                 sText = sFields(_iActiveLanguage)
             End If

@@ -29,10 +29,11 @@ Module MyHelper
     End Function
 
     ''' <summary>
-    ''' Grundeinstellung eines Fensters beim Aufbau: Eingabefelder bekommen die Farben aus
-    ''' gcVCPC.InputControlBackColor/InputControlForeColor (gesperrt oder freigegeben), außer
-    ''' bKeepColors ist gesetzt. Die Texte setzt jedes Fenster selbst (UpdateLanguage). Die Rückgabe
-    ''' ist der Wert für DoubleBuffered: die Fenster werden doppelt gepuffert gezeichnet.
+    ''' Grundeinstellung eines Fensters beim Aufbau: gesperrte Eingabefelder bekommen die Farben
+    ''' gcVCPC.InputControlBackColor/InputControlForeColor.Disabled, außer bKeepColors ist gesetzt;
+    ''' freigegebene behalten die Farben des Designers. Die Texte setzt jedes Fenster selbst
+    ''' (UpdateLanguage). Die Rückgabe ist der Wert für DoubleBuffered: die Fenster werden doppelt
+    ''' gepuffert gezeichnet.
     ''' </summary>
     Public Function InitThisForm(ByVal frm As Form, ByVal bKeepColors As Boolean) As Boolean
         If frm Is Nothing Then Return False
@@ -41,8 +42,8 @@ Module MyHelper
             Dim pControls As New List(Of Control)
             FindAllControls(pControls, frm)
             For Each ctl As Control In pControls
-                If TypeOf ctl Is TextBox OrElse TypeOf ctl Is ComboBox OrElse TypeOf ctl Is NumericUpDown Then
-                    SetInputColors(ctl)
+                If Not ctl.Enabled AndAlso (TypeOf ctl Is TextBox OrElse TypeOf ctl Is ComboBox OrElse TypeOf ctl Is NumericUpDown) Then
+                    SetDisabledColors(ctl)
                 End If
             Next
         End If
@@ -50,19 +51,24 @@ Module MyHelper
         Return True
     End Function
 
-    Private Sub SetInputColors(ByVal ctl As Control)
-        Dim cBack As Color, cFore As Color
-        If ctl.Enabled Then
-            cBack = gcVCPC.InputControlBackColor.Enabled
-            cFore = gcVCPC.InputControlForeColor.Enabled
-        Else
-            cBack = gcVCPC.InputControlBackColor.Disabled
-            cFore = gcVCPC.InputControlForeColor.Disabled
-        End If
+    Private Sub SetDisabledColors(ByVal ctl As Control)
+        Dim cBack As Color = gcVCPC.InputControlBackColor.Disabled
+        Dim cFore As Color = gcVCPC.InputControlForeColor.Disabled
         ' Solange gCInit die Farben nicht gesetzt hat, bleiben die Farben des Designers.
         If Not cBack.IsEmpty Then ctl.BackColor = cBack
         If Not cFore.IsEmpty Then ctl.ForeColor = cFore
     End Sub
+
+    ''' <summary>
+    ''' Snapshot of Application.OpenForms, so the caller may open or close forms while it loops.
+    ''' </summary>
+    Public Function GetOpenForms() As List(Of Form)
+        Dim pForms As New List(Of Form)
+        For Each frm As Form In Application.OpenForms
+            pForms.Add(frm)
+        Next
+        Return pForms
+    End Function
 
     ''' <summary>
     ''' Opens the default mail program with a new mail to sAddress.

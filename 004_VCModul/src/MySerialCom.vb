@@ -48,7 +48,7 @@ Public Class MySerialCom
     Private Shared ReadOnly _encoding As Encoding = Encoding.GetEncoding(1252)
 
     Public FSerialCOM As MySerialPort
-    Public FCBTrace As Action(Of String) = Nothing
+    Public FCBTrace As VBCallBacks.CB_String = Nothing
     Public Tag As String = ""
 
     Private FRThreshold As Integer = 1
@@ -342,7 +342,7 @@ Public Class MySerialCom
     End Sub
 
     Private Sub WriteTrace(ByVal sMsg As String)
-        Dim cb As Action(Of String) = FCBTrace
+        Dim cb As VBCallBacks.CB_String = FCBTrace
         If cb IsNot Nothing Then cb.Invoke(Format(Now, "HH:mm:ss.fff") & " " & FSerialCOM.PortName & " " & sMsg)
     End Sub
 

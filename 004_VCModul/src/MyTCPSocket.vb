@@ -13,7 +13,7 @@ Public Class MyTCPSocket
     Private Shared ReadOnly _encoding As Encoding = Encoding.GetEncoding(1252)
 
     Public _socket As Socket = Nothing
-    Public FCBTrace As Action(Of String) = Nothing
+    Public FCBTrace As VBCallBacks.CB_String = Nothing
     Private _sRemote As String = ""
 
     ''' <summary>
@@ -81,7 +81,7 @@ Public Class MyTCPSocket
     End Sub
 
     Private Sub WriteTrace(ByVal sMsg As String)
-        Dim cb As Action(Of String) = FCBTrace
+        Dim cb As VBCallBacks.CB_String = FCBTrace
         If cb IsNot Nothing Then cb.Invoke(Format(Now, "HH:mm:ss.fff") & " TCP " & sMsg)
     End Sub
 

@@ -1,5 +1,5 @@
 Friend Interface _CBaseKomm
-    Default ReadOnly Property FieldValue(Name As String) As Object
+    Default ReadOnly Property Item(Name As String) As Object
     ReadOnly Property Kennung As String
     ReadOnly Property Kennung5 As String
     ReadOnly Property Cancel As Boolean

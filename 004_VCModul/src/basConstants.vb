@@ -354,13 +354,13 @@ Module basConstants
         Dim i As Short
 
         gcVCPC.DBTable.sFirmware = "FIRM"
-        gcVCPC.DBTable.sMeldlist = "MELDLIST"
+        gcVCPC.DBTable.sMeldlist = "MELDLISTE"
         gcVCPC.DBTable.sBlocstate = "BLOCSTATE"
         gcVCPC.DBTable.sZSTNotification = "ZSTNOTIFICATION"
 
-        gcVCPC.DB.Fieldname.sMLMsgID = "MLMSGID"
-        gcVCPC.DB.Fieldname.sMLMsgShort = "MLMSGSHORT"
-        gcVCPC.DB.Fieldname.sMLMsgLong = "MLMSGLONG"
+        gcVCPC.DB.Fieldname.sMLMsgID = "MSGID"
+        gcVCPC.DB.Fieldname.sMLMsgShort = "MSGSHORT"
+        gcVCPC.DB.Fieldname.sMLMsgLong = "MSGLONG"
         gcVCPC.DB.Fieldname.sBSMsg = "BSMSG"
 
         gcVCPC.State.Findsettings = "FINDSETTINGS"

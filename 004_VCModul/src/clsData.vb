@@ -332,14 +332,14 @@ Friend Class clsData
 		End Set
 	End Property
 	''' <summary>
-	''' The maximum is element 2 of the aPRange entry selected by PRANGE. When PRANGE is missing,
+	''' The maximum is element 1 of the aPRange entry selected by PRANGE. When PRANGE is missing,
 	''' not numeric or outside the table, the stored PMAX is returned instead.
 	''' </summary>
 	Public Property PSensMax() As Object
 		Get
 			'UPGRADE_WARNING: Dokumentation für 1047DA4C-50A3-46BA-A3C2-4214D117B77A beachten.
 			On Error Resume Next
-			PSensMax = CStr(gcVCPC.aPRange(CShort(ReadValue("Messungen", "PRANGE")))(2))
+			PSensMax = CStr(gcVCPC.aPRange(CShort(ReadValue("Messungen", "PRANGE")))(1))
 			If Err.Number > 0 Then
 				PSensMax = ReadValue("Messungen", "PMAX")
 			End If
@@ -349,13 +349,13 @@ Friend Class clsData
 		End Set
 	End Property
 	''' <summary>
-	''' Same rule as PSensMax, with element 1 and the stored PMIN.
+	''' Same rule as PSensMax, with element 0 and the stored PMIN.
 	''' </summary>
 	Public Property PSensMin() As Object
 		Get
 			'UPGRADE_WARNING: Dokumentation für 1047DA4C-50A3-46BA-A3C2-4214D117B77A beachten.
 			On Error Resume Next
-			PSensMin = CStr(gcVCPC.aPRange(CShort(ReadValue("Messungen", "PRANGE")))(1))
+			PSensMin = CStr(gcVCPC.aPRange(CShort(ReadValue("Messungen", "PRANGE")))(0))
 			If Err.Number > 0 Then
 				PSensMin = ReadValue("Messungen", "PMIN")
 			End If

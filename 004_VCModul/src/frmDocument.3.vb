@@ -14,8 +14,8 @@ Partial Friend Class frmDocument
 		rs2 = New ADODB.Recordset
 		
 		' The first four firmware characters name the device type in the title and header.
-		sHelp = Mid(basDatabase.GetFieldValueAsString(RS, "FIRMWARE"), 1, 4)
-		sTabellenInhalt = "<html><head><title>" & basConstants.FLanguageUtils.GetItem(904, "Aktuelle Daten des Umwerters ") & sHelp & basConstants.FLanguageUtils.GetItem(905, " Fabrik-Nr: ") & basDatabase.GetFieldValueAsString(RS, "FACTORYNUMBER")
+		sHelp = Mid(basDatabase.GetFieldValueAsString(RS, "FIRMWARE", ""), 1, 4)
+		sTabellenInhalt = "<html><head><title>" & basConstants.FLanguageUtils.GetItem(904, "Aktuelle Daten des Umwerters ") & sHelp & basConstants.FLanguageUtils.GetItem(905, " Fabrik-Nr: ") & basDatabase.GetFieldValueAsString(RS, "FACTORYNUMBER", "")
 		sTabellenInhalt = sTabellenInhalt & "</title></head>"
 		sTabellenInhalt = sTabellenInhalt & "<style type=""text/css"">"
 		sTabellenInhalt = sTabellenInhalt & "<!-- h1 { font-size:12pt; font-weight:400} "
@@ -34,7 +34,7 @@ Partial Friend Class frmDocument
 		' sTimePC briefly holds the program version line for the header. It is overwritten with
 		' the zone label right after.
 		sTimePC = "VCModul V" & My.Application.Info.Version.Major.ToString("#0") & "." & My.Application.Info.Version.Minor.ToString("#0") & "." & My.Application.Info.Version.Build.ToString("#0")
-		sTabellenInhalt = sTabellenInhalt & "<td style='border:0px solid black' width='66%' align = 'right' valign='bottom'><h2>" & basConstants.FLanguageUtils.GetItem(1815, "Umwerter") & " " & sHelp & basConstants.FLanguageUtils.GetItem(5171, " F.Nr: ") & basDatabase.GetFieldValueAsString(RS, "FACTORYNUMBER") & "</h2></td>"
+		sTabellenInhalt = sTabellenInhalt & "<td style='border:0px solid black' width='66%' align = 'right' valign='bottom'><h2>" & basConstants.FLanguageUtils.GetItem(1815, "Umwerter") & " " & sHelp & basConstants.FLanguageUtils.GetItem(5171, " F.Nr: ") & basDatabase.GetFieldValueAsString(RS, "FACTORYNUMBER", "") & "</h2></td>"
 		
 		sTabellenInhalt = sTabellenInhalt & "</tr>"
 		sTabellenInhalt = sTabellenInhalt & "<tr>"

@@ -3,6 +3,7 @@ Option Explicit On
 
 Friend Class frmIECCom
 	Inherits System.Windows.Forms.Form
+	Private Delegate Sub d()
 	
 	Public TelNr As String
 	Public RequestInterval As String

@@ -10,7 +10,6 @@ Partial Friend Class frmLogs
 	Private WithEvents _shpBCC_0 As Microsoft.VisualBasic.PowerPacks.OvalShape
 	Private WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
 	
-	Const lcDelAll As String = "DeleteLogsandMWS"
 	
 	Private Sub GetPositionOf(ByRef F As System.Windows.Forms.Form, ByRef CTRL As System.Windows.Forms.Control, ByRef X As Integer, ByRef Y As Integer)
 		Dim pa As POINTAPI
@@ -24,7 +23,6 @@ Partial Friend Class frmLogs
 		Y = pa.Y + CTRL.Top + CTRL.Parent.Parent.Top
 	End Sub
 	
-	Private Declare Function ClientToScreen Lib "user32" (ByVal hwnd As Integer, ByRef lpPoint As POINTAPI) As Integer
 	
 	
 	Private Sub cmdDelAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelAll.Click

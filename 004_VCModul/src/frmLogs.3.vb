@@ -1,7 +1,6 @@
 Partial Friend Class frmLogs
     Inherits System.Windows.Forms.Form
 
-    Private Const lcDelAll As String = "DeleteLogsandMWS"
 
     Private Sub AddeLogCommands()
         Call AddCommand("ORDNRELOGNEW", "R", "JOBWORK")

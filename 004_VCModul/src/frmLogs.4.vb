@@ -100,7 +100,7 @@ Partial Class frmLogs
 			' Uses the point saved in lvLog_MouseDown, not the current cursor. GetItemAt returns
 			' Nothing when no row lies under that point, and that result is passed on as it is.
 			Dim ListItem As System.Windows.Forms.ListViewItem = lvLog(Index).GetItemAt(XTip, YTip)
-			Msg = GetItemStatusToolTip(ListItem, ActiveColumn, 1, FLanguageUtils)
+			Msg = ListViewUtils.GetItemStatusToolTip(ListItem, ActiveColumn, 1, FLanguageUtils)
 		Else
 			' Columns 0 to 3 hold the overall status. Every later column belongs to a channel
 			' value and its status.

@@ -190,13 +190,13 @@ Friend Class frmManager
 
             If sHtml = "" Then
                 MsgBox(FLanguageUtils.GetItem(550, "Auslesung nicht gefunden", ""))
-                frmDoc.Close()
+                frmDoc.Dispose()
                 Exit Sub
             End If
 
             If Not IO.Directory.Exists(ProtDir) Then
                 MsgBox(FLanguageUtils.GetItem(362, "Kein gültiges Protokollverzeichnis!", ""))
-                frmDoc.Close()
+                frmDoc.Dispose()
                 Exit Sub
             End If
             sFile = ProtDir & "\" & sUID & ".htm"

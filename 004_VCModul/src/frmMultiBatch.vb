@@ -277,7 +277,7 @@ Friend Class frmMultiBatch
 						OK = False
 						myMsg = gaJobList(i).sFunction & ": " & gaJobList(i).sErr
 						Protokolliere(myMsg)
-					ElseIf Left(gaJobList(i).sRealAnswer, 3) = Left(gaJobList(i).sSupposedAnswer, 3) Then 
+					ElseIf Strings.Left(gaJobList(i).sRealAnswer, 3) = Strings.Left(gaJobList(i).sSupposedAnswer, 3) Then 
 						myMsg = gaJobList(i).sFunction & ": " & gaJobList(i).sSendValue
 						Protokolliere(myMsg)
 					Else

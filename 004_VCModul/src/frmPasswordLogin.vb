@@ -55,7 +55,7 @@ Friend Class frmPasswordLogin
 	Sub CreateJobList()
 		
 		'--- clear Joblist
-		gaJobList = vbNullString
+		gaJobList = Nothing
 		
 		'--- clear command counter
 		gVCPCState.lngNumberOfJobCommands = 0

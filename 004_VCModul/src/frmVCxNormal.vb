@@ -136,7 +136,7 @@ Friend Class frmVCxNormal
         Do
             Komm.Read("05")
             If Not Komm.Cancel And Komm.BCC Then
-                Me.deviceID = Komm.Value("FACTORYNUMBER")
+                Me.deviceID = Komm.Item("FACTORYNUMBER")
                 ComError = False
                 shpComm.FillColor = Color.Lime
             Else
@@ -177,7 +177,7 @@ Friend Class frmVCxNormal
         Dim sInput As String
         Dim MyVal As Single
 
-        sInput = Komm.Value("PRESSURE")
+        sInput = Komm.Item("PRESSURE")
         MyVal = basSystem.ConvertDecimalSeparator(sInput)
         Call Me.korrValue(MyVal, 2, Result)
         PSoll = Result
@@ -190,7 +190,7 @@ Friend Class frmVCxNormal
         Dim sInput As String
         Dim MyVal As Single
 
-        sInput = Komm.Value("TEMPERATURE")
+        sInput = Komm.Item("TEMPERATURE")
         MyVal = basSystem.ConvertDecimalSeparator(sInput)
         Call Me.korrValue(MyVal, 3, Result)
         lblTemperature.Text = Result
@@ -223,7 +223,7 @@ Friend Class frmVCxNormal
     Private Function getNormal() As String
         Dim sInput As String
         sInput = ""
-        sInput = Komm.Value("FACTORYNUMBER")
+        sInput = Komm.Item("FACTORYNUMBER")
         Return sInput
     End Function
 

@@ -451,7 +451,7 @@ Friend Class frmdpi620
 			
 			If success Then
 				' The corrected display is updated only after a successful correction.
-				Me.txtKorrAnswer.Text = VB.CStr(Result)
+				Me.txtKorrAnswer.Text = CStr(Result)
 			End If
 		Else
 			Result = MyVal

@@ -5,6 +5,7 @@
 Option Strict Off
 Imports System.Globalization
 Imports System.IO
+Imports System.Text.RegularExpressions
 Imports DaoAdoCore
 
 Namespace DAO
@@ -732,11 +733,11 @@ Namespace DAO
             _order.Clear()
             _body = JetSql.StripParameters(_sql, declared, _order)
             Parameters._list.Clear()
-            Dim m As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(_sql, "^\s*PARAMETERS\s+([^;]*);", Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Dim m As Match = Regex.Match(_sql, "^\s*PARAMETERS\s+([^;]*);", RegexOptions.IgnoreCase)
             For Each d As String In declared
                 Dim t As Short = DataTypeEnum.dbText
                 If m.Success Then
-                    Dim tm As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(m.Groups(1).Value, "\b" & Text.RegularExpressions.Regex.Escape(d) & "\s+(\w+)", Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Dim tm As Match = Regex.Match(m.Groups(1).Value, "\b" & Regex.Escape(d) & "\s+(\w+)", RegexOptions.IgnoreCase)
                     Dim sz As Integer
                     If tm.Success Then t = CShort(TypeMap.DaoTypeOf(tm.Groups(1).Value, sz))
                 End If
@@ -803,7 +804,7 @@ Namespace DAO
         End Property
 
         Friend Shared Function ViewBody(ddl As String) As String
-            Dim m = Text.RegularExpressions.Regex.Match(If(ddl, ""), "^\s*CREATE\s+VIEW\s+(?:\[[^\]]+\]|""[^""]+""|`[^`]+`|\S+)\s+AS\s+(.*)$", Text.RegularExpressions.RegexOptions.IgnoreCase Or Text.RegularExpressions.RegexOptions.Singleline)
+            Dim m = Regex.Match(If(ddl, ""), "^\s*CREATE\s+VIEW\s+(?:\[[^\]]+\]|""[^""]+""|`[^`]+`|\S+)\s+AS\s+(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             Return If(m.Success, m.Groups(1).Value.Trim(), ddl)
         End Function
 
@@ -1215,7 +1216,7 @@ Namespace DAO
                 End If
                 Dim view As String = fl.FindObject(Name, True)
                 If view IsNot Nothing Then Return New Recordset(Me, view, RowSet.ForQuery(fl, "SELECT * FROM " & TypeMap.Quote(view), Nothing, False))
-                If Not Text.RegularExpressions.Regex.IsMatch(Name, "^\s*(SELECT|TRANSFORM|PARAMETERS)\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                If Not Regex.IsMatch(Name, "^\s*(SELECT|TRANSFORM|PARAMETERS)\b", RegexOptions.IgnoreCase) Then
                     Throw JetErr.Make(3078, "The database engine cannot find the input table or query '" & Name & "'.")
                 End If
                 Dim upd As Boolean = t <> RecordsetTypeEnum.dbOpenSnapshot AndAlso t <> RecordsetTypeEnum.dbOpenForwardOnly

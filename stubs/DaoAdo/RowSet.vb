@@ -82,7 +82,8 @@ Namespace DaoAdoCore
             Dim tcols As List(Of ColInfo) = If(Table IsNot Nothing, File.Columns(Table), Nothing)
             For i As Integer = off To q.Names.Count - 1
                 Dim c As ColInfo = Nothing
-                If tcols IsNot Nothing Then c = tcols.Find(Function(x) String.Equals(x.Name, q.Names(i), StringComparison.OrdinalIgnoreCase))
+                Dim qn As String = q.Names(i)
+                If tcols IsNot Nothing Then c = tcols.Find(Function(x) String.Equals(x.Name, qn, StringComparison.OrdinalIgnoreCase))
                 If c Is Nothing Then
                     c = New ColInfo With {.Name = q.Names(i), .DeclType = q.DeclTypes(i)}
                     c.DaoType = TypeMap.DaoTypeOf(c.DeclType, c.Size)
@@ -155,7 +156,8 @@ Namespace DaoAdoCore
             Dim q As QueryResult = File.Query("SELECT * FROM " & TypeMap.Quote(Table) & " WHERE rowid=?", New Object() {row.RowId})
             If q.Rows.Count = 0 Then Return
             For i As Integer = 0 To Cols.Count - 1
-                Dim k As Integer = q.Names.FindIndex(Function(n) String.Equals(n, Cols(i).Name, StringComparison.OrdinalIgnoreCase))
+                Dim cn As String = Cols(i).Name
+                Dim k As Integer = q.Names.FindIndex(Function(n) String.Equals(n, cn, StringComparison.OrdinalIgnoreCase))
                 If k >= 0 Then row.Values(i) = TypeMap.FromDb(q.Rows(0)(k), Cols(i).DaoType)
             Next
         End Sub
@@ -238,7 +240,8 @@ Namespace DaoAdoCore
             Dim q As QueryResult = File.Query("SELECT * FROM " & TypeMap.Quote(Table) & " WHERE rowid=?", New Object() {rid})
             Dim v(Cols.Count - 1) As Object
             For i As Integer = 0 To Cols.Count - 1
-                Dim k As Integer = q.Names.FindIndex(Function(n) String.Equals(n, Cols(i).Name, StringComparison.OrdinalIgnoreCase))
+                Dim cn As String = Cols(i).Name
+                Dim k As Integer = q.Names.FindIndex(Function(n) String.Equals(n, cn, StringComparison.OrdinalIgnoreCase))
                 v(i) = If(k >= 0 AndAlso q.Rows.Count > 0, TypeMap.FromDb(q.Rows(0)(k), Cols(i).DaoType), DBNull.Value)
             Next
             If Mode = EditModes.AddNew Then
