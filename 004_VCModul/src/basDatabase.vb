@@ -131,7 +131,7 @@ Module basDatabase
                                             , C_DBFile_FW _
                                             , True)
 
-        If (InStr(DBFilename, ":") = 0) And (InStr(DBFilename, "\\") = 0) Then
+        If (InStr(DBFilename, ":") = 0) And (InStr(DBFilename, "\\") = 0) And Not IO.Path.IsPathRooted(DBFilename) Then
             DBFilename = DataDir & "\" & DBFilename
         End If
 
@@ -623,7 +623,7 @@ Module basDatabase
             ' A path with no drive colon and no leading double backslash is taken as relative to
             ' DataDir. "Daten.mdb" becomes DataDir\Daten.mdb, while drive and UNC paths are kept
             ' as they are. sDBFile is ByRef, so the caller gets the resolved path back.
-            If (InStr(sDBFile, ":") = 0) And (InStr(sDBFile, "\\") = 0) Then
+            If (InStr(sDBFile, ":") = 0) And (InStr(sDBFile, "\\") = 0) And Not IO.Path.IsPathRooted(sDBFile) Then
                 sDBFile = IO.Path.Combine(DataDir, sDBFile)
             End If
             ' Kennwort beim Öffnen eingeben
@@ -964,7 +964,7 @@ Module basDatabase
 
     Public Sub CompactDB(ByRef sDBName As String)
 
-        If (InStr(sDBName, ":") = 0) And (InStr(sDBName, "\\") = 0) Then
+        If (InStr(sDBName, ":") = 0) And (InStr(sDBName, "\\") = 0) And Not IO.Path.IsPathRooted(sDBName) Then
             sDBName = IO.Path.Combine(DataDir, sDBName)
         End If
 

@@ -896,7 +896,7 @@ Module basMain
     Public Function GetSensorDir() As String
         Dim sIniFile As String = GetVCIniFile()
         Dim sData As String = ReadPrivateProfileString(sIniFile, "Directories", "Sensor", "", True)
-        If InStr(sData, ":") = 0 And InStr(sData, "\\") = 0 Then
+        If InStr(sData, ":") = 0 And InStr(sData, "\\") = 0 And Not IO.Path.IsPathRooted(sData) Then
             sData = DataDir & "\" & sData
         End If
         If DotRight(sData, 1) <> "\" Then
@@ -921,7 +921,7 @@ Module basMain
         If DotRight(ProtDir, 1) = "\" Then
             ProtDir = Left(ProtDir, Len(ProtDir) - 1)
         End If
-        If InStr(ProtDir, ":") = 0 And InStr(ProtDir, "\\") = 0 Then
+        If InStr(ProtDir, ":") = 0 And InStr(ProtDir, "\\") = 0 And Not IO.Path.IsPathRooted(ProtDir) Then
             If DotRight(DataDir, 1) = "\" Then
                 ProtDir = DataDir & ProtDir
             Else
@@ -937,7 +937,7 @@ Module basMain
         If DotRight(SaveDir, 1) = "\" Then
             SaveDir = Left(SaveDir, Len(SaveDir) - 1)
         End If
-        If InStr(SaveDir, ":") = 0 And InStr(SaveDir, "\\") = 0 Then
+        If InStr(SaveDir, ":") = 0 And InStr(SaveDir, "\\") = 0 And Not IO.Path.IsPathRooted(SaveDir) Then
             If DotRight(DataDir, 1) = "\" Then
                 SaveDir = DataDir & SaveDir
             Else
@@ -952,7 +952,7 @@ Module basMain
         If DotRight(myDir, 1) = "\" Then
             myDir = Left(myDir, Len(myDir) - 1)
         End If
-        If InStr(myDir, ":") = 0 And InStr(myDir, "\\") = 0 Then
+        If InStr(myDir, ":") = 0 And InStr(myDir, "\\") = 0 And Not IO.Path.IsPathRooted(myDir) Then
             myDir = DataDir & "\" & myDir
         End If
 

@@ -98,7 +98,7 @@ Public Class clsADOData
 
         'Pfad hinzufügen, falls nicht vorhanden
 
-        If InStr(_sDBName, ":") = 0 And InStr(_sDBName, "\\") = 0 Then
+        If InStr(_sDBName, ":") = 0 And InStr(_sDBName, "\\") = 0 And Not IO.Path.IsPathRooted(_sDBName) Then
             ' A name with neither a drive colon nor a leading "\\" is taken as relative to
             ' DataDir. Example: "Daten.mdb" becomes DataDir & "\Daten.mdb".
             _sDBName = DataDir & "\" & _sDBName

@@ -73,7 +73,7 @@ Friend Class clsData
 		End If
 		' A name with neither a drive colon nor a double backslash counts as relative and is
 		' placed under DataDir, so "Test.mdb" becomes DataDir\Test.mdb.
-		If InStr(_sDBName, ":") = 0 And InStr(_sDBName, "\\") = 0 Then
+		If InStr(_sDBName, ":") = 0 And InStr(_sDBName, "\\") = 0 And Not IO.Path.IsPathRooted(_sDBName) Then
 			_sDBName = IO.Path.Combine(DataDir, _sDBName)
 		End If
 

@@ -254,7 +254,7 @@ Friend Class frmDirectories
         sPath = InputControl.Text
         ' A path with neither a drive colon nor a "\\" is taken as relative to DataDir. The
         ' default "Sensor", for example, is checked as DataDir & "\Sensor".
-        If InStr(sPath, ":") = 0 And InStr(sPath, "\\") = 0 Then
+        If InStr(sPath, ":") = 0 And InStr(sPath, "\\") = 0 And Not IO.Path.IsPathRooted(sPath) Then
             sPath = DataDir & "\" & sPath
         End If
 

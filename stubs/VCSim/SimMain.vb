@@ -19,7 +19,7 @@ Public Module SimMain
         "  mono VCSim.exe [--tcp <port>] [--pty <path> | --pty-end <path>] [--modem]" & vbLf &
         "                 [--firmware <FirmwareDB.sql|.mdb>] [--table FIRMnnn] [--data <VCSim.dat>] [-v]" & vbLf &
         "  --tcp <port>      listen on 127.0.0.1:<port>" & vbLf &
-        "  --pty <path>      start socat with a pty pair: the program opens <path>, VCSim talks on <path>.sim" & vbLf &
+        "  --pty <path>      start socat with a pseudo terminal linked as <path>, the program's serial port" & vbLf &
         "  --pty-end <path>  talk on an existing pty end (the other end is the program's)" & vbLf &
         "  --modem           the pty is a modem line (AT commands, ATD -> CONNECT, +++, ATH)" & vbLf &
         "  stdin: set <function> <value> | get <function> | meld <nr>|clear | dump | quit"
@@ -73,11 +73,8 @@ Public Module SimMain
         AddHandler Console.CancelKeyPress, Sub(s, e) Quit(0)
         Try
             If iTcpPort > 0 Then StartTcp(iTcpPort)
-            If sPty <> "" Then
-                StartSocat(sPty)
-                sPtyEnd = sPty & ".sim"
-            End If
-            If sPtyEnd <> "" Then StartPty(sPtyEnd, sPty, bModem)
+            If sPty <> "" Then StartSocat(sPty, bModem)
+            If sPtyEnd <> "" Then StartPty(sPtyEnd, bModem)
         Catch ex As Exception
             Console.Error.WriteLine("VCSim: " & ex.Message)
             Quit(1)
@@ -117,8 +114,12 @@ Public Module SimMain
     End Sub
 
     Private Sub Quit(ByVal iCode As Integer)
+        ' socat ends on EOF of its stdin and removes its link; killed only if it does not
         Try
-            If _pSocat IsNot Nothing AndAlso Not _pSocat.HasExited Then _pSocat.Kill()
+            If _pSocat IsNot Nothing AndAlso Not _pSocat.HasExited Then
+                _pSocat.StandardInput.Close()
+                If Not _pSocat.WaitForExit(2000) Then _pSocat.Kill()
+            End If
         Catch ex As Exception
         End Try
         Environment.Exit(iCode)
@@ -213,50 +214,55 @@ Public Module SimMain
 
 #Region " Pseudo-Terminal "
 
-    ''' <summary>socat with two linked pseudo terminals: the program opens sLink, VCSim talks on sLink.sim.</summary>
-    Private Sub StartSocat(ByVal sLink As String)
-        Dim sSim As String = sLink & ".sim"
-        Dim psi As New ProcessStartInfo("socat", "-d -d pty,raw,echo=0,link=" & sSim & " pty,raw,echo=0,link=" & sLink)
+    ''' <summary>
+    ''' socat joins a new pseudo terminal (link sLink, the program's port) to VCSim's stdin/stdout pipes.
+    ''' socat keeps the pty when the program closes its port and ends when VCSim ends (its stdin closes).
+    ''' </summary>
+    Private Sub StartSocat(ByVal sLink As String, ByVal bModem As Boolean)
+        Dim psi As New ProcessStartInfo("socat", "-d -d pty,raw,echo=0,link=" & sLink & " STDIO")
         psi.UseShellExecute = False
+        psi.RedirectStandardInput = True
+        psi.RedirectStandardOutput = True
         _pSocat = Process.Start(psi)
         For i As Integer = 1 To 100
-            If File.Exists(sSim) AndAlso File.Exists(sLink) Then Exit For
+            If File.Exists(sLink) Then Exit For
             If _pSocat.HasExited Then Throw New IOException("socat beendet (Code " & _pSocat.ExitCode & ")")
             Thread.Sleep(50)
         Next
         If Not File.Exists(sLink) Then Throw New IOException("socat: " & sLink & " fehlt")
         Console.WriteLine("VCSim: pty " & sLink & " (socat pid " & _pSocat.Id & ")")
+        Dim sIn As Stream = _pSocat.StandardInput.BaseStream
+        RunLink(_pSocat.StandardOutput.BaseStream, sIn, "pty", bModem)
     End Sub
 
-    ''' <summary>
-    ''' Reads and answers on the pty end sPath. The program's end sOther is held open as well (never
-    ''' read), so socat does not end when the program closes its port.
-    ''' </summary>
-    Private Sub StartPty(ByVal sPath As String, ByVal sOther As String, ByVal bModem As Boolean)
+    ''' <summary>Talks on a given pty end (the other end, e.g. of a socat pty pair, is the program's port).</summary>
+    Private Sub StartPty(ByVal sPath As String, ByVal bModem As Boolean)
         Dim fsIn As New FileStream(sPath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
         Dim fsOut As New FileStream(sPath, FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
-        If sOther <> "" Then
-            Dim fsHold As New FileStream(sOther, FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
-            GC.KeepAlive(fsHold)
-            _fsHold = fsHold
-        End If
-        If sOther = "" Then Console.WriteLine("VCSim: pty " & sPath)
+        Console.WriteLine("VCSim: pty " & sPath)
+        RunLink(fsIn, fsOut, "pty", bModem)
+    End Sub
+
+    Private Sub RunLink(ByVal sIn As Stream, ByVal sOut As Stream, ByVal sName As String, ByVal bModem As Boolean)
         Dim session As New SimSession(_dev, Sub(s)
                                                 Dim a As Byte() = _encoding.GetBytes(s)
-                                                fsOut.Write(a, 0, a.Length)
-                                                fsOut.Flush()
-                                            End Sub, "pty", bModem)
+                                                sOut.Write(a, 0, a.Length)
+                                                sOut.Flush()
+                                            End Sub, sName, bModem)
         Dim th As New Thread(Sub()
                                  Dim aBuf(4095) As Byte
                                  Do
                                      Dim n As Integer
                                      Try
-                                         n = fsIn.Read(aBuf, 0, aBuf.Length)
+                                         n = sIn.Read(aBuf, 0, aBuf.Length)
                                      Catch ex As IOException
-                                         Thread.Sleep(200)
-                                         Continue Do
+                                         n = 0
                                      End Try
                                      If n <= 0 Then
+                                         If _pSocat IsNot Nothing AndAlso _pSocat.HasExited Then
+                                             Console.Error.WriteLine("VCSim: socat beendet")
+                                             Exit Do
+                                         End If
                                          Thread.Sleep(200)
                                          Continue Do
                                      End If
@@ -265,8 +271,6 @@ Public Module SimMain
                              End Sub) With {.IsBackground = True}
         th.Start()
     End Sub
-
-    Private _fsHold As FileStream
 
 #End Region
 
