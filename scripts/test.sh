@@ -16,7 +16,7 @@ log=$(mktemp)
 xvfb-run -a -s "-screen 0 1280x1024x24" timeout -k 10 1500 mono --debug "$XUNIT" $dlls -nologo -nocolor -noshadow -parallel none 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}
 # Sum the runner's per-assembly lines "Total: N, Errors: E, Failed: F, Skipped: S".
-read -r total errors failed skipped < <(sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$log" |
+read -r total errors failed skipped < <(sed -n 's/.*Total: *\([0-9]*\), Errors: *\([0-9]*\), Failed: *\([0-9]*\), Skipped: *\([0-9]*\).*/\1 \2 \3 \4/p' "$log" |
   awk '{t += $1; e += $2; f += $3; s += $4} END {if (NR) print t, e, f, s}')
 rm -f "$log"
 if [ -z "${total:-}" ]; then echo "0 passed, 1 failed"; exit 1; fi

@@ -56,7 +56,7 @@ INSERT INTO FIRM100 (sFunction, sBlocNr, sState, fMWS, fEich, fFTL, fCustomer, f
 ('ORDNRELOGOLD', '012', 'IDDATA', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Älteste Ordnungsnummer eichpflichtiges Logbuch', '', 'LONGINT'),
 ('ELOGSIZE', '013', 'IDDATA', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Größe in Sätzen eichpflichtiges Logbuch', '', 'LONGINT'),
 ('ACTIVETIMEZONE', '014', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Aktive Zeitzone', '0=MEZ, 1=MESZ', 'INTEGER'),
-('DISPLAY', '015', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Anzeige/Tastendruck fernbedienen', 'Antwort 015', 'BYTE'),
+('DISPLAY', '015', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Anzeige/Tastendruck fernbedienen', 'Antwort 015', 'STRING'),
 ('ALARMMASK', '016', 'JOBWORK', 0, -1, -1, -1, -1, -1, -1, 0, 2000, 'Alarmmaske', '', 'INTEGER'),
 ('BATTCARE', '017', 'JOBWORK', 0, -1, -1, -1, -1, -1, -1, 0, 2000, 'Batteriepflege', 'x10', 'BYTE'),
 ('BATTERYCHANGEDATEFORECAST', '018', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Voraussichtlicher Batteriewechsel', '', 'DATE'),

@@ -312,8 +312,10 @@ Public Class MySerialCom
         Do
             Try
                 If pty IsNot Nothing Then
+                    ' A read still pending when the port was closed and opened again takes the
+                    ' next bytes of the same line: they are handed on, then this reader ends.
                     n = pty.Read(aBuf, 0, aBuf.Length)
-                    If n <= 0 OrElse pty IsNot _pty Then Exit Do
+                    If n <= 0 OrElse _pty Is Nothing Then Exit Do
                 Else
                     If Not FSerialCOM.IsOpen Then Exit Do
                     n = Math.Min(FSerialCOM.BytesToRead, aBuf.Length)
@@ -338,6 +340,7 @@ Public Class MySerialCom
                     WriteTrace("ERROR: " & ex.Message)
                 End Try
             End If
+            If pty IsNot Nothing AndAlso pty IsNot _pty Then Exit Do
         Loop
     End Sub
 

@@ -282,6 +282,10 @@ Namespace DaoAdoCore
         Friend Shared Function ResolvePath(name As String) As String
             Dim p As String = If(name, "").Trim().Replace("\"c, "/"c)
             If Regex.IsMatch(p, "^[A-Za-z]:/") Then p = p.Substring(2)
+            ' An absolute path here has no drive colon, so the program may put its data folder and "\" in
+            ' front of it ("/data\/data/Daten.mdb"); the part after the doubled separator is the path meant.
+            Dim k As Integer = p.LastIndexOf("//")
+            If k > 0 Then p = p.Substring(k + 1)
             Do While p.Contains("//")
                 p = p.Replace("//", "/")
             Loop

@@ -282,7 +282,7 @@ Public Class SimSession
         End Select
         If bLog Then
             _dev.AddLog(r.fEich, If(SimDevice.IsCounter(r.sFunction), 11, 18), "0", "Parameter " & r.sFunction)
-            _dev.SetValue("DATELASTPARAM", _dev.DeviceNow().ToString("dd.MM.yyyy HH:mm:ss"))
+            If r.sFunction <> "DATELASTPARAM" Then _dev.SetValue("DATELASTPARAM", _dev.DeviceNow().ToString("dd.MM.yyyy HH:mm:ss"))
         End If
         Return ""
     End Function
