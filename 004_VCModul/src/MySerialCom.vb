@@ -75,6 +75,11 @@ Public Class MySerialCom
     Private Shared Function set_attributes(ByVal fd As Integer, ByVal baudRate As Integer, ByVal parity As Parity, ByVal dataBits As Integer, ByVal stopBits As StopBits, ByVal handshake As Handshake) As Boolean
     End Function
 
+    ' Mono's helper that waits up to timeout ms for bytes to read on a line.
+    <System.Runtime.InteropServices.DllImport("MonoPosixHelper", SetLastError:=True)>
+    Private Shared Function poll_serial(ByVal fd As Integer, ByRef [error] As Integer, ByVal timeout As Integer) As Boolean
+    End Function
+
     Private Shared ReadOnly Property IsWindows As Boolean
         Get
             Return Environment.OSVersion.Platform = PlatformID.Win32NT
@@ -309,13 +314,17 @@ Public Class MySerialCom
         Dim pty As FileStream = CType(oPty, FileStream)
         Dim aBuf(4095) As Byte
         Dim n As Integer
+        Dim iFd As Integer = If(pty Is Nothing, -1, pty.SafeFileHandle.DangerousGetHandle().ToInt32())
         Do
             Try
                 If pty IsNot Nothing Then
-                    ' A read still pending when the port was closed and opened again takes the
-                    ' next bytes of the same line: they are handed on, then this reader ends.
+                    ' Reads only bytes that are waiting: a read left pending on a closed port would
+                    ' take the bytes of the next open of the same line.
+                    Dim bReady As Boolean = poll_serial(iFd, n, 100)
+                    If pty IsNot _pty Then Exit Do
+                    If Not bReady Then Thread.Sleep(20) : Continue Do
                     n = pty.Read(aBuf, 0, aBuf.Length)
-                    If n <= 0 OrElse _pty Is Nothing Then Exit Do
+                    If n <= 0 Then Exit Do
                 Else
                     If Not FSerialCOM.IsOpen Then Exit Do
                     n = Math.Min(FSerialCOM.BytesToRead, aBuf.Length)

@@ -1,10 +1,7 @@
-Imports System.IO
-Imports System.Text
-
 ''' <summary>
-''' Bericht zu einer Auslesung ("VC-Daten lesen"): frmDocument.Auslesung erzeugt das Protokoll als
-''' HTML, es wird als ProtDir\&lt;UID&gt;.htm gespeichert und im Protokollfenster angezeigt, wo es
-''' gedruckt oder gespeichert werden kann.
+''' Stand-in for the report assembly's PDFReport (ES_Reporting, not to be had): the readout report
+''' after "VC-Daten lesen" is the program's own readout document. frmDocument.Auslesung builds it,
+''' frmDocument.ShowDocument stores it in the Protokoll folder and shows it, where it can be printed.
 ''' </summary>
 Module PDFReport
 
@@ -14,11 +11,11 @@ Module PDFReport
 
         If String.IsNullOrEmpty(sHtml) Then
             frmDoc.Dispose()
-            MsgBox(FLanguageUtils.GetItem(1391, "Keine Messung gefunden!", ""), MsgBoxStyle.Exclamation)
+            MsgBox(FLanguageUtils.GetItem(550, "Auslesung nicht gefunden", ""), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
-        ' Dieselben Angaben wie in frmAllData.WriteData, für Dateinamen beim Speichern.
+        ' Dieselben Angaben wie in frmAllData.WriteData, für den Dateinamen des Protokolls.
         frmDoc.key = sUID
         frmDoc.DocumentType = "Auslesung"
         frmDoc.DocumentChar = "A"
@@ -27,20 +24,7 @@ Module PDFReport
         frmDoc.CustomerCode = AktAuslesung.CustomerCode
         frmDoc.MeasurePlace = AktAuslesung.MeasurePlace
 
-        Dim sDir As String = ProtDir
-        If Path.DirectorySeparatorChar <> "\"c Then sDir = sDir.Replace("\"c, Path.DirectorySeparatorChar)
-        Dim sFile As String = Path.Combine(sDir, sUID & ".htm")
-        Try
-            File.WriteAllText(sFile, sHtml, New UTF8Encoding(True))
-        Catch ex As Exception
-            WriteExceptionLog(ex)
-            frmDoc.Dispose()
-            MsgBox(ex.Message & vbCr & sFile, MsgBoxStyle.Exclamation)
-            Exit Sub
-        End Try
-
-        frmDoc.htmldocument.Navigate(New Uri(Path.GetFullPath(sFile)))
-        frmDoc.Show()
+        If Not frmDoc.ShowDocument(sHtml) Then frmDoc.Dispose()
     End Sub
 
 End Module

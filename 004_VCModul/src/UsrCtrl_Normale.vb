@@ -22,7 +22,7 @@ Public Class UsrCtrl_Normale
         For i As Integer = 1 To UBound(devicetypes)
             If Not String.IsNullOrEmpty(devicetypes(i)) Then cboType.Items.Add(New ComboItem(devicetypes(i), _aTypeValues(i)))
         Next
-        cboInterface.Items.AddRange(System.IO.Ports.SerialPort.GetPortNames())
+        cboInterface.Items.AddRange(MySerialCom.GetPortNames())
         cboBaud.Items.AddRange(New String() {"1200", "2400", "4800", "9600", "19200", "38400", "57600", "115200"})
 
         HookChangeEvents(Me, AddressOf DataChanged)

@@ -33,6 +33,8 @@ Friend Class frmManager
     ''' Count of open document windows; frmDocument lowers it when it closes.
     ''' </summary>
     Public Shared iDocCount As Integer
+    ' This window's own anonym box; the Shared chkAnonym holds the box of the newest window.
+    Private _chkAnonymOwn As System.Windows.Forms.CheckBox
 
     ' Tag of a list item: "A" readout, otherwise "M" and the Art of the test.
     Private Const C_TagAuslesung As String = "A"
@@ -155,7 +157,6 @@ Friend Class frmManager
     Private Sub ShowDocument(ByVal LI As System.Windows.Forms.ListViewItem)
         Dim sHtml As String
         Dim sUID As String = LI.Name
-        Dim sFile As String
         Dim frmDoc As New frmDocument
         Dim bZulError As Boolean
 
@@ -194,17 +195,7 @@ Friend Class frmManager
                 Exit Sub
             End If
 
-            If Not IO.Directory.Exists(ProtDir) Then
-                MsgBox(FLanguageUtils.GetItem(362, "Kein gültiges Protokollverzeichnis!", ""))
-                frmDoc.Dispose()
-                Exit Sub
-            End If
-            sFile = ProtDir & "\" & sUID & ".htm"
-            IO.File.WriteAllText(sFile, sHtml, System.Text.Encoding.Default)
-
-            iDocCount = iDocCount + 1
-            frmDoc.htmldocument.Navigate(New Uri(IO.Path.GetFullPath(sFile)))
-            frmDoc.Show()
+            If Not frmDoc.ShowDocument(sHtml) Then frmDoc.Dispose()
         Catch ex As Exception
             MyLogging.WriteExceptionLog(ex)
             MsgBox(ex.Message)
@@ -250,6 +241,8 @@ Friend Class frmManager
         Dim lFactoryNumbers As New List(Of String)
 
         If lsvDevice.SelectedItems.Count = 0 Then Exit Sub
+        ' ExportItem reads frmManager.chkAnonym; it must be this window's box.
+        chkAnonym = _chkAnonymOwn
 
         If Not OpenDatenDB(sSource) Then
             MsgBox(FLanguageUtils.GetItem(377, "Datenbank konnte nicht geöffnet werden", "") & ": " & sSource)
@@ -335,6 +328,7 @@ Friend Class frmManager
     End Sub
 
     Private Sub InitControls()
+        _chkAnonymOwn = chkAnonym
         Me.DoubleBuffered = MyHelper.InitThisForm(Me, False)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         UpdateLanguage()

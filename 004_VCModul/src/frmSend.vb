@@ -76,6 +76,7 @@ Friend Class frmSend
                 Me.lblInterfaceValue.Visible = True
 
             End If
+            basVCTCP._HandleMethod = AddressOf MyHandleMethod.Invoke
             CommandGenerator()
             Me.chkStatusChangeSize.Checked = False
             Me.chkStatusChangeSize.Text = ">>"

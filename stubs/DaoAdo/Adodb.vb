@@ -77,7 +77,6 @@ Namespace ADODB
 
     Public Enum SchemaEnum
         adSchemaColumns = 4
-        adSchemaIndexes = 12
         adSchemaTables = 20
     End Enum
 
@@ -148,8 +147,6 @@ Namespace ADODB
     Public Class Connection
         Friend _file As SqlFile
         Public Property ConnectionString As String = ""
-        Public Property CommandTimeout As Integer = 30
-        Public Property ConnectionTimeout As Integer = 15
 
         ''' <summary>Opens the file named by Dbq= or Data Source= (Jet/ACE OLE DB or Access ODBC string).</summary>
         Public Sub Open(Optional ConnectionString As String = "", Optional UserID As String = "", Optional Password As String = "", Optional Options As Integer = -1)
@@ -242,53 +239,25 @@ Namespace ADODB
     '==================================================================================== Command
 
     Public Class Parameter
-        Public Property Name As String = ""
-        Public Property Type As DataTypeEnum = DataTypeEnum.adEmpty
-        Public Property Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput
-        Public Property Size As Integer
-        Public Property Value As Object
+        Friend Property Name As String = ""
+        Friend Property Type As DataTypeEnum = DataTypeEnum.adEmpty
+        Friend Property Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput
+        Friend Property Size As Integer
+        Friend Property Value As Object
     End Class
 
     Public Class Parameters
-        Implements IEnumerable
         Friend _list As New List(Of Parameter)
-
-        Default Public ReadOnly Property Item(Index As Object) As Parameter
-            Get
-                If TypeOf Index Is String Then
-                    Dim p As Parameter = _list.Find(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If p Is Nothing Then Throw JetErr.NotFound(Index)
-                    Return p
-                End If
-                If CInt(Index) < 0 OrElse CInt(Index) >= _list.Count Then Throw JetErr.NotFound(Index)
-                Return _list(CInt(Index))
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _list.Count
-            End Get
-        End Property
 
         Public Sub Append(Object_ As Object)
             _list.Add(CType(Object_, Parameter))
         End Sub
-
-        Public Sub Delete(Index As Object)
-            _list.Remove(Item(Index))
-        End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.GetEnumerator()
-        End Function
     End Class
 
     Public Class Command
         Public Property ActiveConnection As Connection
         Public Property CommandText As String = ""
         Public Property CommandType As CommandTypeEnum = CommandTypeEnum.adCmdUnknown
-        Public Property CommandTimeout As Integer = 30
         Public ReadOnly Property Parameters As New Parameters
 
         Public Function CreateParameter(Optional Name As String = "", Optional Type As DataTypeEnum = DataTypeEnum.adEmpty, Optional Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput, Optional Size As Integer = 0, Optional Value As Object = Nothing) As Parameter
@@ -330,12 +299,6 @@ Namespace ADODB
             End Get
         End Property
 
-        Public ReadOnly Property DefinedSize As Integer
-            Get
-                Return _col.Size
-            End Get
-        End Property
-
         Public Property Value As Object
             Get
                 Return _rs.GetFieldValue(_i)
@@ -369,12 +332,10 @@ Namespace ADODB
     End Class
 
     Public Class Recordset
-        Implements IEnumerable
         Private _rs As RowSet
         Private _conn As Connection
         Private _fields As New Fields
-        Public Property CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly
-        Public Property LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly
+        Private _lockType As LockTypeEnum = LockTypeEnum.adLockReadOnly
 
         Public Property ActiveConnection As Object
             Get
@@ -416,9 +377,8 @@ Namespace ADODB
             End If
             If conn Is Nothing Then Throw JetErr.Make(3709, "The connection cannot be used to perform this operation.")
             Dim fl As SqlFile = conn.F()
-            If CursorType <> CursorTypeEnum.adOpenUnspecified Then Me.CursorType = CursorType
-            If LockType <> LockTypeEnum.adLockUnspecified Then Me.LockType = LockType
-            Dim upd As Boolean = Me.LockType <> LockTypeEnum.adLockReadOnly
+            If LockType <> LockTypeEnum.adLockUnspecified Then _lockType = LockType
+            Dim upd As Boolean = _lockType <> LockTypeEnum.adLockReadOnly
             Dim core As RowSet
             Try
                 Dim table As String = If(Regex.IsMatch(sql, "^\s*(SELECT|PARAMETERS)\b", RegexOptions.IgnoreCase), Nothing, fl.FindObject(sql))
@@ -489,12 +449,6 @@ Namespace ADODB
             End Get
         End Property
 
-        Public ReadOnly Property RecordCount As Integer
-            Get
-                Return Core().Rows.Count
-            End Get
-        End Property
-
         ''' <summary>Moving off a changed row saves it, as ADO does.</summary>
         Private Sub SavePending()
             If Core().Mode <> EditModes.None Then Update()
@@ -552,10 +506,6 @@ Namespace ADODB
             If _rs Is Nothing Then Throw ClosedErr()
             _rs = Nothing
         End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _fields.GetEnumerator()
-        End Function
     End Class
 
 End Namespace

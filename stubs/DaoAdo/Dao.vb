@@ -104,7 +104,6 @@ Namespace DAO
     End Class
 
     Public Class Properties
-        Implements IEnumerable
         Friend _list As New List(Of [Property])
         Friend _onAppend As Action(Of [Property])
 
@@ -136,16 +135,6 @@ Namespace DAO
             _list.Add(p)
         End Sub
 
-        Public Sub Delete(Name As String)
-            _list.Remove(Item(Name))
-        End Sub
-
-        Public Sub Refresh()
-        End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.ToList().GetEnumerator()
-        End Function
     End Class
 
     '==================================================================================== Field
@@ -158,14 +147,14 @@ Namespace DAO
         Private _props As Properties
         Private _userProps As New List(Of [Property])
         Public Property Type As Short
-        Public Property Size As Integer
+        Friend Property Size As Integer
         Public Property Attributes As Integer
         Public Property Required As Boolean
         Public Property AllowZeroLength As Boolean
         Public Property DefaultValue As Object = ""
-        Public Property OrdinalPosition As Short
-        Public Property ValidationRule As String = ""
-        Public Property ValidationText As String = ""
+        Friend Property OrdinalPosition As Short
+        Friend Property ValidationRule As String = ""
+        Friend Property ValidationText As String = ""
         Friend _sourceTable As String = ""
 
         Public Property Name As String
@@ -182,13 +171,13 @@ Namespace DAO
             _name = v
         End Sub
 
-        Public ReadOnly Property SourceTable As String
+        Friend ReadOnly Property SourceTable As String
             Get
                 Return _sourceTable
             End Get
         End Property
 
-        Public ReadOnly Property SourceField As String
+        Friend ReadOnly Property SourceField As String
             Get
                 Return _name
             End Get
@@ -318,9 +307,6 @@ Namespace DAO
             _list.Remove(f)
         End Sub
 
-        Public Sub Refresh()
-        End Sub
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return _list.ToList().GetEnumerator()
         End Function
@@ -335,9 +321,9 @@ Namespace DAO
         Public Property Name As String
         Public Property Primary As Boolean
         Public Property Unique As Boolean
-        Public Property Required As Boolean
-        Public Property IgnoreNulls As Boolean
-        Public Property Clustered As Boolean
+        Friend Property Required As Boolean
+        Friend Property IgnoreNulls As Boolean
+        Friend Property Clustered As Boolean
         Public ReadOnly Property Fields As New Fields
 
         Public ReadOnly Property Foreign As Boolean
@@ -397,7 +383,6 @@ Namespace DAO
     End Class
 
     Public Class Indexes
-        Implements IEnumerable
         Friend _list As New List(Of Index)
         Friend _onAppend As Action(Of Index)
 
@@ -426,12 +411,6 @@ Namespace DAO
             If Not _list.Exists(Function(y) String.Equals(y.Name, x.Name, StringComparison.OrdinalIgnoreCase)) Then _list.Add(x)
         End Sub
 
-        Public Sub Refresh()
-        End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.ToList().GetEnumerator()
-        End Function
     End Class
 
     '==================================================================================== TableDef
@@ -443,11 +422,11 @@ Namespace DAO
         Private _fields As Fields
         Private _indexes As Indexes
         Private _props As Properties
-        Public Property Attributes As Integer
-        Public Property Connect As String = ""
-        Public Property SourceTableName As String = ""
-        Public Property ValidationRule As String = ""
-        Public Property ValidationText As String = ""
+        Friend Property Attributes As Integer
+        Friend Property Connect As String = ""
+        Friend Property SourceTableName As String = ""
+        Friend Property ValidationRule As String = ""
+        Friend Property ValidationText As String = ""
         Private ReadOnly _created As DateTime = DateTime.Now
 
         Friend Sub New(db As Database, name As String, exists As Boolean)
@@ -546,19 +525,19 @@ Namespace DAO
             End Get
         End Property
 
-        Public ReadOnly Property Updatable As Boolean
+        Friend ReadOnly Property Updatable As Boolean
             Get
                 Return True
             End Get
         End Property
 
-        Public ReadOnly Property DateCreated As Object
+        Friend ReadOnly Property DateCreated As Object
             Get
                 Return If(_db Is Nothing, _created, File.GetCreationTime(_db._file.FullPath))
             End Get
         End Property
 
-        Public ReadOnly Property LastUpdated As Object
+        Friend ReadOnly Property LastUpdated As Object
             Get
                 Return If(_db Is Nothing, _created, File.GetLastWriteTime(_db._file.FullPath))
             End Get
@@ -654,16 +633,6 @@ Namespace DAO
             td.Create(_db)
         End Sub
 
-        Public Sub Delete(Name As String)
-            Dim n As String = _db._file.FindObject(Name)
-            If n Is Nothing Then Throw JetErr.NotFound(Name)
-            _db._file.ExecNonQuery("DROP TABLE " & TypeMap.Quote(n), Nothing)
-            _db._file.Touch()
-        End Sub
-
-        Public Sub Refresh()
-        End Sub
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Dim l As New List(Of TableDef)
             For Each n As String In _db._file.TableNames()
@@ -677,13 +646,12 @@ Namespace DAO
 
     Public Class Parameter
         Implements _DAO
-        Public Property Name As String
-        Public Property Type As Short
+        Friend Property Name As String
+        Friend Property Type As Short
         Public Property Value As Object
     End Class
 
     Public Class Parameters
-        Implements IEnumerable
         Friend _list As New List(Of Parameter)
 
         Default Public ReadOnly Property Item(Index As Object) As Parameter
@@ -699,15 +667,6 @@ Namespace DAO
             End Get
         End Property
 
-        Public ReadOnly Property Count As Short
-            Get
-                Return CShort(_list.Count)
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.GetEnumerator()
-        End Function
     End Class
 
     ''' <summary>A query: saved ones are SQLite views; one created with an empty name is temporary.</summary>
@@ -717,9 +676,9 @@ Namespace DAO
         Private _sql As String = ""
         Private _body As String = ""
         Private ReadOnly _order As New List(Of String)
-        Public Property Name As String = ""
+        Friend Property Name As String = ""
         Public ReadOnly Property Parameters As New Parameters
-        Public ReadOnly Property RecordsAffected As Integer
+        Friend ReadOnly Property RecordsAffected As Integer
 
         Friend Sub New(db As Database, name As String, sql As String)
             _db = db
@@ -772,17 +731,9 @@ Namespace DAO
             Dim fail As Boolean = Not Missing(Options) AndAlso (CInt(Options) And RecordsetOptionEnum.dbFailOnError) <> 0
             _RecordsAffected = _db._file.ExecJet(_body, Values(), Not fail)
         End Sub
-
-        Public Function OpenRecordset(Optional Type As Object = Nothing, Optional Options As Object = Nothing, Optional LockEdit As Object = Nothing) As Recordset
-            Return New Recordset(_db, If(Name <> "", Name, _sql), RowSet.ForQuery(_db._file, _body, Values(), False))
-        End Function
-
-        Public Sub Close()
-        End Sub
     End Class
 
     Public Class QueryDefs
-        Implements IEnumerable
         Private ReadOnly _db As Database
 
         Friend Sub New(db As Database)
@@ -791,9 +742,9 @@ Namespace DAO
 
         Default Public ReadOnly Property Item(Index As Object) As QueryDef
             Get
-                Dim names As List(Of String) = _db._file.ViewNames()
                 Dim n As String = Nothing
                 If IsPosition(Index) Then
+                    Dim names As List(Of String) = _db._file.ViewNames()
                     If CInt(Index) >= 0 AndAlso CInt(Index) < names.Count Then n = names(CInt(Index))
                 Else
                     n = _db._file.FindObject(CStr(Index), True)
@@ -807,30 +758,6 @@ Namespace DAO
             Dim m = Regex.Match(If(ddl, ""), "^\s*CREATE\s+VIEW\s+(?:\[[^\]]+\]|""[^""]+""|`[^`]+`|\S+)\s+AS\s+(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             Return If(m.Success, m.Groups(1).Value.Trim(), ddl)
         End Function
-
-        Public ReadOnly Property Count As Short
-            Get
-                Return CShort(_db._file.ViewNames().Count)
-            End Get
-        End Property
-
-        Public Sub Delete(Name As String)
-            Dim n As String = _db._file.FindObject(Name, True)
-            If n Is Nothing Then Throw JetErr.NotFound(Name)
-            _db._file.ExecNonQuery("DROP VIEW " & TypeMap.Quote(n), Nothing)
-            _db._file.Touch()
-        End Sub
-
-        Public Sub Refresh()
-        End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Dim l As New List(Of QueryDef)
-            For i As Integer = 0 To Count - 1
-                l.Add(Item(i))
-            Next
-            Return l.GetEnumerator()
-        End Function
     End Class
 
     '==================================================================================== Containers / Documents
@@ -839,7 +766,7 @@ Namespace DAO
     Public Class Document
         Implements _DAO
         Private ReadOnly _db As Database
-        Public ReadOnly Property Name As String
+        Friend ReadOnly Property Name As String
 
         Friend Sub New(db As Database, name As String)
             _db = db
@@ -886,7 +813,6 @@ Namespace DAO
     End Class
 
     Public Class Documents
-        Implements IEnumerable
         Private ReadOnly _db As Database
         Private Shared ReadOnly Standard As String() = {"MSysDb", "SummaryInfo", "UserDefined"}
 
@@ -917,25 +843,11 @@ Namespace DAO
                 Return New Document(_db, n)
             End Get
         End Property
-
-        Public ReadOnly Property Count As Short
-            Get
-                Return CShort(Names().Count)
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Dim l As New List(Of Document)
-            For Each n As String In Names()
-                l.Add(New Document(_db, n))
-            Next
-            Return l.GetEnumerator()
-        End Function
     End Class
 
     Public Class Container
         Implements _DAO
-        Public ReadOnly Property Name As String
+        Friend ReadOnly Property Name As String
         Public ReadOnly Property Documents As Documents
 
         Friend Sub New(db As Database, name As String)
@@ -945,7 +857,6 @@ Namespace DAO
     End Class
 
     Public Class Containers
-        Implements IEnumerable
         Private ReadOnly _db As Database
 
         Friend Sub New(db As Database)
@@ -960,16 +871,6 @@ Namespace DAO
                 Throw JetErr.NotFound(Index)
             End Get
         End Property
-
-        Public ReadOnly Property Count As Short
-            Get
-                Return 1
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return New List(Of Container) From {Item("Databases")}.GetEnumerator()
-        End Function
     End Class
 
     '==================================================================================== Recordset
@@ -1034,24 +935,6 @@ Namespace DAO
             End Get
         End Property
 
-        Public ReadOnly Property EditMode As Short
-            Get
-                Return CShort(Core().Mode)
-            End Get
-        End Property
-
-        Public ReadOnly Property RecordCount As Integer
-            Get
-                Return Core().Rows.Count
-            End Get
-        End Property
-
-        Public ReadOnly Property Updatable As Boolean
-            Get
-                Return Core().Table IsNot Nothing
-            End Get
-        End Property
-
         ''' <summary>Table-type recordsets only: orders the rows by the named index (PrimaryKey = primary key).</summary>
         Public Property Index As String
             Get
@@ -1104,13 +987,6 @@ Namespace DAO
             r.MoveNext()
         End Sub
 
-        Public Sub MovePrevious()
-            Dim r As RowSet = Core()
-            If r.BOF Then Throw JetErr.NoCurrent()
-            r.Cancel()
-            r.MovePrevious()
-        End Sub
-
         Public Sub AddNew()
             Core().StartAddNew(True)
         End Sub
@@ -1126,10 +1002,6 @@ Namespace DAO
             Dim rid As Long = r.Save()
             ' DAO stays on the row that was current before AddNew, and on the edited row after Edit.
             r.PlaceAfterAdd(rid, Not wasAdd)
-        End Sub
-
-        Public Sub CancelUpdate(Optional UpdateType As Integer = 1)
-            Core().Cancel()
         End Sub
 
         Public Sub Delete()
@@ -1266,46 +1138,16 @@ Namespace DAO
     End Class
 
     Public Class Databases
-        Implements IEnumerable
         Friend _list As New List(Of Database)
-
-        Default Public ReadOnly Property Item(Index As Object) As Database
-            Get
-                _list.RemoveAll(Function(d) d._file Is Nothing)
-                If IsPosition(Index) AndAlso CInt(Index) >= 0 AndAlso CInt(Index) < _list.Count Then Return _list(CInt(Index))
-                Dim d1 As Database = _list.Find(Function(d) Not IsPosition(Index) AndAlso String.Equals(d.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                If d1 Is Nothing Then Throw JetErr.NotFound(Index)
-                Return d1
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Short
-            Get
-                _list.RemoveAll(Function(d) d._file Is Nothing)
-                Return CShort(_list.Count)
-            End Get
-        End Property
 
         Public Sub Refresh()
             _list.RemoveAll(Function(d) d._file Is Nothing)
         End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Refresh()
-            Return _list.ToList().GetEnumerator()
-        End Function
     End Class
 
     Public Class Workspace
         Implements _DAO
-        Public ReadOnly Property Name As String
-        Public ReadOnly Property UserName As String
         Public ReadOnly Property Databases As New Databases
-
-        Friend Sub New(name As String, user As String)
-            Me.Name = name
-            UserName = user
-        End Sub
 
         ''' <summary>Opens a database file (an SQLite file under its .mdb name); the password part of Connect is not used.</summary>
         Public Function OpenDatabase(Name As String, Optional Options As Object = Nothing, Optional [ReadOnly] As Object = Nothing, Optional Connect As Object = Nothing) As Database
@@ -1336,12 +1178,8 @@ Namespace DAO
 
     Public Class DBEngine
         Implements _DAO
-        Public ReadOnly Property Workspaces As New List(Of Workspace)
-
         Public Function CreateWorkspace(Name As String, UserName As String, Password As String, Optional UseType As Object = Nothing) As Workspace
-            Dim ws As New Workspace(Name, UserName)
-            Workspaces.Add(ws)
-            Return ws
+            Return New Workspace()
         End Function
     End Class
 

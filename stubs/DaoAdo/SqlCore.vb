@@ -282,10 +282,6 @@ Namespace DaoAdoCore
         Friend Shared Function ResolvePath(name As String) As String
             Dim p As String = If(name, "").Trim().Replace("\"c, "/"c)
             If Regex.IsMatch(p, "^[A-Za-z]:/") Then p = p.Substring(2)
-            ' An absolute path here has no drive colon, so the program may put its data folder and "\" in
-            ' front of it ("/data\/data/Daten.mdb"); the part after the doubled separator is the path meant.
-            Dim k As Integer = p.LastIndexOf("//")
-            If k > 0 Then p = p.Substring(k + 1)
             Do While p.Contains("//")
                 p = p.Replace("//", "/")
             Loop
@@ -407,21 +403,38 @@ Namespace DaoAdoCore
                     While rdr.Read()
                         Dim row(rdr.FieldCount - 1) As Object
                         For i As Integer = 0 To rdr.FieldCount - 1
-                            Try
-                                row(i) = rdr.GetValue(i)
-                            Catch ex As Exception
-                                Try
-                                    row(i) = rdr.GetString(i)
-                                Catch ex2 As Exception
-                                    row(i) = DBNull.Value
-                                End Try
-                            End Try
+                            row(i) = RawValue(rdr, i)
                         Next
                         r.Rows.Add(row)
                     End While
                 End Using
             End Using
             Return r
+        End Function
+
+        ''' <summary>
+        ''' A column value. The provider converts by declared type (TINYINT holding -1, a DATETIME holding
+        ''' other text fail there); then the stored value is taken as it is, and TypeMap converts it.
+        ''' </summary>
+        Private Shared Function RawValue(rdr As SqliteDataReader, i As Integer) As Object
+            If rdr.IsDBNull(i) Then Return DBNull.Value
+            Try
+                Return rdr.GetValue(i)
+            Catch ex As Exception
+            End Try
+            Try
+                Return rdr.GetInt64(i)
+            Catch ex As Exception
+            End Try
+            Try
+                Return rdr.GetDouble(i)
+            Catch ex As Exception
+            End Try
+            Try
+                Return rdr.GetString(i)
+            Catch ex As Exception
+            End Try
+            Return DBNull.Value
         End Function
 
         Private Function SchemaPrefix(schema As String) As String

@@ -151,7 +151,7 @@ Public Module NormaleMain
     ''' pipes; it keeps the pty when the program closes its port and ends when this program ends.
     ''' </summary>
     Private Sub StartSocat(ByVal sLink As String)
-        Dim psi As New ProcessStartInfo("socat", "-d -d pty,raw,echo=0,link=" & sLink & " STDIO")
+        Dim psi As New ProcessStartInfo("socat", "-d pty,raw,echo=0,link=" & sLink & " STDIO")
         psi.UseShellExecute = False
         psi.RedirectStandardInput = True
         psi.RedirectStandardOutput = True
