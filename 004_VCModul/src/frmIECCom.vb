@@ -81,6 +81,7 @@ Friend Class frmIECCom
 		InitDataTimer(False)
 		Timer1.Enabled = False
 		If gVCPCState.sCommunication <> "Modem" Then MymdiVC.ClosePort()
+		Close() ' ends ShowDialog before Dispose; a modal form only disposed leaves the other windows disabled under Mono
 		MyBase.Dispose()
 		_HandleMethod = Nothing
 		_HandleVCNormal = Nothing

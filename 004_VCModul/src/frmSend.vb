@@ -49,10 +49,10 @@ Friend Class frmSend
         '-----------------------------------------
     End Sub
 
-    Private Sub frmSend_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmSend_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
         ' Activated fires whenever the form regains focus, but the job list is only started while
         ' FirstActivation is set. It is cleared once PowerUp has connected.
-        If FirstActivation Then
+        If FirstActivation AndAlso Visible Then
             ' Every run restarts at command 1 with no status, no error and an empty error list.
             gVCPCState.lngCommandNumber = 1
             gVCPCState.sStatus = ""

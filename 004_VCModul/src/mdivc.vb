@@ -972,11 +972,13 @@ Friend Class mdivc
 
         Dim oIECKom As New CIECKomm
         Dim oBase As _CBaseKomm = oIECKom
-        Dim sReportpath As String = "C:\ProgramData\MIROZO\PDF-Ausdrucke\Export_Protokolle"
+        ' CommonAppData\MIROZO, der Ordner über dem Datenordner
+        Dim sMirozo As String = IO.Path.GetDirectoryName(DataDir)
+        Dim sReportpath As String = sMirozo & "\PDF-Ausdrucke\Export_Protokolle"
         Dim sVorlage As String = ""
         Dim sVorlageV3 As String = ""
         Dim sImportFile As String = ""
-        sImportFile = "C:\ProgramData\MIROZO\PDF-Ausdrucke\MWSEich_Protokolle\XML\210444_KMU-C_20221117_Eich.xml"
+        sImportFile = sMirozo & "\PDF-Ausdrucke\MWSEich_Protokolle\XML\210444_KMU-C_20221117_Eich.xml"
 
 
         Dim iTest As Integer = 1
@@ -984,14 +986,14 @@ Friend Class mdivc
 
         Select Case iTest
             Case 1
-                sVorlage = "C:\ProgramData\MIROZO\Global\Vorlagen\Betriebsdatenblatt.xml"
+                sVorlage = sMirozo & "\Global\Vorlagen\Betriebsdatenblatt.xml"
                 sVorlageV3 = "G989-KMU-MWS"
             Case 2
-                sVorlage = "C:\ProgramData\MIROZO\Global\Vorlagen\Parameter.xml"
+                sVorlage = sMirozo & "\Global\Vorlagen\Parameter.xml"
                 sVorlageV3 = "G989-KMU_G954-TC2"
-                sImportFile = "C:\ProgramData\MIROZO\PDF-Ausdrucke\MWSEich_Parameter\PAR\210444_KMU-C_20221117_Brennwertmengenumwerter.par"
+                sImportFile = sMirozo & "\PDF-Ausdrucke\MWSEich_Parameter\PAR\210444_KMU-C_20221117_Brennwertmengenumwerter.par"
             Case 3
-                sVorlage = "C:\ProgramData\MIROZO\Global\Vorlagen\Prüfprotokoll.xml"
+                sVorlage = sMirozo & "\Global\Vorlagen\Prüfprotokoll.xml"
                 sVorlageV3 = "G989-KMU"
         End Select
 

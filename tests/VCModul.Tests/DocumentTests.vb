@@ -22,6 +22,18 @@ Public Class DocumentTests
         db.PutValue("VB", CDbl(12345.5))
         Dim sUID As String = db.grsData.Fields("UID").Value.ToString()
         db.grsData.Close()
+        ' A device answers every function: the columns not set above get 0.
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(basMain.DataDir, "Daten.mdb") & ";Version=3;")
+            con.Open()
+            Dim lstCols = TestData.Query(Path.Combine(basMain.DataDir, "Daten.mdb"), "PRAGMA table_info(Auslesungen)")
+            For Each col In lstCols
+                Using cmd = con.CreateCommand()
+                    cmd.CommandText = "UPDATE Auslesungen SET """ & CStr(col(1)) & """ = " & If(CStr(col(2)).StartsWith("VARCHAR"), "'0'", "0") & " WHERE """ & CStr(col(1)) & """ IS NULL AND UID = @uid"
+                    cmd.Parameters.AddWithValue("@uid", sUID)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
         Return sUID
     End Function
 
@@ -73,7 +85,8 @@ Public Class DocumentTests
                 Application.DoEvents()
 
                 ' MeasurePlace loses the characters not allowed in a file name.
-                Dim sFile As String = Assert.Single(ProtFiles())
+                Assert.True(ProtFiles().Length = 1, guard.ToString() & " enabled=" & frm.cmdSelect.Enabled & " files=" & String.Join(",", Directory.GetFiles(basMain.DataDir, "*", SearchOption.AllDirectories)))
+                Dim sFile As String = ProtFiles()(0)
                 Assert.Equal("87654321_2026-12-15_0640_Werk-Süd_A.htm", Path.GetFileName(sFile))
                 Dim sHtml As String = File.ReadAllText(sFile)
                 Assert.Contains("87654321", sHtml)

@@ -51,7 +51,7 @@ Public Class NormaleTests
 
                 mc5.Send("set temp 21.5 C")
                 f._cmdAuto_2.PerformClick()
-                Assert.True("21.500" = f.txtTestResult.Text, String.Join(" | ", guard.Shown) & f._cmdAuto_2.Enabled & f._cmdAuto_2.CanSelect & f._cmdAuto_2.Visible & f.Visible & f.Enabled & basMain.MymdiVC.Enabled & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & ":" & x.Enabled & ":" & x.Visible)))
+                Assert.Equal("21.500", f.txtTestResult.Text)
                 mc5.Send("set temp 18.25 C")
                 f._cmdAuto_2.PerformClick()
                 Assert.Equal("18.250", f.txtTestResult.Text)
