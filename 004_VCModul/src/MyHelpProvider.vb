@@ -10,7 +10,7 @@ Module MyHelpProvider
     Private Const C_HelpIndex As String = "index"
 
     Public Sub ShowVCHelp(ByVal frmParent As Form, ByVal sTopic As String)
-        Dim sHelpDir As String = Path.Combine(Application.StartupPath, C_HelpFolder)
+        Dim sHelpDir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, C_HelpFolder)
         Dim sFile As String = Path.Combine(sHelpDir, If(String.IsNullOrEmpty(sTopic), C_HelpIndex, sTopic) & ".htm")
 
         If Not File.Exists(sFile) Then sFile = Path.Combine(sHelpDir, C_HelpIndex & ".htm")
@@ -19,12 +19,7 @@ Module MyHelpProvider
             Exit Sub
         End If
 
-        Try
-            Process.Start(New ProcessStartInfo(sFile) With {.UseShellExecute = True})
-        Catch ex As Exception
-            MyLogging.WriteExceptionLog(ex)
-            MsgBox(ex.Message & vbCr & sFile, MsgBoxStyle.Exclamation)
-        End Try
+        MyHelper.StartShell(sFile)
     End Sub
 
 End Module

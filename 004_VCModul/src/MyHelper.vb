@@ -88,9 +88,26 @@ Module MyHelper
         StartShell(sUrl)
     End Sub
 
-    Private Sub StartShell(ByVal sTarget As String)
+    ''' <summary>
+    ''' Under Mono, libgdiplus draws text on a printer page 100/72 times too large and too far from
+    ''' the page corner (it takes the page's display units for points). Scaling the page by 72/100
+    ''' puts text where and as large as the program measured it. For pages that draw text only.
+    ''' </summary>
+    Friend Sub PreparePrintPage(ByVal g As Graphics)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then g.ScaleTransform(0.72!, 0.72!)
+    End Sub
+
+    ''' <summary>
+    ''' Opens a file or address with the desktop's program for it. Mono's shell execute does not
+    ''' reach the desktop's opener on Linux; there xdg-open (Debian xdg-utils) is called.
+    ''' </summary>
+    Friend Sub StartShell(ByVal sTarget As String)
         Try
-            Process.Start(New ProcessStartInfo(sTarget) With {.UseShellExecute = True})
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                Process.Start(New ProcessStartInfo("xdg-open", """" & sTarget & """") With {.UseShellExecute = False})
+            Else
+                Process.Start(New ProcessStartInfo(sTarget) With {.UseShellExecute = True})
+            End If
         Catch ex As Exception
             MyLogging.WriteExceptionLog(ex)
             MsgBox(ex.Message & vbCr & sTarget, MsgBoxStyle.Exclamation)

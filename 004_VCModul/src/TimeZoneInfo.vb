@@ -26,7 +26,26 @@ Friend Class TimeZoneInfo
     End Structure
     Private Const TIME_ZONE_ID_DAYLIGHT As Integer = 2
 
-    Private Declare Function GetTimeZoneInformation Lib "kernel32" (ByRef lpTimeZoneInformation As TIME_ZONE_INFORMATION) As Integer
+    ''' <summary>
+    ''' kernel32 GetTimeZoneInformation in verwaltetem Code (kernel32.dll fehlt unter Mono/Linux): die
+    ''' Zeitzone des Systems mit den Biaswerten wie Windows (UTC minus Ortszeit, in Minuten).
+    ''' </summary>
+    Private Function GetTimeZoneInformation(ByRef lpTimeZoneInformation As TIME_ZONE_INFORMATION) As Integer
+        Dim tz As System.TimeZoneInfo = System.TimeZoneInfo.Local
+        lpTimeZoneInformation.Bias = -CInt(tz.BaseUtcOffset.TotalMinutes)
+        lpTimeZoneInformation.StandardName = tz.StandardName
+        lpTimeZoneInformation.DaylightName = tz.DaylightName
+        For Each pRule As System.TimeZoneInfo.AdjustmentRule In tz.GetAdjustmentRules()
+            If pRule.DateStart <= Today AndAlso pRule.DateEnd >= Today Then
+                lpTimeZoneInformation.DaylightBias = -CInt(pRule.DaylightDelta.TotalMinutes)
+                lpTimeZoneInformation.DaylightDate.wMonth = CShort(pRule.DaylightTransitionStart.Month)
+                lpTimeZoneInformation.StandardDate.wMonth = CShort(pRule.DaylightTransitionEnd.Month)
+            End If
+        Next
+        If Not tz.SupportsDaylightSavingTime Then Return 0
+        If tz.IsDaylightSavingTime(Now) Then Return TIME_ZONE_ID_DAYLIGHT
+        Return 1
+    End Function
 
     Public ReadOnly Property DaylightSavingExists() As Boolean
         Get

@@ -136,7 +136,7 @@ Friend Class frmCommLog
             ' the filter or freeze.
             File.WriteAllLines(sFile, _pAllLines, System.Text.Encoding.UTF8)
             If File.Exists(sFile) Then
-                System.Diagnostics.Process.Start(sFile)
+                MyHelper.StartShell(sFile)
             End If
         End If
     End Sub

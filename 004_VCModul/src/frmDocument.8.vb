@@ -103,6 +103,7 @@ Partial Friend Class frmDocument
         Using fPrint As New Font(FontFamily.GenericMonospace, sngSize)
             Dim sngLine As Single = fPrint.GetHeight(e.Graphics)
             Dim sngY As Single = rBounds.Top
+            MyHelper.PreparePrintPage(e.Graphics)
             While iPrintLine < sPrintLines.Length AndAlso sngY + sngLine <= rBounds.Bottom
                 e.Graphics.DrawString(sPrintLines(iPrintLine), fPrint, Brushes.Black, rBounds.Left, sngY, StringFormat.GenericTypographic)
                 sngY += sngLine

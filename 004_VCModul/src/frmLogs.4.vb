@@ -180,6 +180,14 @@ Partial Class frmLogs
         '3rd Click Activate Column Data
         
         If Index = 2 And lvLog(Index).Items.Count > 0 Then
+            If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+                ' No user32 outside Windows: raise the header click of the column under the mouse
+                ' directly, as the synthetic click below does, without sorting.
+                Dim pHit As ListViewHitTestInfo = lvLog(Index).HitTest(XTip, YTip)
+                NoSort = True
+                lvLog_ColumnClick(lvLog(Index), New ColumnClickEventArgs(If(pHit.SubItem Is Nothing, 0, pHit.Item.SubItems.IndexOf(pHit.SubItem))))
+                Exit Sub
+            End If
             'As the sort comes 
             Dim formX As Integer
             Dim formY As Integer

@@ -184,6 +184,7 @@ Friend Class frmManager
                 End If
             Else
                 frmDoc.DocumentType = "Eichprotokoll"
+                ADODatenDB.sUID = sUID ' the test record reads the header values of this test
                 frmDoc.DocumentChar = "P"
                 sHtml = frmDoc.Eichprotokoll(sUID, bZulError)
                 frmDoc.Eichzertifikat = Not bZulError

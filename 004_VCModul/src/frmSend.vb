@@ -50,6 +50,8 @@ Friend Class frmSend
     End Sub
 
     Private Sub frmSend_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
+        ' A run ends with Hide; under Mono only Close enables the windows ShowDialog disabled again.
+        If Not Visible AndAlso Modal Then Close()
         ' Activated fires whenever the form regains focus, but the job list is only started while
         ' FirstActivation is set. It is cleared once PowerUp has connected.
         If FirstActivation AndAlso Visible Then

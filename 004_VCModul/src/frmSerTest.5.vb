@@ -220,6 +220,10 @@ Partial Friend Class frmSerTest
         ' Art 1 = Serienprüfung, 0 = Betriebsprüfung (wie OpenMeasr sucht)
         MRS.Fields("Art").Value = If(TestType = "gcSerTest", 1, 0)
         MRS.Fields("FACTORYNUMBER").Value = MyFactoryNumber
+        ' Zählerfelder wie in Jet mit 0 vorbelegt (das Eichprotokoll vergleicht VnSollDiff mit 0)
+        For Each sName As String In New String() {"VbStart", "VbStop", "VnStart", "VnStop", "VkStart", "VkStop", "VnSollDiff"}
+            MRS.Fields(sName).Value = 0
+        Next
         For Each sName As String In New String() {"MEASUREPLACE", "CUSTOMERCODE", "FACTORYYEAR", "FIRMWARE",
                                                   "IMPULSIONVALUEVB", "PSENSID", "PRANGE", "PMIN", "PMAX",
                                                   "TSENSID", "TRANGE", "TMIN", "TMAX", "DEVICETYPE", "INPUTTYPEVREF",

@@ -402,8 +402,8 @@ Public Class SimDevice
     ''' <summary>Called every second: while the measured-value memory runs (VC2CODE bit 3) it stores one entry per period MP1.</summary>
     Public Sub Tick()
         If (VC2Code() And 8) = 0 Then Exit Sub
-        Dim iPeriod As Integer = CInt(GetNumber("MP1"))
-        If iPeriod <= 0 Then iPeriod = 60
+        Dim iCode As Integer = CInt(GetNumber("MP1"))     ' period code 1..5 as frmMWS offers it (MaxPulse)
+        Dim iPeriod As Integer = If(iCode >= 1 AndAlso iCode <= 5, {5, 15, 30, 60, 1440}(iCode - 1), 60)
         Dim dNow As Date = DeviceNow()
         Dim dSlot As Date = dNow.Date.AddMinutes(Math.Floor(dNow.TimeOfDay.TotalMinutes / iPeriod) * iPeriod)
         If _dtLastMws = Date.MinValue Then

@@ -173,7 +173,8 @@ Public Class SimSession
                 Exit Sub
             Case "POWERDOWN"
                 _dev.iRights = 0
-                Answer(sBloc & "NL")
+                ' not "<BBB>NL": frmSend takes an answer equal to its request for an echo and cuts it
+                Answer(sBloc & "0NL")
                 Exit Sub
             Case "DISPLAY"
                 _dev.PressKey(CInt(Val(Left(sData, 3))))
@@ -211,6 +212,8 @@ Public Class SimSession
             Dim sErr As String = VCWrite(r, sData)
             If sErr <> "" Then
                 Answer(sErr)
+            ElseIf r.sFunction = "RAMTEST" OrElse r.sFunction = "EEPROMTEST" Then
+                Answer("800" & _dev.GetValue(r.sFunction) & "NL")     ' the test's result, shown by frmRAMTest
             ElseIf Array.IndexOf(Answer800, r.sFunction) >= 0 Then
                 Answer("800")
             ElseIf r.sFunction = "MELDLISTDELETE" OrElse r.sFunction = "MELDSTATISTICDELETE" Then
@@ -268,7 +271,9 @@ Public Class SimSession
                 _dev.Meld.Clear() : bLog = False
             Case "MELDSTATISTICDELETE"
                 Array.Clear(_dev.MeldStat, 0, _dev.MeldStat.Length) : bLog = False
-            Case "RAMTEST", "EEPROMTEST", "PULSEIA1", "PULSEIA2", "PULSEIA3", "PULSEIA4", "GERG"
+            Case "PULSEIA1", "PULSEIA2", "PULSEIA3", "PULSEIA4"
+                _dev.SetValue(r.sFunction, sData) : bLog = False     ' number of test pulses given out
+            Case "RAMTEST", "EEPROMTEST", "GERG"
                 bLog = False
             Case "SOFTBOOT"
                 _dev.iRights = 0

@@ -108,6 +108,91 @@ Public Class DocumentTests
     End Sub
 
     ''' <summary>
+    ''' The readout report after VC-Daten lesen (PDFReport.Auslesung, as frmAllData.ShowData calls it):
+    ''' the current readout's document is stored in the Protokoll folder and shown.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadoutReport_ShowsCurrentReadoutDocument()
+        StartProgram()
+        Using guard As New DialogGuard()
+            Try
+                Dim sUID As String = StoreReadout("55555555", "2026-07-01 12:30:00", "Station 7")
+                ' frmAllData.WriteData keeps the readout's identity in AktAuslesung.
+                basAktDaten.AktAuslesung.UID = sUID
+                basAktDaten.AktAuslesung.FactoryNumber = "55555555"
+                basAktDaten.AktAuslesung.DateTime = "2026-07-01 12:30:00"
+                basAktDaten.AktAuslesung.CustomerCode = "K55555555"
+                basAktDaten.AktAuslesung.MeasurePlace = "Station 7"
+
+                PDFReport.Auslesung(sUID)
+                Application.DoEvents()
+
+                Dim sFile As String = Assert.Single(ProtFiles())
+                Assert.Equal("55555555_2026-07-01_1230_Station 7_A.htm", Path.GetFileName(sFile))
+                Dim doc As frmDocument = Application.OpenForms.OfType(Of frmDocument)().Single()
+                Assert.Equal("Auslesung", doc.DocumentType)
+                Assert.Contains("55555555", ShownText(doc))
+                Assert.Contains("K55555555", ShownText(doc))
+            Finally
+                StopProgram()
+            End Try
+            Assert.Empty(guard.Shown)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A document's Drucken with PrintPrompt=0 prints straight to the default printer; the printed page
+    ''' holds the document's data (the printer stand-in of scripts/printer.sh writes it as PDF).
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentPrint_ReachesDefaultPrinter()
+        Dim sOut As String = PrinterOutputFolder()
+        StartProgram()
+        Using guard As New DialogGuard()
+            Try
+                Kernel32.WritePrivateProfileString("Einstellungen", "PrintPrompt", "0", basMain.GetVCIniFile())
+                Dim sUID As String = StoreReadout("66666666", "2026-08-02 08:15:00", "Druckort")
+                Dim frm As New frmManager
+                frm.Show()
+                frm.lsvDevice.Items.Cast(Of ListViewItem)().Single(Function(x) x.Name = sUID).Selected = True
+                frm.cmdSelect.PerformClick()
+                Dim doc As frmDocument = Application.OpenForms.OfType(Of frmDocument)().Single()
+
+                Dim aBefore As String() = Directory.GetFiles(sOut, "*.pdf")
+                doc.cmdPrint.PerformClick()
+                Dim sPdf As String = WaitForNewPdf(sOut, aBefore)
+                Dim sText As String = ReportTests.PdfText(sPdf)
+                Assert.Contains("66666666", sText)
+                Assert.Contains("Druckort", sText)
+            Finally
+                StopProgram()
+            End Try
+            Assert.Empty(guard.Shown)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Output folder of the cups-pdf printer stand-in (Debian's default: PDF in the printing user's home).
+    ''' </summary>
+    Friend Shared Function PrinterOutputFolder() As String
+        Dim ps As New Drawing.Printing.PrinterSettings()
+        Assert.True(ps.IsValid AndAlso ps.PrinterName <> "", "no default printer: start scripts/printer.sh")
+        Return Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")).FullName
+    End Function
+
+    ''' <summary>
+    ''' The first PDF that is not in aBefore and is completely written.
+    ''' </summary>
+    Friend Shared Function WaitForNewPdf(ByVal sOut As String, ByVal aBefore As String()) As String
+        For i As Integer = 1 To 150
+            Dim sNew As String = Directory.GetFiles(sOut, "*.pdf").Except(aBefore).FirstOrDefault()
+            If sNew IsNot Nothing AndAlso File.ReadAllText(sNew).Contains("%%EOF") Then Return sNew
+            Threading.Thread.Sleep(200)
+        Next
+        Throw New TimeoutException("nothing printed to " & sOut)
+    End Function
+
+    ''' <summary>
     ''' Text the document window shows: the WebBrowser's document, or the text view in its place.
     ''' </summary>
     Friend Shared Function ShownText(ByVal doc As frmDocument) As String

@@ -19,6 +19,25 @@ Public Class ReportTests
     End Function
 
     ''' <summary>
+    ''' Utilities.PDFReport names the entry assembly in its program info; Mono gives the test domain none.
+    ''' Running an empty program in the domain sets one, as starting VCModul.exe does.
+    ''' </summary>
+    Friend Shared Sub SetEntryAssembly()
+        If Assembly.GetEntryAssembly() IsNot Nothing Then Return
+        ' My.Application.Info keeps the program's assembly it takes (without an entry assembly) now.
+        Assert.Equal("VCModul", VCModul.My.MyProject.Application.Info.AssemblyName)
+        Dim sDir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "vcmodul-host-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim ab As Emit.AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("VCModulTestHost"), Emit.AssemblyBuilderAccess.Save, sDir)
+        Dim tb As Emit.TypeBuilder = ab.DefineDynamicModule("VCModulTestHost", "VCModulTestHost.exe").DefineType("Host", TypeAttributes.Public)
+        Dim mb As Emit.MethodBuilder = tb.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static, GetType(System.Void), Type.EmptyTypes)
+        mb.GetILGenerator().Emit(Emit.OpCodes.Ret)
+        tb.CreateType()
+        ab.SetEntryPoint(mb)
+        ab.Save("VCModulTestHost.exe")
+        AppDomain.CurrentDomain.ExecuteAssembly(Path.Combine(sDir, "VCModulTestHost.exe"))
+    End Sub
+
+    ''' <summary>
     ''' Text of a PDF file (poppler's pdftotext), pages separated by form feeds.
     ''' </summary>
     Friend Shared Function PdfText(ByVal sPdf As String) As String
@@ -36,6 +55,7 @@ Public Class ReportTests
     ''' </summary>
     <Fact>
     Public Sub CreatePDFReport_WritesDataSheetWithTemplateTextsAndData()
+        SetEntryAssembly()
         Dim sDir As String = TestData.NewDataDir()
         Dim sOut As String = Directory.CreateDirectory(Path.Combine(sDir, "Export_Protokolle")).FullName
         Using guard As New DialogGuard()
@@ -66,6 +86,7 @@ Public Class ReportTests
     ''' </summary>
     <Fact>
     Public Sub MenuBarDoubleClick_ShowsDataSheetPreviewFromDataFolder()
+        SetEntryAssembly()
         Dim sRoot As String = Path.Combine(Path.GetTempPath(), "vcmodul-mirozo-" & Guid.NewGuid().ToString("N"))
         Dim sDataDir As String = TestData.NewDataDir()
         ' The data folder as CommonAppData\MIROZO\VCModul, with the installed template and data file beside it.

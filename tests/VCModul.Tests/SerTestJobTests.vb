@@ -3,19 +3,21 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' Prüfung > Betriebsprüfung, Neue Serienprüfung, Serienprüfung ergänzen (frmSerTest), each started
 ''' from its menu handler behind the licence check (the test sets the licence type as CheckLizenz
-''' would; no key is made), against the volume corrector stand-in stubs/VCSim and the reference
-''' stand-ins of stubs/SerialNormale; the stored test is looked for in the database and in frmManager.
+''' would for a lab licence; no key is made), against the volume corrector stand-in stubs/VCSim and
+''' the reference stand-ins of stubs/SerialNormale; the stored test is looked for in the database and
+''' in frmManager.
 ''' </summary>
 Public Class SerTestJobTests
 
     ''' <summary>
-    ''' Betriebsprüfung with a VC: the device (CFTLKomm over the VC block protocol) and the three
-    ''' references (dpi620G air pressure, a VC over IEC for the pressure, MC5 temperature) are read;
-    ''' the point stored in Messpunkte carries the stand-ins' values and the errors against them, the
-    ''' test in Messungen is listed by frmManager and opens as its test record.
+    ''' Betriebsprüfung with a VC: Start, Messen and Ende each read the device (CFTLKomm over the VC
+    ''' block protocol) and the three references (dpi620G air pressure, a VC over IEC for the
+    ''' pressure, MC5 temperature); the points in Messpunkte carry the stand-ins' values and the
+    ''' errors against them, the counters go into the test's header, and frmManager lists the test
+    ''' and opens its test record.
     ''' </summary>
     <Fact>
-    Public Sub Betriebspruefung_ReadsDeviceAndReferences_StoresPointShownInManager()
+    Public Sub Betriebspruefung_ReadsDeviceAndReferences_StoresPointsShownInManager()
         TestData.NewDataDir()
         Using vc As New SerialStandIn("VCSim", ""), mc5 As New SerialStandIn("SerialNormale", "--type mc5"),
               dpi As New SerialStandIn("SerialNormale", "--type dpi620"), vcRef As New SerialStandIn("VCSim", ""),
@@ -32,18 +34,114 @@ Public Class SerTestJobTests
                 basMain.MymdiVC.mnuTestBetrieb_Click(Nothing, EventArgs.Empty)
                 Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
                 Assert.Equal("26081501", f.FactoryNumber.Text)
+                f.txtVBSollStart.Text = "100"
+                f.cmdCounterStart.PerformClick()
                 f.cmdReadData.PerformClick()
-                Application.DoEvents()
-
+                Assert.Equal("1.5000", f.Pressure.Text)
                 Assert.Equal("1.4985", f.PSoll.Text)
-                Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, m.FACTORYNUMBER, m.Art FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID")
-                Assert.True(rows.Count = 1, String.Join(" | ", guard.Shown))
-                Assert.Equal(1.5, CDbl(rows(0)(0)), 4)
-                Assert.Equal(20.0, CDbl(rows(0)(1)), 3)
-                Assert.Equal(1.4985, CDbl(rows(0)(2)), 4)
-                Assert.Equal(20.2, CDbl(rows(0)(3)), 3)
-                Assert.Equal((1.5 - 1.4985) * 100 / 1.4985, CDbl(rows(0)(4)), 4)
-                Assert.Equal("26081501", CStr(rows(0)(5)))
+                Assert.Equal("20.200", f.TSoll.Text)
+                vc.Send("set VB 12346.678")
+                f.txtVBSollEnd.Text = "101"
+                f.cmdCounterEnd.PerformClick()
+                Assert.Equal("1.000", f.txtVBIstDiff.Text)
+
+                Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, p.CounterMeasure, m.FACTORYNUMBER, m.Art, m.VbStart, m.VbStop, m.VbDiff, m.VkDiff, m.UID FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
+                Assert.True(rows.Count = 3, String.Join(" | ", guard.Shown))
+                Dim r As Object() = rows(1)
+                Assert.Equal(1.5, CDbl(r(0)), 4)
+                Assert.Equal(20.0, CDbl(r(1)), 3)
+                Assert.Equal(1.4985, CDbl(r(2)), 4)
+                Assert.Equal(20.2, CDbl(r(3)), 3)
+                Assert.Equal((1.5 - 1.4985) * 100 / 1.4985, CDbl(r(4)), 4)
+                Assert.Equal({True, False, True}, rows.Select(Function(x) CBool(x(5))).ToArray())
+                Assert.Equal("26081501", CStr(r(6)))
+                Assert.Equal(0, CInt(r(7)))
+                Assert.Equal(12345.678, CDbl(r(8)), 3)
+                Assert.Equal(12346.678, CDbl(r(9)), 3)
+                Assert.Equal(1.0, CDbl(r(10)), 3)
+                Assert.Equal(1.0, CDbl(r(11)), 3)
+                f.cmdEnd.PerformClick()
+
+                ShowInManager(CStr(r(12)), "26081501", "Betriebsprüfung", guard)
+                Assert.Empty(guard.Shown)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Neue Serienprüfung: each Messen stores a point under one new series test (Art 1) with the
+    ''' device's and the references' values at that moment; marking a point for the pressure
+    ''' adjustment stores PVerw; frmManager lists it as Serienprüfung and opens its test record.
+    ''' </summary>
+    <Fact>
+    Public Sub NeueSerienpruefung_StoresPointsUnderOneNewTest_MarksPointForJustage()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), mc5 As New SerialStandIn("SerialNormale", "--type mc5"),
+              dpi As New SerialStandIn("SerialNormale", "--type dpi620"), vcRef As New SerialStandIn("VCSim", ""),
+              guard As New MsgBoxGuard()
+            AssignReferences(vc, mc5, dpi, vcRef)
+            StartProgram()
+            Try
+                basMain.MymdiVC.mnuTestNewSerial_Click(Nothing, EventArgs.Empty)
+                Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
+                For Each d As Double In {2.0, 4.0}
+                    vc.Send("set PRESSURE " & d.ToString(Globalization.CultureInfo.InvariantCulture))
+                    vcRef.Send("set PRESSURE " & (d - 0.002).ToString(Globalization.CultureInfo.InvariantCulture))
+                    f.cmdReadData.PerformClick()
+                Next
+                Assert.Equal("2", f.txtRecCount.Text)
+                Assert.True(f.ckbPVerw.Visible)
+                f.ckbPVerw.CheckState = CheckState.Checked
+
+                Dim rows = TestData.Query(DataFile(), "SELECT m.UID, m.Art, p.PRESSURE, p.PSoll, p.PVerw FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
+                Assert.True(rows.Count = 2, String.Join(" | ", guard.Shown))
+                Assert.Equal(CStr(rows(0)(0)), CStr(rows(1)(0)))
+                Assert.Equal(1, CInt(rows(0)(1)))
+                Assert.Equal({2.0, 4.0}, rows.Select(Function(x) Math.Round(CDbl(x(2)), 4)).ToArray())
+                Assert.Equal({1.998, 3.998}, rows.Select(Function(x) Math.Round(CDbl(x(3)), 4)).ToArray())
+                Assert.Equal({False, True}, rows.Select(Function(x) CBool(x(4))).ToArray())
+                f.cmdEnd.PerformClick()
+
+                ShowInManager(CStr(rows(0)(0)), "26081501", "Serienprüfung", guard)
+                Assert.Empty(guard.Shown)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Serienprüfung ergänzen: the newest series test of the device is opened with its stored point
+    ''' shown, and Messen adds the next point to that test, not to a new one.
+    ''' </summary>
+    <Fact>
+    Public Sub SerienpruefungErgaenzen_ShowsStoredTestAndAddsPointToIt()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), mc5 As New SerialStandIn("SerialNormale", "--type mc5"),
+              dpi As New SerialStandIn("SerialNormale", "--type dpi620"), vcRef As New SerialStandIn("VCSim", ""),
+              guard As New MsgBoxGuard()
+            AssignReferences(vc, mc5, dpi, vcRef)
+            StartProgram()
+            Try
+                Dim sUID As String = StoreSeriesTest("26081501", {New Double() {1.2, 1.2012, 20, 20.1}})
+                basMain.MymdiVC.mnuTestAppendSerial_Click(Nothing, EventArgs.Empty)
+                Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
+                Assert.Equal("1", f.txtRecCount.Text)
+                Assert.Equal("1.2000", f.PSoll.Text)
+
+                vc.Send("set PRESSURE 3.0")
+                vcRef.Send("set PRESSURE 2.997")
+                f.cmdReadData.PerformClick()
+                Assert.Equal("2", f.txtRecCount.Text)
+
+                Dim rows = TestData.Query(DataFile(), "SELECT p.UID, p.PRESSURE, p.PSoll FROM Messpunkte p ORDER BY p.ID")
+                Assert.True(rows.Count = 2, String.Join(" | ", guard.Shown))
+                Assert.Equal({sUID, sUID}, rows.Select(Function(x) CStr(x(0))).ToArray())
+                Assert.Equal(3.0, CDbl(rows(1)(1)), 4)
+                Assert.Equal(2.997, CDbl(rows(1)(2)), 4)
+                Assert.Single(TestData.Query(DataFile(), "SELECT UID FROM Messungen"))
                 Assert.Empty(guard.Shown)
             Finally
                 StopProgram()
@@ -54,12 +152,71 @@ Public Class SerTestJobTests
     ' ---------------------------------------------------------------------------------------------
 
     ''' <summary>
+    ''' Datei > Manager lists the stored test under its kind; Auswählen builds its test record
+    ''' (frmDocument.Eichprotokoll), stores it in the Protokoll folder and shows it.
+    ''' </summary>
+    Friend Shared Sub ShowInManager(ByVal sUID As String, ByVal sFNr As String, ByVal sKind As String, ByVal guard As MsgBoxGuard)
+        basMain.MymdiVC.mnuFileManager_Click(Nothing, EventArgs.Empty)
+        Dim mgr As frmManager = Application.OpenForms.OfType(Of frmManager)().Single()
+        Dim li As ListViewItem = mgr.lsvDevice.Items.Cast(Of ListViewItem)().Single(Function(x) x.Name = sUID)
+        Assert.Equal(sFNr, li.Text)
+        Assert.Equal(sKind, li.SubItems(2).Text)
+        li.Selected = True
+        mgr.cmdSelect.PerformClick()
+        Application.DoEvents()
+        Assert.True(Application.OpenForms.OfType(Of frmDocument)().Count() = 1, String.Join(" | ", guard.Shown))
+        Dim doc As frmDocument = Application.OpenForms.OfType(Of frmDocument)().Single()
+        Assert.True(doc.Visible)
+        Assert.Contains(sFNr, DocumentTests.ShownText(doc))
+        Dim sFiles As String() = Directory.GetFiles(basConstants.ProtDir.Replace("\"c, Path.DirectorySeparatorChar), "*.htm")
+        Assert.Single(sFiles)
+        Assert.Contains(sFNr, File.ReadAllText(sFiles(0)))
+        doc.Close()
+        mgr.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A series test (Art 1) as frmSerTest stores it, with one point per entry
+    ''' {PSoll, PRESSURE, TSoll, TEMPERATURE} (P in bar, T in °C); returns its UID.
+    ''' </summary>
+    Friend Shared Function StoreSeriesTest(ByVal sFNr As String, ByVal points As Double()(), Optional ByVal bMark As Boolean = False) As String
+        Dim db As clsADOData = basMain.ADODatenDB
+        Dim sUID As String = db.NewRecord("Messungen")
+        Dim rs As New ADODB.Recordset
+        Assert.True(db.SeekRecSet("Messungen", sUID, rs, Nothing, True))
+        rs.Fields("PCTIME").Value = Now.AddHours(-1).ToString(basConstants.C_DTFormat_PCTime)
+        rs.Fields("FACTORYNUMBER").Value = sFNr
+        rs.Fields("Art").Value = 1
+        rs.Update()
+        Dim mp As New ADODB.Recordset
+        mp.Open("Messpunkte", db.gdbdata, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockPessimistic)
+        Dim i As Integer = 0
+        For Each p As Double() In points
+            mp.AddNew()
+            mp.Fields("UID").Value = sUID
+            mp.Fields("PCTIME").Value = Now.AddMinutes(-50 + i)
+            mp.Fields("PSoll").Value = p(0)
+            mp.Fields("PRESSURE").Value = p(1)
+            mp.Fields("TSoll").Value = p(2)
+            mp.Fields("TEMPERATURE").Value = p(3)
+            mp.Fields("CounterMeasure").Value = False
+            mp.Fields("PVerw").Value = bMark
+            mp.Fields("TVerw").Value = bMark
+            mp.Fields("Exclude").Value = False
+            mp.Update()
+            i += 1
+        Next
+        mp.Close()
+        Return sUID
+    End Function
+
+    ''' <summary>
     ''' Ports and references: COM1 the device, COM2 an MC5 (temperature), COM3 a dpi620G (air
     ''' pressure), COM4 a VC as pressure reference; [Zuordnung] Normal1..3 as frmNormale stores it.
     ''' </summary>
     Friend Shared Sub AssignReferences(ByVal vc As SerialStandIn, ByVal mc5 As SerialStandIn, ByVal dpi As SerialStandIn, ByVal vcRef As SerialStandIn)
         Dim sIni As String = basMain.GetVCIniFile()
-        WriteIni(sIni, "CommunicationVC2Modul", "Devices", vc.Link & ";" & mc5.Link & ";" & dpi.Link & ";" & If(vcRef Is Nothing, "/dev/null", vcRef.Link))
+        WriteIni(sIni, "CommunicationVC2Modul", "Devices", vc.Link & ";" & mc5.Link & ";" & dpi.Link & ";" & vcRef.Link)
         WriteIni(sIni, "CommunicationVC2Modul", "Interface", "Interface1")
         WriteDevice(1, "MC5 Prüfstand", 3, "0", "0", "1", "COM2", "9600")
         WriteDevice(2, "dpi620G Prüfstand", 5, "1", "0", "0", "COM3", "19200")
@@ -74,14 +231,13 @@ Public Class SerTestJobTests
     ''' main window, globals, firmware and data database, user and place, folders.
     ''' </summary>
     Friend Shared Sub StartProgram()
-        Dim sIni As String = basMain.GetVCIniFile()
         basMain.MymdiVC = New mdivc()
         basConstants.gCInit()
         basConstants.FTLLizenz = basMain.LabVersion()
         basConstants.User = "Prüfer"
         basConstants.City = "Rheinau"
         Assert.True(basDatabase.InitFirmwareDB())
-        Assert.True(basMain.checkDir("Sensor"))
+        Assert.True(basMain.checkDir(basSystem.ReadPrivateProfileString(basMain.GetVCIniFile(), "Directories", "Sensor", "Sensor", True)))
         basMain.SetProtDir()
         Directory.CreateDirectory(basConstants.ProtDir.Replace("\"c, Path.DirectorySeparatorChar))
         basMain.ADODatenDB = New clsADOData("")
@@ -95,6 +251,7 @@ Public Class SerTestJobTests
         basMain.MymdiVC.Close()
         basMain.MymdiVC.Dispose()
         basMain.MymdiVC = Nothing
+        basConstants.FTLLizenz = ""
     End Sub
 
     Friend Shared Function DataFile() As String

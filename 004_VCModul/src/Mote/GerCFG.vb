@@ -22,7 +22,7 @@ Namespace Mote
 
         Public Sub New()
             Dim sFile As String = Path.Combine(PathUtils.GetGlobalDataDir(), "Global", C_GerCfgDateiName)
-            If Not File.Exists(sFile) Then sFile = Path.Combine(Application.StartupPath, C_GerCfgDateiName)
+            If Not File.Exists(sFile) Then sFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, C_GerCfgDateiName)
             If Not File.Exists(sFile) Then
                 MyLogging.WriteLog("Gerätekonfiguration nicht gefunden: " & sFile, "INFO")
                 Exit Sub

@@ -512,6 +512,7 @@ Public Class MoTeKuLi
         Dim iLinesPerPage As Single = iHeight / _printFont.GetHeight(e.Graphics)
 
         Dim ListHeader As List(Of String) = GetPrintHeader()
+        MyHelper.PreparePrintPage(e.Graphics)
         For Each s As String In ListHeader
             pxPos = pxPosY + iLineCount * _printFont.GetHeight(e.Graphics)
             e.Graphics.DrawString(s, _printFont, Brushes.Black, pxPosX, pxPos, New StringFormat())

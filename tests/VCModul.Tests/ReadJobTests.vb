@@ -1,0 +1,154 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+
+''' <summary>
+''' Datensicherung > VC-Daten lesen (mdivc.mnuDataSourceReadDataVC_Click, frmAllData) through
+''' frmSend's state machine against the volume corrector stand-in stubs/VCSim: on the serial line
+''' (a pseudo terminal as COM1), over TCP as Fern-Übertragung > Internet connects it
+''' (frmModemControl, behind the licence check, called as its Verbinden button does), and against a
+''' device that never answers.
+''' </summary>
+Public Class ReadJobTests
+
+    ''' <summary>
+    ''' The readout lands in Auslesungen with the device's values and its messages in Meldungen; a
+    ''' value changed in the device afterwards is read back changed by the next readout.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadVCData_SerialLine_StoresReadoutWithMessages_ChangedValueReadBack()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard()
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
+            vc.Send("meld 3")
+            StartProgram()
+            Try
+                basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
+                Assert.True(basConstants.VCCommOK, String.Join(" | ", guard.Shown))
+                vc.Send("set MEASUREPLACE Messort Sued")
+                vc.Send("set PRESSURE 1.2345")
+                basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
+
+                Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT UID, FACTORYNUMBER, MEASUREPLACE, PRESSURE, FIRMWARE FROM Auslesungen ORDER BY rowid")
+                Assert.True(rows.Count = 2, String.Join(" | ", guard.Shown))
+                Assert.Equal("26081501", CStr(rows(0)(1)))
+                Assert.Equal("Rheinau Nord", CStr(rows(0)(2)))
+                Assert.Equal(1.01325, CDbl(rows(0)(3)), 5)
+                Assert.StartsWith("VC3 V 01.00", CStr(rows(0)(4)))
+                Assert.Equal("Messort Sued", CStr(rows(1)(2)))
+                Assert.Equal(1.2345, CDbl(rows(1)(3)), 5)
+                Dim meld = TestData.Query(SerTestJobTests.DataFile(), "SELECT Code FROM Meldungen WHERE UID = '" & CStr(rows(0)(0)) & "'")
+                Assert.Equal(1, meld.Count)
+                Assert.StartsWith("03", CStr(meld(0)(0)))
+                Assert.Equal(CStr(rows(1)(0)), basAktDaten.AktAuslesung.UID)
+                Assert.Empty(guard.Shown)
+            Finally
+                SerTestJobTests.StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Over TCP the answers come through basVCTCP's poller to frmSend.HandleInput.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadVCData_OverInternetConnection_StoresReadout()
+        TestData.NewDataDir()
+        Dim iPort As Integer = FreePort()
+        Using vc As New SerialStandIn("VCSim", "--tcp " & iPort), guard As New MsgBoxGuard()
+            StartProgram()
+            Dim f As frmModemControl = ConnectInternet(iPort)
+            Try
+                vc.Send("set CUSTOMERCODE K-0042")
+                basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
+
+                Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, CUSTOMERCODE FROM Auslesungen")
+                Assert.True(rows.Count = 1, String.Join(" | ", guard.Shown))
+                Assert.Equal("26081501", CStr(rows(0)(0)))
+                Assert.Equal("K-0042", CStr(rows(0)(1)))
+                Assert.Empty(guard.Shown)
+            Finally
+                f.cmdHangup_Click(Nothing, EventArgs.Empty)
+                SerTestJobTests.StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A device that takes the connection and never answers: after PowerUp's tries and the baud
+    ''' search the run ends in the program's message, and no readout is stored.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadVCData_DeviceSilent_EndsInProgramsMessage()
+        TestData.NewDataDir()
+        ' a short answer time for POWERUP keeps the 12 tries and the baud search brief
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(basMain.DataDir, "FirmwareDB.mdb") & ";Version=3;")
+            con.Open()
+            Using cmd = con.CreateCommand()
+                cmd.CommandText = "UPDATE FIRM100 SET lTimeoutMs4800 = 200 WHERE sFunction = 'POWERUP'"
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim iPort As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
+        Using guard As New MsgBoxGuard()
+            StartProgram()
+            Dim f As frmModemControl = ConnectInternet(iPort)
+            Try
+                Dim frmData As New frmAllData
+                frmData.Work()
+
+                Assert.False(frmData.OK)
+                Assert.False(basConstants.VCCommOK)
+                Assert.Contains(guard.Shown, Function(s) s.Contains(FLanguageUtils.GetItem(2156, "Umwerter kann nicht kontaktiert werden, schliesse Verbindung", "")))
+                Assert.Empty(TestData.Query(SerTestJobTests.DataFile(), "SELECT UID FROM Auslesungen"))
+            Finally
+                f.cmdHangup_Click(Nothing, EventArgs.Empty)
+                SerTestJobTests.StopProgram()
+                listener.Stop()
+            End Try
+        End Using
+    End Sub
+
+    ' ---------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' The program as Main leaves it in base mode: main window, globals, firmware and data database,
+    ''' user, place and the report folder.
+    ''' </summary>
+    Private Shared Sub StartProgram()
+        basMain.MymdiVC = New mdivc()
+        basConstants.gCInit()
+        basConstants.User = "Prüfer"
+        basConstants.City = "Rheinau"
+        Assert.True(basDatabase.InitFirmwareDB())
+        basMain.SetProtDir()
+        Directory.CreateDirectory(basConstants.ProtDir.Replace("\"c, Path.DirectorySeparatorChar))
+        basMain.ADODatenDB = New clsADOData("")
+    End Sub
+
+    ''' <summary>
+    ''' Fern-Übertragung > Internet (mdivc.mnuInternet_Click) and its Verbinden button.
+    ''' </summary>
+    Private Shared Function ConnectInternet(ByVal iPort As Integer) As frmModemControl
+        basConstants.LastIP = "127.0.0.1"
+        basConstants.LastPort = CStr(iPort)
+        Dim f As New frmModemControl With {.IPMode = True, .remote = True}
+        f.Show()
+        f.Connect()
+        Assert.True(f.Connected, f.Message)
+        Assert.Equal("TCP", basConstants.gVCPCState.sCommunication)
+        Return f
+    End Function
+
+    Private Shared Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim iPort As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return iPort
+    End Function
+
+End Class

@@ -1,0 +1,502 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>
+''' VC-Funktionen and Passwörter: each job from its menu handler in mdivc, through the form's own
+''' buttons and frmSend, against the volume corrector stand-in stubs/VCSim on a pseudo terminal as
+''' COM1. A read shows the stand-in's values; a write is seen in the stand-in's memory.
+''' </summary>
+Public Class VCFunctionJobTests
+
+    ''' <summary>
+    ''' Passwörter > Passwort eingeben: the FTL code gives the FTL right and shows the open
+    ''' calibration switch in the status bar; Eichebene schließen closes it in the device.
+    ''' </summary>
+    <Fact>
+    Public Sub PasswordLogin_ShowsRightsAndSwitch_CloseLevelClosesIt()
+        Using vc As VCFunctionSim = StartProgram(""), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuPasswordLogin_Click(Nothing, EventArgs.Empty)
+                Dim f As frmPasswordLogin = Application.OpenForms.OfType(Of frmPasswordLogin)().Single()
+                Assert.False(basConstants.gVCPCState.Rights.fFTL)
+                f.txtFTL.Text = "4711"
+                Click(f, "cmdPasswordLoginOK_Click")
+                Assert.True(basConstants.gVCPCState.Rights.fFTL, guard.ToString())
+                Assert.True(basConstants.gVCPCState.Rights.fEichschalter)
+                Assert.Same(basMain.MymdiVC.Picture1.Image, basMain.MymdiVC.StatusBar1.Items(3).Image)
+                Assert.Same(basMain.MymdiVC.Picture1.Image, basMain.MymdiVC.StatusBar1.Items(2).Image)
+                Assert.True(basMain.MymdiVC.mnuCloseLegmet.Enabled)
+
+                basMain.MymdiVC.mnuCloseLegmet_Click(Nothing, EventArgs.Empty)
+                Assert.Equal("0", vc.Get("EICHSCHALTER"))
+                Assert.False(basConstants.gVCPCState.Rights.fEichschalter)
+                Assert.Same(basMain.MymdiVC.Picture2.Image, basMain.MymdiVC.StatusBar1.Items(2).Image)
+                Assert.Empty(guard.Shown)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Passwörter > Passwort ändern: old and new customer code given, the device holds the new one.
+    ''' </summary>
+    <Fact>
+    Public Sub PasswordChange_WritesNewCustomerCode()
+        Using vc As VCFunctionSim = StartProgram(""), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuPasswordChange_Click(Nothing, EventArgs.Empty)
+                Dim f As frmPasswordChange = VCModul.My.MyProject.Forms.frmPasswordChange
+                f.txtCustomerOldPassword.Text = "2222"
+                f.txtCustomerNewPassword.Text = "3333"
+                f.txtCustomerRepeatNewPassword.Text = "3333"
+                Click(f, "cmdPasswordChangeOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal("3333", vc.Get("PASSWORDCHANGECUSTOMER"))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > VC-Einstellungen: shows the device's settings, writes a changed board
+    ''' number, and initialises the pressure sensor from its file in the Sensor folder.
+    ''' </summary>
+    <Fact>
+    Public Sub Settings_ShowsDevice_WritesBoardNumber_InitialisesPSensorFromFile()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuAdjustmentsVC_Click(Nothing, EventArgs.Empty)
+                Dim f As frmSettings = Application.OpenForms.OfType(Of frmSettings)().Single()
+                Assert.Equal("PL-260815-07", f.txtBoardNumber.Text)
+                Assert.Equal("P2608150", f.txtPID.Text)
+                Assert.Equal(New Date(2026, 8, 1), f.dtpFactoryYear.Value.Date)
+
+                f.txtBoardNumber.Text = "PL-990001"
+                Click(f, "cmdOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal("PL-990001", vc.Get("BOARDNUMBER"))
+
+                File.WriteAllLines(Path.Combine(basMain.GetSensorDir().Replace("\"c, "/"c), "SP2608150.DAT"),
+                                   {"Drucksensor P2608150", "Typ A", "Datum 01.12.2026", "6", "Kennlinie", "B00=1.25", "B01=0.5", "B10=-0.125"})
+                f.ckbPID.Checked = True
+                Click(f, "cmdInit_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal(1.25, CDbl(Val(vc.Get("PSENSB00"))), 6)
+                Assert.Equal(-0.125, CDbl(Val(vc.Get("PSENSB10"))), 6)
+                Assert.Equal(6.0, CDbl(Val(vc.Get("PMAX"))), 6)
+                Assert.Contains(guard.Shown, Function(s) s.Contains(FLanguageUtils.GetItem(2391, "Sensor-Parameter geschrieben", "")))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Aktuelle Werte: the counters as the device holds them; a counter set in the
+    ''' form is written, and Vb-Diff is set to 0.
+    ''' </summary>
+    <Fact>
+    Public Sub LatestValues_ShowsCounters_SetsCounter()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuVCFunctionsLatestValues_Click(Nothing, EventArgs.Empty)
+                Dim f As frmLatestValues = VCModul.My.MyProject.Forms.frmLatestValues
+                Assert.Equal(12345.678, CDbl(f.txtVb.Text), 3)
+                Assert.Equal(1.01325, CDbl(f.txtPressure.Text), 4)
+
+                f.txtVb.Text = CStr(20000.5)
+                Click(f, "cmdOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal(20000.5, CDbl(Val(vc.Get("VB"))), 3)
+                Assert.Equal(20000.5, CDbl(f.txtVb.Text), 3)
+
+                Click(f, "cmdvbDiff0_Click")
+                Assert.Equal(0.0, CDbl(Val(vc.Get("VBDIFF"))), 3)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Datum/Uhrzeit: the device's clock is shown; Sync sets it to the PC clock.
+    ''' </summary>
+    <Fact>
+    Public Sub DateTime_ShowsDeviceClock_SyncSetsPcTime()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                vc.Ask("set GETDATE 01.03.2025")
+                basMain.MymdiVC.mnuVCFunctionsDateTime_Click(Nothing, EventArgs.Empty)
+                Dim f As frmDateTime = Application.OpenForms.OfType(Of frmDateTime)().Single()
+                Assert.Equal(New Date(2025, 3, 1), f.dtpDateVC.Value.Date)
+
+                Click(f, "cmdSync_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal(Today, CDate(vc.Get("GETDATE")).Date)
+                Assert.Equal(Today, f.dtpDateVC.Value.Date)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Stromversorgung: capacity as in the device; a battery change writes the
+    ''' insert date.
+    ''' </summary>
+    <Fact>
+    Public Sub Battery_ShowsCapacity_ChangeWritesInsertDate()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuVCFunctionsBatteryStatus_Click(Nothing, EventArgs.Empty)
+                Dim f As frmBattery = Application.OpenForms.OfType(Of frmBattery)().Single()
+                Assert.Equal(13000.0, CDbl(f.txtInitCapacity.Text), 3)
+
+                f.dtpInsertDate.Value = New Date(2026, 11, 30)
+                Click(f, "cmdChange_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal(New Date(2026, 11, 30), CDate(vc.Get("BATTERYINSERTDATE")).Date)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Messwertspeicher MWS: the IEC address is shown and a changed one written.
+    ''' </summary>
+    <Fact>
+    Public Sub MWS_ShowsAndWritesIecAddress()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuVCFunctionsMWS_Click(Nothing, EventArgs.Empty)
+                Dim f As frmMWS = Application.OpenForms.OfType(Of frmMWS)().Single()
+                Assert.Equal("FTL26081501", f.txtIECDeviceID.Text.Trim())
+
+                f.txtIECDeviceID.Text = "FTL4711"
+                Click(f, "cmdOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal("FTL4711", vc.Get("IECDEVICEID"))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > K-Korrektur: the calorific value is shown; a changed one is written.
+    ''' </summary>
+    <Fact>
+    Public Sub KCorrecter_ShowsAndWritesCalorificValue()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuVCFunctionsKCorrecter_Click(Nothing, EventArgs.Empty)
+                Dim f As frmKCorrecter = Application.OpenForms.OfType(Of frmKCorrecter)().Single()
+                Assert.Equal(CDbl(Val(vc.Get("HON"))), CDbl(f.txtHON.Text), 3)
+
+                f.txtHON.Text = CStr(11.5)
+                Click(f, "cmdKCorrectorOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal(11.5, CDbl(Val(vc.Get("HON"))), 4)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Ein-/Ausgänge: Qmax of the Vb input as in the device; a changed one is written.
+    ''' </summary>
+    <Fact>
+    Public Sub ChannelSettings_ShowsAndWritesQmax()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuVCFunctionsImpulsionValues_Click(Nothing, EventArgs.Empty)
+                Dim f As frmChannelSettings = Application.OpenForms.OfType(Of frmChannelSettings)().Single()
+                Assert.Equal(vc.Get("QMAXVB"), f.txtQMaxVb.Text.Trim())
+
+                f.txtQMaxVb.Text = "650"
+                Click(f, "cmdChannelSettingsOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal("650", vc.Get("QMAXVB"))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Identitäts-Parameter: customer code and place as in the device; changed ones
+    ''' are written.
+    ''' </summary>
+    <Fact>
+    Public Sub Ident_ShowsAndWritesCustomerCode()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuIdent_Click(Nothing, EventArgs.Empty)
+                Dim f As frmIdent = Application.OpenForms.OfType(Of frmIdent)().Single()
+                Assert.Equal("4711-0815", f.txtCustomerCode.Text.Trim())
+                Assert.Equal("Rheinau Nord", f.txtMesurePlace.Text.Trim())
+
+                f.txtCustomerCode.Text = "K-2027"
+                Click(f, "cmdOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal("K-2027", vc.Get("CUSTOMERCODE"))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Schnittstellen: the optical interface's baud rate as in the device; a changed
+    ''' one is written.
+    ''' </summary>
+    <Fact>
+    Public Sub Interfaces_ShowsAndWritesBaudrate()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                basMain.MymdiVC.mnuInterfaces_Click(Nothing, EventArgs.Empty)
+                Dim f As frmInterfaces = Application.OpenForms.OfType(Of frmInterfaces)().Single()
+                Dim cbo As ComboBox = f.cboVCBaudrate(0)
+                Assert.Equal(CInt(vc.Get("BAUDRATE")), cbo.SelectedIndex)
+
+                cbo.SelectedIndex = If(cbo.SelectedIndex = 1, 2, 1)
+                Dim iNew As Integer = cbo.SelectedIndex
+                Click(f, "cmdOK_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Assert.Equal(CStr(iNew), vc.Get("BAUDRATE"))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Meldungen/Logbücher/ZST: a VC3 gets frmLogs; the calibration logbook read
+    ''' over IEC lists the device's entries, is saved as CSV in MWSSave, acknowledged and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Logs_ReadAcknowledgeSaveDelete()
+        Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
+            Try
+                vc.Ask("set TNORM 273.16")
+                basMain.MymdiVC.mnuMeld_Click(Nothing, EventArgs.Empty)
+                Dim f As frmLogs = Application.OpenForms.OfType(Of frmLogs)().Single()
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+
+                f.Tab1.SelectedIndex = 0
+                Click(f, "cmdReadLog_Click")
+                Assert.NotEqual(0, f.lvLog(0).Items.Count)
+
+                Click(f, "cmdSave_Click")
+                Dim sCsv As String = Directory.GetFiles(basMain.DataDir, "*.CSV", SearchOption.AllDirectories).Single()
+                Assert.Contains(f.lvLog(0).Items(0).Text, File.ReadAllText(sCsv))
+
+                Click(f, "cmdAck_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Click(f, "cmdDel_Click")
+                Assert.True(basConstants.VCCommOK, guard.ToString())
+                Click(f, "cmdReadLog_Click")
+                Assert.Equal(0, f.lvLog(0).Items.Count)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VC-Funktionen > Übersicht (behind the licence check, opened as its handler does): the first
+    ''' IEC read shows the device's pressure.
+    ''' </summary>
+    <Fact>
+    Public Sub Dashboard_ShowsIecValues()
+        Using vc As VCFunctionSim = StartProgram(""), guard As New VCFunctionDialogs()
+            Try
+                vc.Ask("set PRESSURE 1.4321")
+                basMain.MymdiVC.mnuDashboard_Click(Nothing, EventArgs.Empty)
+                Dim f As frmAktuell = Application.OpenForms.OfType(Of frmAktuell)().Single()
+                Dim lbl As Control = FindTagged(f, "PRESSURE")
+                Assert.True(WaitFor(Function() lbl.Text.Contains("1.432") OrElse lbl.Text.Contains("1,432")), lbl.Text & " " & guard.ToString())
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ' ---------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' Fresh data folder, the stand-in on a pseudo terminal as COM1, and the program as Main leaves
+    ''' it; sFTL is the FTL code as Passwort eingeben leaves it (none: "").
+    ''' </summary>
+    Private Shared Function StartProgram(ByVal sFTL As String) As VCFunctionSim
+        TestData.NewDataDir()
+        Dim vc As New VCFunctionSim()
+        Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Devices", vc.Link, basMain.GetVCIniFile())
+        Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Interface", "Interface1", basMain.GetVCIniFile())
+        basMain.MymdiVC = New mdivc()
+        basConstants.gCInit()
+        basConstants.User = "Prüfer"
+        basConstants.City = "Rheinau"
+        Assert.True(basDatabase.InitFirmwareDB())
+        basMain.SetProtDir()
+        basMain.SetSaveDir()
+        basConstants.FTLPW = sFTL
+        basConstants.SupplierPW = ""
+        basConstants.CustomerPW = ""
+        basMain.MymdiVC.Show()
+        Return vc
+    End Function
+
+    Private Shared Sub StopProgram()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot basMain.MymdiVC AndAlso Not f.IsDisposed Then f.Close()
+        Next
+        basMain.MymdiVC.ClosePort()
+        basMain.MymdiVC.Close()
+        basMain.MymdiVC.Dispose()
+        basMain.MymdiVC = Nothing
+        basConstants.FTLPW = ""
+    End Sub
+
+    ''' <summary>A button of the form as the user clicks it.</summary>
+    Private Shared Sub Click(ByVal f As Form, ByVal sHandler As String)
+        f.GetType().GetMethod(sHandler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, {Nothing, EventArgs.Empty})
+    End Sub
+
+    Private Shared Function FindTagged(ByVal parent As Control, ByVal sTag As String) As Control
+        For Each c As Control In parent.Controls
+            If CStr(c.Tag) = sTag Then Return c
+            Dim found As Control = FindTagged(c, sTag)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal iSeconds As Integer = 20) As Boolean
+        Dim dtEnd As Date = Now.AddSeconds(iSeconds)
+        While Not cond() AndAlso Now < dtEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return cond()
+    End Function
+
+End Class
+
+''' <summary>
+''' Answers the program's message boxes as a user who agrees (Yes, else OK) and closes its error
+''' dialog (frmError), keeping each text for the asserts.
+''' </summary>
+Friend NotInheritable Class VCFunctionDialogs
+    Implements IDisposable
+
+    Public ReadOnly Shown As New List(Of String)
+    Private ReadOnly _timer As New Timer With {.Interval = 500}
+
+    Public Sub New()
+        AddHandler _timer.Tick, AddressOf OnTick
+        _timer.Start()
+    End Sub
+
+    Private Sub OnTick(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If TypeOf f Is frmError Then
+                Dim fe As frmError = CType(f, frmError)
+                Shown.Add("frmError: " & fe.txtErrorMessage.Text & " (" & fe.txtBlocReceived.Text & ")")
+                f.Close()
+            ElseIf f.GetType().Assembly Is GetType(Form).Assembly Then
+                Shown.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
+                    Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))).Trim())
+                Dim btn As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes)
+                f.DialogResult = If(btn IsNot Nothing, DialogResult.Yes, DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    Public Overrides Function ToString() As String
+        Return "dialogs: " & String.Join(" | ", Shown)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _timer.Stop()
+        _timer.Dispose()
+    End Sub
+
+End Class
+
+''' <summary>
+''' stubs/VCSim on a new pseudo terminal (Link, the program's COM1); Ask passes a control line and
+''' returns its answer, Get a value of the device memory; Dispose ends it and its socat.
+''' </summary>
+Friend NotInheritable Class VCFunctionSim
+    Implements IDisposable
+
+    Public ReadOnly Link As String
+    Private ReadOnly _p As Process
+    Private ReadOnly _lines As New BlockingCollection(Of String)
+    Private _iSocat As Integer
+
+    Public Sub New()
+        Link = Path.Combine(Path.GetTempPath(), "vcf-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim sExe As String = ""
+        While d IsNot Nothing AndAlso Not File.Exists(sExe)
+            sExe = Path.Combine(d.FullName, "stubs", "VCSim", "bin", "Debug", "net48", "VCSim.exe")
+            d = d.Parent
+        End While
+        Dim psi As New ProcessStartInfo("mono", """" & sExe & """ --pty " & Link)
+        psi.UseShellExecute = False
+        psi.RedirectStandardInput = True
+        psi.RedirectStandardOutput = True
+        _p = Process.Start(psi)
+        AddHandler _p.OutputDataReceived, Sub(o, e)
+                                              If e.Data IsNot Nothing Then _lines.Add(e.Data)
+                                          End Sub
+        _p.BeginOutputReadLine()
+        Dim sLine As String = ""
+        Do
+            Assert.True(_lines.TryTake(sLine, 30000), "VCSim did not start")
+            If sLine.Contains("socat pid ") Then _iSocat = CInt(Val(Mid(sLine, sLine.IndexOf("socat pid ") + 11)))
+        Loop Until sLine.StartsWith("READY")
+    End Sub
+
+    Public Function Ask(ByVal sLine As String) As String
+        _p.StandardInput.WriteLine(sLine)
+        _p.StandardInput.Flush()
+        Dim sAnswer As String = ""
+        Do
+            Assert.True(_lines.TryTake(sAnswer, 5000), "no answer to " & sLine)
+        Loop Until sAnswer.StartsWith("OK") OrElse sAnswer.StartsWith("ERR")
+        Assert.StartsWith("OK", sAnswer)
+        Return sAnswer
+    End Function
+
+    Public Function [Get](ByVal sFunction As String) As String
+        Dim s As String = Ask("get " & sFunction)
+        Return Mid(s, InStr(s, "=") + 1)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            _p.StandardInput.WriteLine("quit")
+            _p.StandardInput.Flush()
+        Catch ex As Exception
+        End Try
+        If Not _p.WaitForExit(5000) Then _p.Kill()
+        If _iSocat > 0 Then
+            Try
+                Dim pSocat As Process = Process.GetProcessById(_iSocat)
+                If Not pSocat.WaitForExit(2000) Then pSocat.Kill()
+            Catch ex As ArgumentException
+            End Try
+        End If
+        _p.Dispose()
+    End Sub
+
+End Class
