@@ -369,7 +369,7 @@ Friend Class frmJustage
         ' Each PSENSB register is written and then read back, so FillSensDatVC can put what the
         ' device now holds into OldValue for CheckPParameter. PSENSY and PSENSZ are written with
         ' NewValue, which CalcNewParams keeps equal to OldValue. The temperature registers are
-        ' written but not read back.
+        ' written and read back the same way for CheckTParameter.
         gaJobList = Nothing
         gVCPCState.lngNumberOfJobCommands = 0
 
@@ -428,6 +428,8 @@ Friend Class frmJustage
         If TPoints > 0 Then
             AddCommand("TSENSORADJUST", "W", "JOBWORK")
             AddCommand("TGAIN", "W", "JOBWORK")
+            AddCommand("TSENSORADJUST", "R", "JOBWORK")
+            AddCommand("TGAIN", "R", "JOBWORK")
         End If
 
         VCPowerDown()

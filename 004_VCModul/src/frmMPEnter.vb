@@ -14,14 +14,14 @@ Friend Class frmMPEnter
 	Public VN As Double
 	Public Energy As Double
 	''' <summary>
-	''' 0 until a button is used (reset on Load), 1 for OK, 2 for Cancel. The form only hides, so
-	''' the caller reads the fields afterwards.
+	''' 0 until a button is used (reset on Load), 1 for OK, 2 for Cancel. The dialog is closed, not
+	''' disposed, so the caller reads the fields afterwards.
 	''' </summary>
 	Public Buttonpressed As Short
 
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 
-		Me.Hide()
+		Me.Close()
 		Buttonpressed = 2
 
 	End Sub
@@ -42,7 +42,7 @@ Friend Class frmMPEnter
 		' its message, while fields converted before it keep their new values.
 		If Err.Number = 0 Then
 			Buttonpressed = 1
-			Me.Hide()
+			Me.Close()
 		Else
 			MsgBox(Err.Description)
 			Beep()

@@ -35,7 +35,7 @@ Public Class CustomerListTests
         ''' A message box (Mono's MessageBoxForm), answered with OK; its text is kept.
         ''' </summary>
         Public Sub AddMessageOk()
-            _steps.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(Form).Assembly.GetType("System.Windows.Forms.MessageBoxForm"),
+            _steps.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic),
                 Sub(f)
                     Messages.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
                         Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))))
@@ -57,7 +57,9 @@ Public Class CustomerListTests
             If f Is Nothing Then Exit Sub
             _steps.Dequeue()
             Done += 1
-            stepNow.Value.Invoke(f)
+            ' Posted, so that a window the step opens runs its loop outside this tick (Mono does not
+            ' tick a timer again while its Tick handler runs).
+            f.BeginInvoke(stepNow.Value, f)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose

@@ -19,7 +19,6 @@ Public Class JustageTests
         TestData.NewDataDir()
         Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard(),
               docSel As New DialogAnswer(Of frmDocSelect)(Sub(d)
-                                                                Console.WriteLine("DBGD " & d.lsvProc.Items.Count & " fnr=" & d.FactoryNumber)
                                                                 d.lsvProc.Items(0).Focused = True
                                                                 d.cmdSelect.PerformClick()
                                                             End Sub)
@@ -31,9 +30,12 @@ Public Class JustageTests
                 Dim sUID As String = SerTestJobTests.StoreSeriesTest("26081501", {
                     New Double() {1.0, 1.003, 0, 0.3}, New Double() {2.5, 2.5045, 30, 30.3}, New Double() {4.0, 4.006, 60, 60.3}}, True)
 
+                ' the pressure sensor's file as production leaves it (first four lines: header)
+                Dim sSensor As String = Path.Combine(basMain.DataDir, "Sensor")
+                File.WriteAllLines(Path.Combine(sSensor, "SP2608150.PMD"), {"", "P2608150", "STS", "5", "B00 = 0.0"})
+
                 basMain.MymdiVC.mnuTestVCJustage_Click(Nothing, EventArgs.Empty)
                 Assert.True(docSel.Done, String.Join(" | ", guard.Shown))
-                Console.WriteLine("DBGF " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name)) & " shown=" & String.Join(" | ", guard.Shown))
                 Dim f As frmJustage = Application.OpenForms.OfType(Of frmJustage)().Single()
                 Application.DoEvents()
                 Assert.Equal(sUID, f.key)
@@ -48,9 +50,8 @@ Public Class JustageTests
                 Assert.Equal(0.999, CDbl(Val(vc.Query("PSENSB01"))), 6)
                 Assert.Equal(-0.3, CDbl(Val(vc.Query("TSENSORADJUST"))), 6)
 
-                Console.WriteLine("DBGG " & String.Join(" | ", guard.Shown) & " " & String.Join(",", Directory.GetFiles(basMain.DataDir, "*", SearchOption.AllDirectories)))
-                Dim sSensor As String = Path.Combine(basMain.DataDir, "Sensor")
-                Dim sPMD As String = File.ReadAllText(Directory.GetFiles(sSensor, "*P2608150.PMD").Single())
+                Dim sPMD As String = File.ReadAllText(Path.Combine(sSensor, "SP2608150.PMD"))
+                Assert.StartsWith(vbLf & "P2608150" & vbLf & "STS" & vbLf & "5" & vbLf & "B00 = 0.0" & vbLf & vbLf & "P2608150", sPMD.Replace(vbCr, ""))
                 Assert.Contains("B00 = -0.00200000000", sPMD)
                 Assert.Contains("B01 = 0.99900000000", sPMD)
                 Dim sTMD As String() = File.ReadAllLines(Directory.GetFiles(sSensor, "TFT2608151.TMD*").Single())
@@ -58,7 +59,7 @@ Public Class JustageTests
                 Assert.Equal(-0.3, CDbl(sTMD(2)), 6)
                 ' the points are released after the adjustment
                 Assert.All(TestData.Query(SerTestJobTests.DataFile(), "SELECT PVerw, TVerw FROM Messpunkte"), Sub(r) Assert.False(CBool(r(0)) Or CBool(r(1))))
-                Console.WriteLine("DBGJ " & String.Join(" | ", guard.Shown))
+                Assert.Empty(guard.Shown)
             Finally
                 SerTestJobTests.StopProgram()
             End Try

@@ -63,7 +63,8 @@ Public Class SerTestJobTests
                 f.cmdEnd.PerformClick()
 
                 ShowInManager(CStr(r(12)), "26081501", "Betriebsprüfung", guard)
-                Assert.Empty(guard.Shown)
+                ' no approval file (..\Global\Zulassung.ini) on this machine: the record is built without it
+                Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
             Finally
                 StopProgram()
             End Try
@@ -105,7 +106,8 @@ Public Class SerTestJobTests
                 f.cmdEnd.PerformClick()
 
                 ShowInManager(CStr(rows(0)(0)), "26081501", "Serienprüfung", guard)
-                Assert.Empty(guard.Shown)
+                ' no approval file (..\Global\Zulassung.ini) on this machine: the record is built without it
+                Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
             Finally
                 StopProgram()
             End Try
@@ -142,6 +144,58 @@ Public Class SerTestJobTests
                 Assert.Equal(3.0, CDbl(rows(1)(1)), 4)
                 Assert.Equal(2.997, CDbl(rows(1)(2)), 4)
                 Assert.Single(TestData.Query(DataFile(), "SELECT UID FROM Messungen"))
+                Assert.Empty(guard.Shown)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Serienprüfung with manual entry ([CommunicationVC2Modul] Manuell): the device data come from
+    ''' frmHeaderData (CManuell), each Messen takes the values typed into frmMPEnter and the set
+    ''' values typed into the form, and stores them as a point of a new series test.
+    ''' </summary>
+    <Fact>
+    Public Sub SerienpruefungManuell_StoresEnteredValuesAsPoint()
+        TestData.NewDataDir()
+        Using guard As New MsgBoxGuard(),
+              header As New DialogAnswer(Of frmHeaderData)(Sub(d)
+                                                                 d.cboTyp.SelectedIndex = 0
+                                                                 d.txtVersion.Text = "1.00"
+                                                                 d.txtFactoryNumber.Text = "98765432"
+                                                                 d.cmdOK.PerformClick()
+                                                             End Sub),
+              values As New DialogAnswer(Of frmMPEnter)(Sub(d)
+                                                              d.txtPAbs.Text = "2.003"
+                                                              d.txtTGas.Text = "20.1"
+                                                              d.txtKZahl.Text = "0.99"
+                                                              d.txtZZahl.Text = "1.95"
+                                                              d.txtVB.Text = "100"
+                                                              d.txtVN.Text = "190"
+                                                              d.txtEnergy.Text = "0"
+                                                              d.cmdOK.PerformClick()
+                                                          End Sub)
+            WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Manuell", "True")
+            StartProgram()
+            Try
+                Assert.Equal("gcManual", basConstants.gVCPCState.sCommunication)
+                basMain.MymdiVC.mnuTestNewSerial_Click(Nothing, EventArgs.Empty)
+                Assert.True(header.Done)
+                Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
+                Assert.Equal("98765432", f.FactoryNumber.Text)
+                f.PLUFT.Text = "1000"
+                f.PUeber.Text = "1"
+                f.TSoll.Text = "20"
+                f.cmdReadData.PerformClick()
+                Assert.True(values.Done)
+
+                Dim rows = TestData.Query(DataFile(), "SELECT m.FACTORYNUMBER, m.Art, p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID")
+                Assert.True(rows.Count = 1, String.Join(" | ", guard.Shown))
+                Assert.Equal("98765432", CStr(rows(0)(0)))
+                Assert.Equal(1, CInt(rows(0)(1)))
+                Assert.Equal({2.003, 20.1, 2.0, 20.0}, {CDbl(rows(0)(2)), CDbl(rows(0)(3)), CDbl(rows(0)(4)), CDbl(rows(0)(5))})
+                Assert.Equal(0.15, CDbl(rows(0)(6)), 6)
                 Assert.Empty(guard.Shown)
             Finally
                 StopProgram()

@@ -166,20 +166,25 @@ Public Class VCFunctionJobTests
     End Sub
 
     ''' <summary>
-    ''' VC-Funktionen > Messwertspeicher MWS: the IEC address is shown and a changed one written.
+    ''' VC-Funktionen > Messwertspeicher MWS: the storage period as in the device; a changed one is
+    ''' written, and Vorbelegen presets the memory.
     ''' </summary>
     <Fact>
-    Public Sub MWS_ShowsAndWritesIecAddress()
+    Public Sub MWS_ShowsAndWritesPeriod_Preset()
         Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
             Try
                 basMain.MymdiVC.mnuVCFunctionsMWS_Click(Nothing, EventArgs.Empty)
                 Dim f As frmMWS = Application.OpenForms.OfType(Of frmMWS)().Single()
-                Assert.Equal("FTL26081501", f.txtIECDeviceID.Text.Trim())
+                Assert.Equal(CInt(vc.Get("MP1")) - 1, f.cboMP1.SelectedIndex)
 
-                f.txtIECDeviceID.Text = "FTL4711"
+                f.cboMP1.SelectedIndex = If(f.cboMP1.SelectedIndex = 1, 2, 1)
+                Dim iNew As Integer = f.cboMP1.SelectedIndex
                 Click(f, "cmdOK_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
-                Assert.Equal("FTL4711", vc.Get("IECDEVICEID"))
+                Assert.Equal(CStr(iNew + 1), vc.Get("MP1"))
+
+                Click(f, "cmdMWSPreset_Click")
+                Assert.Contains(guard.Shown, Function(s) s.Contains(FLanguageUtils.GetItem(1982, "Messwertspeicher erfolgreich vorbesetzt", "")))
             Finally
                 StopProgram()
             End Try
@@ -261,14 +266,14 @@ Public Class VCFunctionJobTests
             Try
                 basMain.MymdiVC.mnuInterfaces_Click(Nothing, EventArgs.Empty)
                 Dim f As frmInterfaces = Application.OpenForms.OfType(Of frmInterfaces)().Single()
-                Dim cbo As ComboBox = f.cboVCBaudrate(0)
-                Assert.Equal(CInt(vc.Get("BAUDRATE")), cbo.SelectedIndex)
+                Dim cbo As ComboBox = f._cboVCBaudrate_0
+                Assert.Equal(CInt(vc.Get("BAUDRATE")) - 1, cbo.SelectedIndex)
 
                 cbo.SelectedIndex = If(cbo.SelectedIndex = 1, 2, 1)
                 Dim iNew As Integer = cbo.SelectedIndex
                 Click(f, "cmdOK_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
-                Assert.Equal(CStr(iNew), vc.Get("BAUDRATE"))
+                Assert.Equal(CStr(iNew + 1), vc.Get("BAUDRATE"))
             Finally
                 StopProgram()
             End Try
@@ -290,18 +295,18 @@ Public Class VCFunctionJobTests
 
                 f.Tab1.SelectedIndex = 0
                 Click(f, "cmdReadLog_Click")
-                Assert.NotEqual(0, f.lvLog(0).Items.Count)
+                Assert.NotEqual(0, f._lvLog_0.Items.Count)
 
                 Click(f, "cmdSave_Click")
                 Dim sCsv As String = Directory.GetFiles(basMain.DataDir, "*.CSV", SearchOption.AllDirectories).Single()
-                Assert.Contains(f.lvLog(0).Items(0).Text, File.ReadAllText(sCsv))
+                Assert.Contains(f._lvLog_0.Items(0).Text, File.ReadAllText(sCsv))
 
                 Click(f, "cmdAck_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Click(f, "cmdDel_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Click(f, "cmdReadLog_Click")
-                Assert.Equal(0, f.lvLog(0).Items.Count)
+                Assert.Equal(0, f._lvLog_0.Items.Count)
             Finally
                 StopProgram()
             End Try
@@ -333,8 +338,13 @@ Public Class VCFunctionJobTests
     ''' Fresh data folder, the stand-in on a pseudo terminal as COM1, and the program as Main leaves
     ''' it; sFTL is the FTL code as Passwort eingeben leaves it (none: "").
     ''' </summary>
+    Private Shared _ciBefore As Globalization.CultureInfo
+
     Private Shared Function StartProgram(ByVal sFTL As String) As VCFunctionSim
         TestData.NewDataDir()
+        ' The regional settings the program is written for (dates dd.MM.yyyy, decimal comma).
+        _ciBefore = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         Dim vc As New VCFunctionSim()
         Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Devices", vc.Link, basMain.GetVCIniFile())
         Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Interface", "Interface1", basMain.GetVCIniFile())
@@ -361,6 +371,7 @@ Public Class VCFunctionJobTests
         basMain.MymdiVC.Dispose()
         basMain.MymdiVC = Nothing
         basConstants.FTLPW = ""
+        Threading.Thread.CurrentThread.CurrentCulture = _ciBefore
     End Sub
 
     ''' <summary>A button of the form as the user clicks it.</summary>
