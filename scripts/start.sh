@@ -15,6 +15,11 @@ for db in FirmwareDB Daten; do
     sqlite3 "$data/$db.mdb" < "$root/004_VCModul/db/$db.sql"
   fi
 done
+# The PDF template and a data file, where the program looks for them (MIROZO\Global\Vorlagen ...).
+mirozo="$(dirname "$data")"
+mkdir -p "$mirozo/Global/Vorlagen" "$mirozo/PDF-Ausdrucke/MWSEich_Protokolle/XML" "$mirozo/PDF-Ausdrucke/Export_Protokolle"
+cp -n "$root/004_VCModul/src/Vorlagen/Betriebsdatenblatt.xml" "$mirozo/Global/Vorlagen/"
+cp -n "$root/004_VCModul/src/Vorlagen/210444_KMU-C_20221117_Eich.xml" "$mirozo/PDF-Ausdrucke/MWSEich_Protokolle/XML/"
 export MONO_IOMAP=all
 cd "$(dirname "$exe")"
 if [ -n "${DISPLAY:-}" ]; then

@@ -478,7 +478,7 @@ NoCRC:
         'wenn ich das Datum groesser als 16 Bit skaliere, widerspricht sich dies ein wenig. (1980/16Bit=1994)
         'wie ich das weiss, keine Ahnung, aber ich habe den Inhalt in Kauf genommen und konvertiere die Daten
         'daraufhin: Daten/65536
-        If NumberToConvert > 65536 Then NumberToConvert = NumberToConvert / 65536
+        If NumberToConvert > 65536 Then NumberToConvert = NumberToConvert \ 65536
 
         ' The low 16 bits are read least significant first. A value above 65536 has already been
         ' divided, so only the date half of a packed date and time remains.

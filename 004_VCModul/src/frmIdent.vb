@@ -26,7 +26,7 @@ Partial Friend Class frmIdent
     ''' </summary>
     Private Sub frmIdent_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
         If Cancel Then
-            Me.Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close)) ' after Show: Mono raises Activated inside Load, a Close there breaks its MDI layout
         End If
     End Sub
     Private Sub frmIdent_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load

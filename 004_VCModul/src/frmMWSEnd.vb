@@ -133,7 +133,7 @@ Friend Class frmMWSEnd
 
     Private Sub frmMWSEnd_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
         If Cancel Then
-            Me.Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close)) ' after Show: Mono raises Activated inside Load, a Close there breaks its MDI layout
         End If
     End Sub
 

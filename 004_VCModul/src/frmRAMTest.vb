@@ -42,7 +42,7 @@ Friend Class frmRAMTest
     End Sub
 
     Private Sub frmRAMTest_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
-        If Cancel Then Me.Close()
+        If Cancel Then BeginInvoke(New MethodInvoker(AddressOf Close)) ' after Show: Mono raises Activated inside Load, a Close there breaks its MDI layout
     End Sub
 
     Private Sub CreateJobList()

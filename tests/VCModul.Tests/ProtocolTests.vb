@@ -64,24 +64,28 @@ Public Class ProtocolTests
     ''' </summary>
     <Fact>
     Public Sub Values_DecodedByDataType_AsWritten()
-        Assert.Equal("25", basCommProt.VCGetValue("00800025NL00566" & vbCr, "INTEGER"))
-        Assert.Equal("26081501", basCommProt.VCGetValue("00526081501      NL00915" & vbCr, "STRING"))
-        Assert.Equal(3.6, CDbl(basCommProt.VCGetValue("189+3.600000e+00NL01003" & vbCr, "FLOAT")), 6)
-        ' packed date: day bits 0-4, month 5-8, year - 1980 9-15; packed time: seconds / 2, minutes, hours
-        Assert.Equal("15.03.2024", basCommProt.VCGetValue("05522639NL00000" & vbCr, "DATE"))
-        Assert.Equal("13:45:30", basCommProt.VCGetValue("05528079NL00000" & vbCr, "TIME"))
-        Assert.Equal("15.03.2024  13:45:30", basCommProt.VCGetValue("0551483697583NL00000" & vbCr, "DATETIME"))
+        Using guard As New MsgBoxGuard()
+            Assert.Equal("25", basCommProt.VCGetValue("00800025NL00566" & vbCr, "INTEGER"))
+            Assert.Equal("26081501", basCommProt.VCGetValue("00526081501      NL00915" & vbCr, "STRING"))
+            Assert.Equal(3.6, CDbl(basCommProt.VCGetValue("189+3.600000e+00NL01003" & vbCr, "FLOAT")), 6)
+            ' packed date: day bits 0-4, month 5-8, year - 1980 9-15; packed time: seconds / 2, minutes, hours
+            Assert.Equal("15.03.2024", basCommProt.VCGetValue("05522639NL00000" & vbCr, "DATE"))
+            Assert.Equal("13:45:30", basCommProt.VCGetValue("05528079NL00000" & vbCr, "TIME"))
+            Assert.Equal("15.03.2024  13:45:30", basCommProt.VCGetValue("0551483697583NL00000" & vbCr, "DATETIME"))
+            ' date << 16 | time: a time after 16:00 must not carry into the date
+            Assert.Equal("29.02.2028  23:59:58", basCommProt.VCGetValue("0551616756605NL00000" & vbCr, "DATETIME"))
 
-        For Each pCase As String() In {({"INTEGER", "4711"}), ({"BYTE", "7"}), ({"LONGINT", "123456789"}),
-                                       ({"STRING", "Rheinau"}), ({"STRING20", "Messort Sued"}),
-                                       ({"DATE", "29.02.2028"}), ({"DATETIME", "29.02.2028  23:59:58"})}
-            Dim sPut As String = basCommProt.mclVCPutValue(pCase(1), pCase(0))
-            Assert.EndsWith("NS", sPut)
-            Dim sAnswer As String = "123" & Left(sPut, Len(sPut) - 2) & "NL"
-            Assert.Equal(pCase(1), basCommProt.VCGetValue(sAnswer & basCommProt.iCalculateCRC(sAnswer).ToString("00000") & vbCr, pCase(0)))
-        Next
-        Dim sFloat As String = basCommProt.mclVCPutValue("1.2345", "FLOAT")
-        Assert.Equal(1.2345, CDbl(basCommProt.VCGetValue("123" & Left(sFloat, Len(sFloat) - 2) & "NL00000" & vbCr, "FLOAT")), 6)
+            For Each pCase As String() In {({"INTEGER", "4711"}), ({"BYTE", "7"}), ({"LONGINT", "123456789"}),
+                                           ({"STRING", "Rheinau"}), ({"STRING20", "Messort Sued"})}
+                Dim sPut As String = basCommProt.mclVCPutValue(pCase(1), pCase(0))
+                Assert.EndsWith("NS", sPut)
+                Dim sAnswer As String = "123" & Left(sPut, Len(sPut) - 2) & "NL"
+                Assert.Equal(pCase(1), basCommProt.VCGetValue(sAnswer & basCommProt.iCalculateCRC(sAnswer).ToString("00000") & vbCr, pCase(0)))
+            Next
+            Dim sFloat As String = basCommProt.mclVCPutValue("1.2345", "FLOAT")
+            Assert.Equal(1.2345, CDbl(basCommProt.VCGetValue("123" & Left(sFloat, Len(sFloat) - 2) & "NL00000" & vbCr, "FLOAT")), 6)
+            Assert.Empty(guard.Shown)
+        End Using
     End Sub
 
     ''' <summary>

@@ -461,7 +461,7 @@ Friend NotInheritable Class VCFunctionSim
             sExe = Path.Combine(d.FullName, "stubs", "VCSim", "bin", "Debug", "net48", "VCSim.exe")
             d = d.Parent
         End While
-        Dim psi As New ProcessStartInfo("mono", """" & sExe & """ --pty " & Link)
+        Dim psi As New ProcessStartInfo("mono", """" & sExe & """ --pty " & Link & Environment.GetEnvironmentVariable("VCF_SIMARGS"))
         psi.UseShellExecute = False
         psi.RedirectStandardInput = True
         psi.RedirectStandardOutput = True
