@@ -64,8 +64,9 @@ Friend Class frmParamEnter
         End If
 		If Err.Number = 0 Then
 			Buttonpressed = 1
-			' OK only hides the form so the caller can still read value; Cancel closes it.
-			Hide()
+			' Closing a modal dialog only hides it, so the caller can still read value; under Mono
+			' only Close enables the windows ShowDialog disabled again.
+			Close()
 		Else
 			Beep()
 		End If

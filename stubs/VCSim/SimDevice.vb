@@ -210,6 +210,7 @@ Public Class SimDevice
                     Case -1 : sType = "VC2"
                     Case 1 : sType = "VCC"
                     Case 2 : sType = "MEC"
+                    Case 3 : sType = "KMU-C"    ' identifies as a device read over IEC only (CIECKomm)
                 End Select
                 Return sType & " V " & (iFirmware \ 100).ToString("00") & "." & (iFirmware Mod 100).ToString("00")
             Case "RIGHTS"

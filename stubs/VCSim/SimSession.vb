@@ -219,7 +219,7 @@ Public Class SimSession
             ElseIf r.sFunction = "MELDLISTDELETE" OrElse r.sFunction = "MELDSTATISTICDELETE" Then
                 Answer(sBloc)
             Else
-                Answer("809")
+                Answer("809NS")     ' frmSend takes a value up to the last N even here (VC2CODE, FACTORYNUMBER)
             End If
         Else
             Answer("803")

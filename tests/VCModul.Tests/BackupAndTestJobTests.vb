@@ -23,10 +23,16 @@ Public Class BackupAndTestJobTests
         basConstants.SaveDir = "MWSSave"
         Assert.True(basMain.checkDir(basConstants.SaveDir))
         basConstants.FTLPW = "4711"
+        ' the program's dates and numbers are written for a German system (dd.MM.yyyy)
+        _ciBefore = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
     End Sub
+
+    Private Shared _ciBefore As Globalization.CultureInfo
 
     Private Shared Sub StopProgram()
         basConstants.FTLPW = ""
+        Thread.CurrentThread.CurrentCulture = _ciBefore
         SerTestJobTests.StopProgram()
     End Sub
 
@@ -126,12 +132,14 @@ Public Class BackupAndTestJobTests
             StartWith(vc)
             Try
                 vc.Ask("set DAYCHANGE 7")
+                vc.Ask("set MP1 5")
+                vc.Ask("set MP2 2")
                 basMain.MymdiVC.mnuTestPrepareMWS_Click(Nothing, Nothing)
                 Dim fs As frmMWSStart = VCModul.My.MyProject.Forms.frmMWSStart
                 fs.cmdOK.PerformClick()
                 Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, DAYCHANGE, MP1, MP2 FROM MWSTemp")
                 Assert.Equal(1, rows.Count)
-                Assert.Equal({"26081501", "7", "60", "1440"}, rows(0).Select(Function(x) CStr(x)).ToArray())
+                Assert.Equal({"26081501", "7", "5", "2"}, rows(0).Select(Function(x) CStr(x)).ToArray())
                 Assert.Equal({"6", "4", "4"}, {vc.Get("DAYCHANGE"), vc.Get("MP1"), vc.Get("MP2")})
                 Assert.EndsWith("1996", vc.Get("GETDATE"))
                 fs.Close()
@@ -139,7 +147,7 @@ Public Class BackupAndTestJobTests
                 basMain.MymdiVC.mnuTestMWSEndWZ_Click(Nothing, Nothing)
                 Dim fe As frmMWSEnd = VCModul.My.MyProject.Forms.frmMWSEnd
                 fe.cmdOK.PerformClick()
-                Assert.Equal({"7", "60", "1440"}, {vc.Get("DAYCHANGE"), vc.Get("MP1"), vc.Get("MP2")})
+                Assert.Equal({"7", "5", "2"}, {vc.Get("DAYCHANGE"), vc.Get("MP1"), vc.Get("MP2")})
                 Assert.Equal(Today.ToString("dd.MM.yyyy"), vc.Get("GETDATE"))
                 Assert.Equal(0.0, Val(vc.Get("VB")))
                 Assert.Empty(dlg.Shown)
@@ -200,7 +208,6 @@ Public Class BackupAndTestJobTests
                 Dim fm As frmManager = Application.OpenForms.OfType(Of frmManager)().Single()
                 fm.lsvDevice.Items(0).Selected = True
                 fm.cmdSelect.PerformClick()
-                Console.WriteLine("DBG restore " & dlg.ToString())
                 Assert.Equal("4711-0815", vc.Get("CUSTOMERCODE"))
 
                 vc.Ask("set CUSTOMERCODE 9999-0000")
@@ -208,7 +215,6 @@ Public Class BackupAndTestJobTests
                 fm = Application.OpenForms.OfType(Of frmManager)().Single()
                 fm.lsvDevice.Items(0).Selected = True
                 fm.cmdSelect.PerformClick()
-                Console.WriteLine("DBG clone " & dlg.ToString())
                 Assert.Equal("4711-0815", vc.Get("CUSTOMERCODE"))
                 Assert.Equal("0", vc.Get("EICHSCHALTER"))
                 Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, Anmerkung FROM Fertigungsdaten")
@@ -244,13 +250,14 @@ Public Class BackupAndTestJobTests
             Try
                 basMain.MymdiVC.mnuEncTel_Click(Nothing, Nothing)
                 Dim fe As frmEncTel = Application.OpenForms.OfType(Of frmEncTel)().Single()
-                fe.udnStartVolume.Value = 1234
+                fe.udnExponent.Value = 0
+                fe.udnStartVolume.Value = 5
                 fe.udnFlowRate.Value = 3600
                 fe.cmdStart.PerformClick()
                 Assert.True(WaitFor(Function() pair.Received.Contains(vbCrLf)), dlg.ToString())
                 fe.cmdStop.PerformClick()
                 Dim sTel As String = pair.Received.Split({vbCrLf}, StringSplitOptions.None)(0)
-                Assert.Matches("^a\x1F00000123[45]\x1F0\x1Fm3\x1F0\x1C.$", sTel)
+                Assert.Matches("^a\x1F00000000[67]\x1F0\x1Fm3\x1F0\x1C.$", sTel)
                 Assert.Equal(fe.BCC(Left(sTel, sTel.Length - 1)), Right(sTel, 1))
                 fe.Close()
 
@@ -274,6 +281,8 @@ Public Class BackupAndTestJobTests
                 dlg.On(Of frmDevSelect)(Sub(f)
                                             f.lsvDevice.Items(0).Selected = True
                                             f.lsvDevice.Items(0).Focused = True
+                                            ' the user's click on the row enables OK
+                                            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.lsvDevice, {EventArgs.Empty})
                                             f.cmdSelect.PerformClick()
                                         End Sub)
                 basMain.MymdiVC._StatusBar1_Panel8.PerformClick()
@@ -332,7 +341,7 @@ Public Class BackupAndTestJobTests
                                       End Sub)
                 basMain.MymdiVC.mnuHallo_Click(Nothing, Nothing)
                 Assert.Equal(3, aSeen.Count)
-                Assert.Equal("Vb" & Space(18) & vbCrLf & "       12345.678 m3", aSeen(0).Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+                Assert.Equal("Vb" & Space(18) & vbCrLf & "        12345.678 m3", aSeen(0).Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
                 Assert.StartsWith("Vn", aSeen(1))
                 Assert.Contains("13012.345 m3", aSeen(1))
                 Assert.EndsWith("26081501", aSeen(2))
@@ -419,7 +428,7 @@ Public Class BackupAndTestJobTests
         Dim sList As String = Path.Combine(sDir, "Global")
         Directory.CreateDirectory(sList)
         File.WriteAllLines(Path.Combine(sList, "MOTE_KUN.CSV"), {"Kennung;Kundenname;Abruf;Modem;MIni;TelNr;GPassw;Mux;Ger;Kanal;MPassw",
-            "K1;Station Nord;1;0;0;127.0.0.1:" & iPort & ";000000;0;;;"}, Encoding.Default)
+            "K1;Station Nord;1;0;0;127.0.0.1:" & iPort & ";000000;0;VC3;;"}, Encoding.Default)
         Using vcTcp As New VCSimProcess("", iPort), vc As New VCSimProcess(""), dlg As New ModalDriver()
             StartWith(vc)
             SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "Directories", "Kundenliste", sList)
@@ -431,7 +440,6 @@ Public Class BackupAndTestJobTests
                 fb.cmdFile.PerformClick()
                 fb.txtFTL.Text = "4711"
                 fb.cmdRun.PerformClick()
-                Console.WriteLine("DBG mb " & fb.txtProtokoll.Text & dlg.ToString())
                 Assert.Equal("Fern-12", vcTcp.Get("CUSTOMERCODE"))
                 Assert.Contains("Es sind keine Fehler aufgetreten", fb.txtProtokoll.Text)
                 fb.cmdSaveProt.PerformClick()

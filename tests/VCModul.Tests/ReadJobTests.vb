@@ -133,11 +133,12 @@ Public Class ReadJobTests
     ''' Fern-Übertragung > Internet (mdivc.mnuInternet_Click) and its Verbinden button.
     ''' </summary>
     Private Shared Function ConnectInternet(ByVal iPort As Integer) As frmModemControl
-        basConstants.LastIP = "127.0.0.1"
-        basConstants.LastPort = CStr(iPort)
-        Dim f As New frmModemControl With {.IPMode = True, .remote = True}
-        f.Show()
-        f.Connect()
+        basMain.MymdiVC.mnuInternet_Click(Nothing, EventArgs.Empty)
+        Dim f As frmModemControl = Application.OpenForms.OfType(Of frmModemControl)().Last()
+        f.remote = True     ' its messages go to Message instead of a message box
+        f.txtIP.Text = "127.0.0.1"
+        f.txtPort.Text = CStr(iPort)
+        f.cmdDial.PerformClick()
         Assert.True(f.Connected, f.Message)
         Assert.Equal("TCP", basConstants.gVCPCState.sCommunication)
         Return f

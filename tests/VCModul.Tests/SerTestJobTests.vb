@@ -164,6 +164,10 @@ Public Class SerTestJobTests
                                                                  d.cboTyp.SelectedIndex = 0
                                                                  d.txtVersion.Text = "1.00"
                                                                  d.txtFactoryNumber.Text = "98765432"
+                                                                 d.txtHON.Text = "11.2"
+                                                                 d.txtRhon.Text = "0.61"
+                                                                 d.txtCO2.Text = "1.2"
+                                                                 d.txtH2.Text = "0"
                                                                  d.cmdOK.PerformClick()
                                                              End Sub),
               values As New DialogAnswer(Of frmMPEnter)(Sub(d)
@@ -196,6 +200,47 @@ Public Class SerTestJobTests
                 Assert.Equal(1, CInt(rows(0)(1)))
                 Assert.Equal({2.003, 20.1, 2.0, 20.0}, {CDbl(rows(0)(2)), CDbl(rows(0)(3)), CDbl(rows(0)(4)), CDbl(rows(0)(5))})
                 Assert.Equal(0.15, CDbl(rows(0)(6)), 6)
+                Assert.Empty(guard.Shown)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Serienprüfung of a device read over IEC only (identification KMU-C, stubs/VCSim with
+    ''' DEVICETYPE 3): frmSerTest keeps CIECKomm, takes the header from telegram 05 and the values
+    ''' of Messen from telegrams 05/07 (temperature in °C), shows the energy counters of a COR
+    ''' device and stores the point against the set values typed in.
+    ''' </summary>
+    <Fact>
+    Public Sub SerienpruefungIec_ReadsDeviceByTelegrams_StoresPoint()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard()
+            WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
+            WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
+            vc.Send("set DEVICETYPE 3")
+            vc.Send("set PRESSURE 2.004")
+            vc.Send("set TEMPERATURE 293.45")
+            StartProgram()
+            Try
+                basMain.MymdiVC.mnuTestNewSerial_Click(Nothing, EventArgs.Empty)
+                Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
+                Assert.Equal("26081501", f.FactoryNumber.Text)
+                Assert.True(f.txtEnergyStart.Visible)
+                f.PLUFT.Text = "1000"
+                f.PUeber.Text = "1"
+                f.TSoll.Text = "20"
+                f.cmdReadData.PerformClick()
+
+                Dim rows = TestData.Query(DataFile(), "SELECT m.FIRMWARE, m.CUSTOMERCODE, p.PRESSURE, p.TEMPERATURE, p.PSoll, p.PErr FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID")
+                Assert.True(rows.Count = 1, String.Join(" | ", guard.Shown))
+                Assert.StartsWith("KMU-C", CStr(rows(0)(0)))
+                Assert.Equal("4711-0815", CStr(rows(0)(1)))
+                Assert.Equal(2.004, CDbl(rows(0)(2)), 6)
+                Assert.Equal(20.3, CDbl(rows(0)(3)), 6)
+                Assert.Equal(2.0, CDbl(rows(0)(4)), 6)
+                Assert.Equal(0.2, CDbl(rows(0)(5)), 6)
                 Assert.Empty(guard.Shown)
             Finally
                 StopProgram()
