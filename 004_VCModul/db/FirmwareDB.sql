@@ -133,7 +133,7 @@ INSERT INTO FIRM100 (sFunction, sBlocNr, sState, fMWS, fEich, fFTL, fCustomer, f
 ('INPUTTYPEVB', '091', 'JOBWORK', 0, -1, -1, 0, 0, 0, -1, 0, 2000, 'Typ des Vb-Eingangs', '0=Reed, 1=Namur, 2=Encoder', 'BYTE'),
 ('KDEFAULTVALUE', '092', 'JOBWORK', 0, -1, -1, 0, -1, 0, -1, 0, 2000, 'K-Zahl Vorgabewert', '', 'FLOAT'),
 ('KERNELCURRENT', '093', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Stromaufnahme Rechenkern', 'mA', 'FLOAT'),
-('KERNELTIMERUNNING', '094', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Laufzeit Rechenkern', 's/min', 'INTEGER'),
+('KERNELTIMERUNNING', '094', 'JOBWORK', 0, -1, -1, -1, -1, -1, -1, 0, 2000, 'Laufzeit Rechenkern', 's/min', 'INTEGER'),
 ('KVALUE', '095', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 2000, 'Kompressibilitätszahl K', '', 'FLOAT'),
 ('LEADINGZEROS', '096', 'JOBWORK', 0, -1, -1, -1, -1, -1, -1, 0, 2000, 'Führende Nullen in der Anzeige', '', 'BYTE'),
 ('MELDLIST', '097', 'JOBWORK', 0, 0, 0, 0, 0, 0, -1, 0, 3000, 'Meldungsliste', 'Abfrage 099NL, dann Folgeeinträge', 'MELDLIST'),

@@ -211,6 +211,10 @@ Public Class BackupAndTestJobTests
                 Assert.Equal("4711-0815", vc.Get("CUSTOMERCODE"))
 
                 vc.Ask("set CUSTOMERCODE 9999-0000")
+                vc.Ask("set BOARDNUMBER PL-NEU-01")
+                vc.Ask("set PSENSB00 0.5")
+                ' the manufacturer password the program sends for cloning
+                vc.Ask("set PASSWORDCHANGEFTL FTL1")
                 basMain.MymdiVC.mnuDataClone_Click(Nothing, Nothing)
                 fm = Application.OpenForms.OfType(Of frmManager)().Single()
                 fm.lsvDevice.Items(0).Selected = True
@@ -220,6 +224,9 @@ Public Class BackupAndTestJobTests
                 Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, Anmerkung FROM Fertigungsdaten")
                 Assert.Equal(1, rows.Count)
                 Assert.Equal("26081501", CStr(rows(0)(0)))
+                Assert.EndsWith(": PL-NEU-01", CStr(rows(0)(1)))
+                Assert.Equal("PL-NEU-01", vc.Get("BOARDNUMBER"))
+                Assert.Equal(0.0, Val(vc.Get("PSENSB00")))
 
                 Invoke(basMain.MymdiVC, "mnuSensorExport_Click", Nothing, EventArgs.Empty)
                 fm = Application.OpenForms.OfType(Of frmManager)().Single()
@@ -341,6 +348,7 @@ Public Class BackupAndTestJobTests
                                       End Sub)
                 basMain.MymdiVC.mnuHallo_Click(Nothing, Nothing)
                 Assert.Equal(3, aSeen.Count)
+                Assert.True(basMain.MymdiVC.Enabled)
                 Assert.Equal("Vb" & Space(18) & vbCrLf & "        12345.678 m3", aSeen(0).Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
                 Assert.StartsWith("Vn", aSeen(1))
                 Assert.Contains("13012.345 m3", aSeen(1))

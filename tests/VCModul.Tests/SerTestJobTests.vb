@@ -83,7 +83,15 @@ Public Class SerTestJobTests
               dpi As New SerialStandIn("SerialNormale", "--type dpi620"), vcRef As New SerialStandIn("VCSim", ""),
               guard As New MsgBoxGuard()
             AssignReferences(vc, mc5, dpi, vcRef)
+            ' temperature from the MC6 calibrator on USB (stubs/MC6Sim) instead of the MC5
+            Dim sValues As String = Path.Combine(basMain.DataDir, "mc6.txt")
+            File.WriteAllText(sValues, "pressure=101.325" & vbLf & "temperature=21.5" & vbLf)
+            Environment.SetEnvironmentVariable("MIRAREN_USB_STANDIN", FindUp(Path.Combine("stubs", "MC6Sim", "bin", "Debug", "net48", "MC6Sim.dll")))
+            Environment.SetEnvironmentVariable("MC6SIM_VALUES", sValues)
+            WriteDevice(4, "MC6 (100001)", 7, "0", "0", "1", "", "")
+            WriteIni(basMain.GetVCIniFile(), "Zuordnung", "Normal3", "device4")
             StartProgram()
+            basPrfConst.SearchBeamexMC6Devices(True)
             Try
                 basMain.MymdiVC.mnuTestNewSerial_Click(Nothing, EventArgs.Empty)
                 Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
@@ -96,12 +104,13 @@ Public Class SerTestJobTests
                 Assert.True(f.ckbPVerw.Visible)
                 f.ckbPVerw.CheckState = CheckState.Checked
 
-                Dim rows = TestData.Query(DataFile(), "SELECT m.UID, m.Art, p.PRESSURE, p.PSoll, p.PVerw FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
+                Dim rows = TestData.Query(DataFile(), "SELECT m.UID, m.Art, p.PRESSURE, p.PSoll, p.PVerw, p.TSoll FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
                 Assert.True(rows.Count = 2, String.Join(" | ", guard.Shown))
                 Assert.Equal(CStr(rows(0)(0)), CStr(rows(1)(0)))
                 Assert.Equal(1, CInt(rows(0)(1)))
                 Assert.Equal({2.0, 4.0}, rows.Select(Function(x) Math.Round(CDbl(x(2)), 4)).ToArray())
                 Assert.Equal({1.998, 3.998}, rows.Select(Function(x) Math.Round(CDbl(x(3)), 4)).ToArray())
+                Assert.Equal({21.5, 21.5}, rows.Select(Function(x) Math.Round(CDbl(x(5)), 3)).ToArray())
                 Assert.Equal({False, True}, rows.Select(Function(x) CBool(x(4))).ToArray())
                 f.cmdEnd.PerformClick()
 
@@ -110,6 +119,14 @@ Public Class SerTestJobTests
                 Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
             Finally
                 StopProgram()
+                If basPrfConst.FMC6Devices IsNot Nothing Then
+                    For Each pDevice As ZenriTec.BeamexDevice In basPrfConst.FMC6Devices
+                        pDevice.Disconnect()
+                    Next
+                End If
+                basPrfConst.FMC6Devices = Nothing
+                Environment.SetEnvironmentVariable("MIRAREN_USB_STANDIN", Nothing)
+                Environment.SetEnvironmentVariable("MC6SIM_VALUES", Nothing)
             End Try
         End Using
     End Sub
@@ -351,7 +368,18 @@ Public Class SerTestJobTests
         basMain.MymdiVC.Dispose()
         basMain.MymdiVC = Nothing
         basConstants.FTLLizenz = ""
+        basConstants.gVCPCState.sCommunication = Nothing   ' as at start; [CommunicationVC2Modul] Manuell only sets it
+        frmManager.iDocCount = 0   ' frmSerTest's own (never shown) frmDocument counts down as it closes with the main window
     End Sub
+
+    Private Shared Function FindUp(ByVal sRel As String) As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While d IsNot Nothing AndAlso Not File.Exists(Path.Combine(d.FullName, sRel))
+            d = d.Parent
+        End While
+        Assert.True(d IsNot Nothing, sRel & " is not built")
+        Return Path.Combine(d.FullName, sRel)
+    End Function
 
     Friend Shared Function DataFile() As String
         Return Path.Combine(basMain.DataDir, "Daten.mdb")

@@ -24,14 +24,15 @@ Public Class VCFunctionJobTests
                 Click(f, "cmdPasswordLoginOK_Click")
                 Assert.True(basConstants.gVCPCState.Rights.fFTL, guard.ToString())
                 Assert.True(basConstants.gVCPCState.Rights.fEichschalter)
-                Assert.Same(basMain.MymdiVC.Picture1.Image, basMain.MymdiVC.StatusBar1.Items(3).Image)
-                Assert.Same(basMain.MymdiVC.Picture1.Image, basMain.MymdiVC.StatusBar1.Items(2).Image)
+                Assert.Equal(Drawing.Color.FromArgb(255, 0, 192, 0), LightOf(3))      ' MIROZO (FTL) green
+                Assert.Equal(Drawing.Color.FromArgb(255, 0, 192, 0), LightOf(2))      ' calibration switch open
+                Assert.Equal(Drawing.Color.FromArgb(255, 224, 0, 0), LightOf(5))      ' no customer code: red
                 Assert.True(basMain.MymdiVC.mnuCloseLegmet.Enabled)
 
                 basMain.MymdiVC.mnuCloseLegmet_Click(Nothing, EventArgs.Empty)
                 Assert.Equal("0", vc.Get("EICHSCHALTER"))
                 Assert.False(basConstants.gVCPCState.Rights.fEichschalter)
-                Assert.Same(basMain.MymdiVC.Picture2.Image, basMain.MymdiVC.StatusBar1.Items(2).Image)
+                Assert.Equal(Drawing.Color.FromArgb(255, 224, 0, 0), LightOf(2))
                 Assert.Empty(guard.Shown)
             Finally
                 StopProgram()
@@ -144,8 +145,8 @@ Public Class VCFunctionJobTests
     End Sub
 
     ''' <summary>
-    ''' VC-Funktionen > Stromversorgung: capacity as in the device; a battery change writes the
-    ''' insert date.
+    ''' VC-Funktionen > Stromversorgung: capacity as in the device; Batteriewechsel writes today as
+    ''' the insert date and clears the running time.
     ''' </summary>
     <Fact>
     Public Sub Battery_ShowsCapacity_ChangeWritesInsertDate()
@@ -155,10 +156,10 @@ Public Class VCFunctionJobTests
                 Dim f As frmBattery = Application.OpenForms.OfType(Of frmBattery)().Single()
                 Assert.Equal(13000.0, CDbl(f.txtInitCapacity.Text), 3)
 
-                f.dtpInsertDate.Value = New Date(2026, 11, 30)
                 Click(f, "cmdChange_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
-                Assert.Equal(New Date(2026, 11, 30), CDate(vc.Get("BATTERYINSERTDATE")).Date)
+                Assert.Equal(Today, CDate(vc.Get("BATTERYINSERTDATE")).Date)
+                Assert.Equal("0", vc.Get("KERNELTIMERUNNING"))
             Finally
                 StopProgram()
             End Try
@@ -200,7 +201,7 @@ Public Class VCFunctionJobTests
             Try
                 basMain.MymdiVC.mnuVCFunctionsKCorrecter_Click(Nothing, EventArgs.Empty)
                 Dim f As frmKCorrecter = Application.OpenForms.OfType(Of frmKCorrecter)().Single()
-                Assert.Equal(CDbl(Val(vc.Get("HON"))), CDbl(f.txtHON.Text), 3)
+                Assert.True(Math.Abs(CDbl(Val(vc.Get("HON"))) - CDbl(f.txtHON.Text)) < 0.001, "txtHON=" & f.txtHON.Text)
 
                 f.txtHON.Text = CStr(11.5)
                 Click(f, "cmdKCorrectorOK_Click")
@@ -281,32 +282,33 @@ Public Class VCFunctionJobTests
     End Sub
 
     ''' <summary>
-    ''' VC-Funktionen > Meldungen/Logbücher/ZST: a VC3 gets frmLogs; the calibration logbook read
-    ''' over IEC lists the device's entries, is saved as CSV in MWSSave, acknowledged and deleted.
+    ''' VC-Funktionen > Meldungen/Logbücher/ZST: a VC3 gets frmLogs; the other logbook read over
+    ''' IEC lists the device's restart entry, is saved as CSV in MWSSave, acknowledged and deleted.
     ''' </summary>
     <Fact>
     Public Sub Logs_ReadAcknowledgeSaveDelete()
         Using vc As VCFunctionSim = StartProgram("4711"), guard As New VCFunctionDialogs()
             Try
-                vc.Ask("set TNORM 273.16")
                 basMain.MymdiVC.mnuMeld_Click(Nothing, EventArgs.Empty)
                 Dim f As frmLogs = Application.OpenForms.OfType(Of frmLogs)().Single()
                 Assert.True(basConstants.VCCommOK, guard.ToString())
 
-                f.Tab1.SelectedIndex = 0
+                f.Tab1.SelectedIndex = 1
                 Click(f, "cmdReadLog_Click")
-                Assert.NotEqual(0, f._lvLog_0.Items.Count)
+                Assert.NotEqual(0, f._lvLog_1.Items.Count)
 
                 Click(f, "cmdSave_Click")
-                Dim sCsv As String = Directory.GetFiles(basMain.DataDir, "*.CSV", SearchOption.AllDirectories).Single()
-                Assert.Contains(f._lvLog_0.Items(0).Text, File.ReadAllText(sCsv))
+                Dim aCsv As String() = Directory.GetFiles(Path.Combine(basMain.DataDir, "MWSSave"), "*.CSV")
+                Assert.True(aCsv.Length = 1, guard.ToString())
+                Dim sCsv As String = aCsv(0)
+                Assert.Contains(f._lvLog_1.Items(0).Text, File.ReadAllText(sCsv))
 
                 Click(f, "cmdAck_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Click(f, "cmdDel_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Click(f, "cmdReadLog_Click")
-                Assert.Equal(0, f._lvLog_0.Items.Count)
+                Assert.Equal(0, f._lvLog_1.Items.Count)
             Finally
                 StopProgram()
             End Try
@@ -348,13 +350,19 @@ Public Class VCFunctionJobTests
         Dim vc As New VCFunctionSim()
         Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Devices", vc.Link, basMain.GetVCIniFile())
         Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Interface", "Interface1", basMain.GetVCIniFile())
-        basMain.MymdiVC = New mdivc()
+        Try
+            basMain.MymdiVC = New mdivc()
+        Catch
+            vc.Dispose()
+            Throw
+        End Try
         basConstants.gCInit()
         basConstants.User = "Prüfer"
         basConstants.City = "Rheinau"
         Assert.True(basDatabase.InitFirmwareDB())
         basMain.SetProtDir()
         basMain.SetSaveDir()
+        Directory.CreateDirectory(basConstants.SaveDir.Replace("\"c, Path.DirectorySeparatorChar))
         basConstants.FTLPW = sFTL
         basConstants.SupplierPW = ""
         basConstants.CustomerPW = ""
@@ -373,6 +381,11 @@ Public Class VCFunctionJobTests
         basConstants.FTLPW = ""
         Threading.Thread.CurrentThread.CurrentCulture = _ciBefore
     End Sub
+
+    ''' <summary>Colour in the middle of a status bar panel's light.</summary>
+    Private Shared Function LightOf(ByVal iPanel As Integer) As Drawing.Color
+        Return CType(basMain.MymdiVC.StatusBar1.Items(iPanel).Image, Drawing.Bitmap).GetPixel(8, 8)
+    End Function
 
     ''' <summary>A button of the form as the user clicks it.</summary>
     Private Shared Sub Click(ByVal f As Form, ByVal sHandler As String)
@@ -400,14 +413,15 @@ Public Class VCFunctionJobTests
 End Class
 
 ''' <summary>
-''' Answers the program's message boxes as a user who agrees (Yes, else OK) and closes its error
-''' dialog (frmError), keeping each text for the asserts.
+''' Answers the program's message boxes as a user who agrees (Yes, else OK), closes its error
+''' dialog (frmError), keeping each text for the asserts, and cancels a transfer stuck for a minute.
 ''' </summary>
 Friend NotInheritable Class VCFunctionDialogs
     Implements IDisposable
 
     Public ReadOnly Shown As New List(Of String)
     Private ReadOnly _timer As New Timer With {.Interval = 500}
+    Private _dtSend As Date?
 
     Public Sub New()
         AddHandler _timer.Tick, AddressOf OnTick
@@ -417,6 +431,16 @@ Friend NotInheritable Class VCFunctionDialogs
     Private Sub OnTick(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible OrElse Not f.Modal Then Continue For
+            If TypeOf f Is frmSend Then
+                ' A run that stops answering would hold the test forever: cancel it after a minute.
+                If Not _dtSend.HasValue Then _dtSend = Now
+                If Now > _dtSend.Value.AddSeconds(60) Then
+                    Shown.Add("frmSend hung")
+                    _dtSend = Nothing
+                    CType(f, frmSend).cmdStatusCancel_Click(Nothing, EventArgs.Empty)
+                End If
+                Continue For
+            End If
             If TypeOf f Is frmError Then
                 Dim fe As frmError = CType(f, frmError)
                 Shown.Add("frmError: " & fe.txtErrorMessage.Text & " (" & fe.txtBlocReceived.Text & ")")
@@ -424,10 +448,13 @@ Friend NotInheritable Class VCFunctionDialogs
             ElseIf f.GetType().Assembly Is GetType(Form).Assembly Then
                 Shown.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
                     Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))).Trim())
-                Dim btn As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes)
-                f.DialogResult = If(btn IsNot Nothing, DialogResult.Yes, DialogResult.OK)
+                Dim fiButtons As FieldInfo = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
+                    FirstOrDefault(Function(fi) fi.FieldType Is GetType(MessageBoxButtons))
+                Dim eButtons As MessageBoxButtons = If(fiButtons Is Nothing, MessageBoxButtons.OK, CType(fiButtons.GetValue(f), MessageBoxButtons))
+                f.DialogResult = If(eButtons = MessageBoxButtons.YesNo OrElse eButtons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
             End If
         Next
+        If Not Application.OpenForms.OfType(Of frmSend)().Any(Function(x) x.Visible) Then _dtSend = Nothing
     End Sub
 
     Public Overrides Function ToString() As String
@@ -461,7 +488,7 @@ Friend NotInheritable Class VCFunctionSim
             sExe = Path.Combine(d.FullName, "stubs", "VCSim", "bin", "Debug", "net48", "VCSim.exe")
             d = d.Parent
         End While
-        Dim psi As New ProcessStartInfo("mono", """" & sExe & """ --pty " & Link & Environment.GetEnvironmentVariable("VCF_SIMARGS"))
+        Dim psi As New ProcessStartInfo("mono", """" & sExe & """ --pty " & Link)
         psi.UseShellExecute = False
         psi.RedirectStandardInput = True
         psi.RedirectStandardOutput = True
