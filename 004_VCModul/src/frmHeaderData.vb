@@ -161,13 +161,14 @@ Friend Class frmHeaderData
 
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 		If IsNumeric(ConvertDecimalSeparator(txtTNorm.Text)) Then
-			' TNorm must be numeric and non-zero. Closing the dialog leaves it undisposed, so the
-			' caller can still read the fields and Buttonpressed.
+			' TNorm must be numeric and non-zero. OK hides rather than closes, so the caller can
+			' still read the fields and Buttonpressed.
 			If CSng(ConvertDecimalSeparator(txtTNorm.Text)) = 0 Then
 				MsgBox("TNorm darf nicht 0 oder leer sein!")
 			Else
 				Buttonpressed = 1
-				Me.Close()
+				Me.Hide()
+				For Each f As Form In Application.OpenForms : f.Enabled = True : Next ' Mono enables the windows ShowDialog disabled only on Close
 			End If
 		Else
 			MsgBox("TNorm darf nicht 0 oder leer sein!")

@@ -14,14 +14,15 @@ Friend Class frmMPEnter
 	Public VN As Double
 	Public Energy As Double
 	''' <summary>
-	''' 0 until a button is used (reset on Load), 1 for OK, 2 for Cancel. The dialog is closed, not
-	''' disposed, so the caller reads the fields afterwards.
+	''' 0 until a button is used (reset on Load), 1 for OK, 2 for Cancel. The form only hides, so
+	''' the caller reads the fields afterwards.
 	''' </summary>
 	Public Buttonpressed As Short
 
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 
-		Me.Close()
+		Me.Hide()
+		For Each f As Form In Application.OpenForms : f.Enabled = True : Next ' Mono enables the windows ShowDialog disabled only on Close
 		Buttonpressed = 2
 
 	End Sub
@@ -42,7 +43,8 @@ Friend Class frmMPEnter
 		' its message, while fields converted before it keep their new values.
 		If Err.Number = 0 Then
 			Buttonpressed = 1
-			Me.Close()
+			Me.Hide()
+			For Each f As Form In Application.OpenForms : f.Enabled = True : Next ' Mono enables the windows ShowDialog disabled only on Close
 		Else
 			MsgBox(Err.Description)
 			Beep()

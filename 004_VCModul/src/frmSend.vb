@@ -50,8 +50,10 @@ Friend Class frmSend
     End Sub
 
     Private Sub frmSend_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
-        ' A run ends with Hide; under Mono only Close enables the windows ShowDialog disabled again.
-        If Not Visible AndAlso Modal Then Close()
+        ' A run ends with Hide, but Mono enables the windows ShowDialog disabled only on Close.
+        If Not Visible AndAlso Modal Then
+            For Each f As Form In Application.OpenForms : f.Enabled = True : Next
+        End If
         ' Activated fires whenever the form regains focus, but the job list is only started while
         ' FirstActivation is set. It is cleared once PowerUp has connected.
         If FirstActivation AndAlso Visible Then

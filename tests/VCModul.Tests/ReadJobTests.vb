@@ -25,7 +25,7 @@ Public Class ReadJobTests
             StartProgram()
             Try
                 basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
-                Assert.True(basConstants.VCCommOK, String.Join(" | ", guard.Shown))
+                Assert.True(basConstants.VCCommOK, basConstants.gVCPCState.sCommunication & " " & basMain.MymdiVC.FCOMVC.Tag & ": " & String.Join(" | ", guard.Shown))
                 vc.Send("set MEASUREPLACE Messort Sued")
                 vc.Send("set PRESSURE 1.2345")
                 basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
@@ -121,6 +121,7 @@ Public Class ReadJobTests
     Private Shared Sub StartProgram()
         basMain.MymdiVC = New mdivc()
         basConstants.gCInit()
+        basConstants.gVCPCState.sCommunication = ""     ' as a fresh start has it: the serial line
         basConstants.User = "Prüfer"
         basConstants.City = "Rheinau"
         Assert.True(basDatabase.InitFirmwareDB())
