@@ -68,10 +68,13 @@ Friend Class frmCommLog
         If sMsg = "" Then Exit Sub
         ' Trims before adding, so the list holds at most 10001 lines; with 10001 stored, one is
         ' dropped and the new one makes 10001 again.
-        While _pAllLines.Count > 10000
-            _pAllLines.RemoveAt(0)
-        End While
-        _pAllLines.Add(sMsg)
+        ' Lines come from the ports' reader threads too, so the list is changed and read under a lock.
+        SyncLock _pAllLines
+            While _pAllLines.Count > 10000
+                _pAllLines.RemoveAt(0)
+            End While
+            _pAllLines.Add(sMsg)
+        End SyncLock
         Me.ShowLogData()
     End Sub
 
@@ -84,7 +87,9 @@ Friend Class frmCommLog
                       ' Distinct keeps each message at its first position, so a repeated message
                       ' does not move back to the top. Blank and whitespace lines are only hidden
                       ' here; they stay in the stored list.
-                      Me._pLines = Me._pAllLines.Where(Function(s) Not String.IsNullOrWhiteSpace(s)).Distinct.ToList()
+                      SyncLock _pAllLines
+                          Me._pLines = Me._pAllLines.Where(Function(s) Not String.IsNullOrWhiteSpace(s)).Distinct.ToList()
+                      End SyncLock
                       Me.btnSave.Enabled = _pLines.Count > 0
                       Me.btnDel.Enabled = _pLines.Count > 0
                       Me.FilterList()
