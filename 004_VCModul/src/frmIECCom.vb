@@ -117,7 +117,7 @@ Friend Class frmIECCom
 						ReceiveBuf = ""
 						TelNr = "22read"
 					End If
-					If Not gVCPCState.VCCode.fIECfix And Not BaudChanged Then
+					If Not gVCPCState.VCCode.fIECfix And Not BaudChanged And gVCPCState.sCommunication <> "TCP" Then ' TCP has no port (myComm) to switch
 						' The character after "/FTL" picks the baud rate: B=1200, C=2400, D=4800.
 						' BaudChanged makes the switch happen only once per session.
 						Select Case Mid(txtSave.Text, InStr(txtSave.Text, "/FTL") + 4, 1)
