@@ -81,8 +81,7 @@ Friend Class frmIECCom
 		InitDataTimer(False)
 		Timer1.Enabled = False
 		If gVCPCState.sCommunication <> "Modem" Then MymdiVC.ClosePort()
-		Close() ' ends ShowDialog before Dispose; a modal form only disposed leaves the other windows disabled under Mono
-		MyBase.Dispose()
+		Close() ' ends ShowDialog; its caller reads the result and closes it (under Mono a dialog disposed here never returns)
 		_HandleMethod = Nothing
 		_HandleVCNormal = Nothing
 	End Sub

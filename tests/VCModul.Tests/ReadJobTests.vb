@@ -76,6 +76,33 @@ Public Class ReadJobTests
     End Sub
 
     ''' <summary>
+    ''' VC-Funktionen > Meldungen/Logbücher over TCP: the IEC read (frmIECCom's TCP branch, fed by
+    ''' basVCTCP's poller) ends with the device's entries, and a second read after it still ends.
+    ''' </summary>
+    <Fact>
+    Public Sub LogbookRead_OverInternetConnection_EndsWithEntries()
+        TestData.NewDataDir()
+        Dim iPort As Integer = FreePort()
+        Using vc As New SerialStandIn("VCSim", "--tcp " & iPort), guard As New MsgBoxGuard()
+            StartProgram()
+            Dim f As frmModemControl = ConnectInternet(iPort)
+            Try
+                basMain.MymdiVC.mnuMeld_Click(Nothing, EventArgs.Empty)
+                Dim fLogs As frmLogs = Application.OpenForms.OfType(Of frmLogs)().Single()
+                fLogs.Tab1.SelectedIndex = 1
+                For i As Integer = 1 To 2
+                    fLogs.GetType().GetMethod("cmdReadLog_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(fLogs, {Nothing, EventArgs.Empty})
+                    Assert.True(fLogs._lvLog_1.Items.Count > 0, String.Join(" | ", guard.Shown))
+                Next
+                Assert.Contains("Neustart", fLogs._lvLog_1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))
+            Finally
+                f.cmdHangup_Click(Nothing, EventArgs.Empty)
+                SerTestJobTests.StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A device that takes the connection and never answers: after PowerUp's tries and the baud
     ''' search the run ends in the program's message, and no readout is stored.
     ''' </summary>
