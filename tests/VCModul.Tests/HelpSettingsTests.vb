@@ -278,6 +278,7 @@ Public Class HelpSettingsTests
                 Assert.Equal("9600", basConstants.ComSettings.sBaudrate(basConstants.gVCPCState.iIndexBaudrate + 1))
             Finally
                 StopMain()
+                basConstants.gVCPCState.sCommunication = Nothing   ' manual mode must not reach the tests after this one
             End Try
             Assert.True(guard.Shown.All(Function(x) x.Contains("Keine Schnittstelle")), guard.ToString())
         End Using
