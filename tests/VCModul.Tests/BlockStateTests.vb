@@ -33,13 +33,7 @@ Public Class BlockStateTests
                     Thread.Sleep(20)
                 End While
                 Assert.Contains("frmError: Unbekannte Blocknummer (801", dlg.ToString())
-                fx.Close()
             Finally
-                ' The error window must not outlive this test.
-                For Each f As Form In Application.OpenForms.OfType(Of frmError)().ToList()
-                    f.Close()
-                Next
-                Application.DoEvents()
                 Thread.CurrentThread.CurrentCulture = ciBefore
                 SerTestJobTests.StopProgram()
             End Try
