@@ -1,4 +1,4 @@
-Imports System.Diagnostics
+﻿Imports System.Diagnostics
 Imports System.Reflection
 Imports System.Windows.Forms
 
@@ -24,7 +24,8 @@ Public Class ReportTests
     ''' </summary>
     Friend Shared Sub SetEntryAssembly()
         If Assembly.GetEntryAssembly() IsNot Nothing Then Return
-        ' My.Application.Info keeps the program's assembly it takes (without an entry assembly) now.
+        ' My.Application.Info keeps the assembly that first reads it (without an entry assembly): the program's log does.
+        MyLogging.WriteLog("Report test", "INFO")
         Assert.Equal("VCModul", VCModul.My.MyProject.Application.Info.AssemblyName)
         Dim sDir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "vcmodul-host-" & Guid.NewGuid().ToString("N"))).FullName
         Dim ab As Emit.AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("VCModulTestHost"), Emit.AssemblyBuilderAccess.Save, sDir)

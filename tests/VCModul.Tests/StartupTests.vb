@@ -1,4 +1,4 @@
-Imports System.Windows.Forms
+﻿Imports System.Windows.Forms
 
 ''' <summary>
 ''' Main's start-up path, the language switch of the main window and the program's ini access, each on a
@@ -139,6 +139,10 @@ Public Class StartupTests
                 Assert.Equal("&File", w.mnuFile.Text)
                 Assert.Equal("E&xit", w.mnuFileEnd.Text)
                 Assert.Equal("Basic", basConstants.FTLLizenz)
+                Using u As New frmUser()
+                    Assert.Equal("User input", u.Text)
+                    Assert.Equal("&Cancel", u.cmd_Cancel.Text)
+                End Using
 
                 basMain.ChangeLng(1)
                 Assert.Equal("&Datei", w.mnuFile.Text)
