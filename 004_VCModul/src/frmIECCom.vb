@@ -73,7 +73,7 @@ Friend Class frmIECCom
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		If gVCPCState.sCommunication <> "Modem" Then MymdiVC.ClosePort()
 		Cancel = True
-		Me.Hide()
+		Close()
 	End Sub
 	
 	Private Sub Finish()

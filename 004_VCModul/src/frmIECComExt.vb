@@ -83,7 +83,7 @@ Friend Class frmIECComExt
             MymdiVC.ClosePort()
         End If
         _HandleMethod = Nothing
-        Me.Hide()
+        Close() ' a hidden modal dialog does not give its owner back under Mono
     End Sub
     Public Sub Receive(ByVal sInput As [String])
         Dim baudrate As String = ""

@@ -1,4 +1,4 @@
-Imports System.Collections.Concurrent
+﻿Imports System.Collections.Concurrent
 Imports System.Reflection
 Imports System.Text
 Imports System.Threading
@@ -302,7 +302,8 @@ Public Class BackupAndTestJobTests
     End Sub
 
     ''' <summary>
-    ''' Prüfung > PMD-Datei laden: an IEC device (MEC) gets the coefficients of its sensor's PMD file.
+    ''' Prüfung > PMD-Datei laden: an IEC device (MEC) gets the coefficients of its sensor's PMD file, and the
+    ''' program is usable after it.
     ''' </summary>
     <Fact>
     Public Sub LoadPmd_WritesSensorFileIntoIecDevice()
@@ -321,6 +322,7 @@ Public Class BackupAndTestJobTests
                 Assert.Equal(0.98, Val(vc.Get("PSENSB01")))
                 Assert.Equal(-0.5, Val(vc.Get("PSENSB10")))
                 Assert.Equal(2, dlg.Shown.Count)
+                Assert.True(fl.Enabled AndAlso basMain.MymdiVC.Enabled) ' the IEC dialog gave its owners back
                 fl.Close()
             Finally
                 StopProgram()
