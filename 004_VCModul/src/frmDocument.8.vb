@@ -64,7 +64,7 @@ Partial Friend Class frmDocument
 
     ''' <summary>
     ''' Print button with the text view: cmdPrint_Click's WebBrowser calls do nothing there. Like
-    ''' there, PrintPrompt = 1 (the default) shows the print preview first.
+    ''' there, PrintPrompt = 1 (the default) shows the print preview first; its printer button prints.
     ''' </summary>
     Private Sub cmdPrint_TextView(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdPrint.Click
         If txtDocument Is Nothing Then Exit Sub
@@ -77,6 +77,11 @@ Partial Friend Class frmDocument
                 If basSystem.ReadPrivateProfileString(basMain.GetVCIniFile(), "Einstellungen", "PrintPrompt", "1", True) = "1" Then
                     Using dlg As New PrintPreviewDialog
                         dlg.Document = pd
+                        dlg.ClientSize = New Size(800, 600)
+                        ' Mono's preview (a ToolBar) leaves its printer button without action: it prints here.
+                        For Each tb As ToolBar In dlg.Controls.OfType(Of ToolBar)()
+                            AddHandler tb.ButtonClick, Sub(s, ev) If ev.Button Is tb.Buttons(0) Then pd.Print()
+                        Next
                         dlg.ShowDialog(Me)
                     End Using
                 Else

@@ -141,16 +141,16 @@ Public Class DocumentTests
     End Sub
 
     ''' <summary>
-    ''' A document's Drucken with PrintPrompt=0 prints straight to the default printer; the printed page
-    ''' holds the document's data (the printer stand-in of scripts/printer.sh writes it as PDF).
+    ''' A document's Drucken with the default PrintPrompt=1 shows the pages in the print preview, whose printer
+    ''' button prints them to the default printer; the printed page holds the document's data (the printer
+    ''' stand-in of scripts/printer.sh writes it as PDF).
     ''' </summary>
     <Fact>
-    Public Sub DocumentPrint_ReachesDefaultPrinter()
+    Public Sub DocumentPrint_FromPreviewReachesDefaultPrinter()
         Dim sOut As String = PrinterOutputFolder()
         StartProgram()
-        Using guard As New DialogGuard()
+        Using dlg As New ModalDriver()
             Try
-                Kernel32.WritePrivateProfileString("Einstellungen", "PrintPrompt", "0", basMain.GetVCIniFile())
                 Dim sUID As String = StoreReadout("66666666", "2026-08-02 08:15:00", "Druckort")
                 Dim frm As New frmManager
                 frm.Show()
@@ -159,6 +159,11 @@ Public Class DocumentTests
                 Dim doc As frmDocument = Application.OpenForms.OfType(Of frmDocument)().Single()
 
                 Dim aBefore As String() = Directory.GetFiles(sOut, "*.pdf")
+                dlg.On(Of PrintPreviewDialog)(Sub(p)
+                                                  Dim tb As ToolBar = p.Controls.OfType(Of ToolBar)().Single()
+                                                  GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+                                                  p.Close()
+                                              End Sub)
                 doc.cmdPrint.PerformClick()
                 Dim sPdf As String = WaitForNewPdf(sOut, aBefore)
                 Dim sText As String = ReportTests.PdfText(sPdf)
@@ -167,7 +172,7 @@ Public Class DocumentTests
             Finally
                 StopProgram()
             End Try
-            Assert.Empty(guard.Shown)
+            Assert.Empty(dlg.Shown)
         End Using
     End Sub
 

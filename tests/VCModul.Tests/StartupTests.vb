@@ -1,4 +1,4 @@
-﻿Imports System.Windows.Forms
+Imports System.Windows.Forms
 
 ''' <summary>
 ''' Main's start-up path, the language switch of the main window and the program's ini access, each on a
