@@ -21,6 +21,8 @@ mkdir -p "$mirozo/Global/Vorlagen" "$mirozo/PDF-Ausdrucke/MWSEich_Protokolle/XML
 cp -n "$root/004_VCModul/src/Vorlagen/Betriebsdatenblatt.xml" "$mirozo/Global/Vorlagen/"
 cp -n "$root/004_VCModul/src/Vorlagen/210444_KMU-C_20221117_Eich.xml" "$mirozo/PDF-Ausdrucke/MWSEich_Protokolle/XML/"
 export MONO_IOMAP=all
+# Files the program shows outside itself (help, saved log, PDF) go to the desktop opener stand-in.
+export PATH="$root/stubs/DesktopOpen:$PATH"
 # The program writes and reads dates and numbers in the German form (dd.MM.yyyy) its users run it in.
 export LANG="${VCMODUL_LANG:-de_DE.UTF-8}"
 cd "$(dirname "$exe")"

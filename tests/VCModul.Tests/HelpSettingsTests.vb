@@ -9,25 +9,35 @@ Imports System.Windows.Forms
 Public Class HelpSettingsTests
 
     ''' <summary>
-    ''' An xdg-open first on PATH that notes the file it is asked to open, as the desktop's opener
-    ''' would open it. Returns the note file.
+    ''' The desktop opener stand-in of stubs/DesktopOpen first on PATH, as scripts/start.sh puts it.
     ''' </summary>
-    Friend Shared Function FakeOpener(ByVal sDir As String) As String
-        Dim sBin As String = Directory.CreateDirectory(Path.Combine(sDir, "bin")).FullName
-        Dim sNote As String = Path.Combine(sDir, "opened.txt")
-        File.WriteAllText(Path.Combine(sBin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & sNote & "'" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(sBin, "xdg-open") & """").WaitForExit()
+    Friend Shared Sub UseDesktopOpener()
+        Dim sBin As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "DesktopOpen"))
         Environment.SetEnvironmentVariable("PATH", sBin & ":" & Environment.GetEnvironmentVariable("PATH"))
-        Return sNote
+    End Sub
+
+    ''' <summary>
+    ''' How many of the screen's windows (xwininfo) have the title sTitle, once iCount do or after 10 s.
+    ''' </summary>
+    Friend Shared Function WaitForWindows(ByVal sTitle As String, ByVal iCount As Integer) As Integer
+        Dim iFound As Integer = 0
+        For i As Integer = 1 To 50
+            Dim psi As New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+            Using p As Process = Process.Start(psi)
+                iFound = p.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.None).Count(Function(s) s.Contains("""" & sTitle & """"))
+                p.WaitForExit()
+            End Using
+            If iFound >= iCount Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Return iFound
     End Function
 
-    Friend Shared Function WaitForLines(ByVal sFile As String, ByVal iCount As Integer) As String()
-        For i As Integer = 1 To 50
-            If File.Exists(sFile) AndAlso File.ReadAllLines(sFile).Length >= iCount Then Exit For
-            Threading.Thread.Sleep(100)
+    Friend Shared Sub CloseViewers()
+        For Each p As Process In Process.GetProcessesByName("dillo")
+            p.Kill()
         Next
-        Return If(File.Exists(sFile), File.ReadAllLines(sFile), New String() {})
-    End Function
+    End Sub
 
     Friend Shared Sub StopMain()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -45,22 +55,20 @@ Public Class HelpSettingsTests
     Public Sub Help_OpensShippedPagesByTopic()
         Dim sDir As String = TestData.NewDataDir()
         Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
-        Dim sNote As String = FakeOpener(sDir)
+        UseDesktopOpener()
         Using guard As New DialogGuard()
             basMain.MymdiVC = New mdivc()
             Try
                 Assert.Equal(Keys.F1, basMain.MymdiVC.mnuHelpHelp.ShortcutKeys)
                 basMain.MymdiVC.mnuHelpHelp.PerformClick()
-                WaitForLines(sNote, 1)
+                Assert.Equal(1, WaitForWindows("Dillo: VCModul - Hilfe", 1))
                 MyHelpProvider.ShowVCHelp(basMain.MymdiVC, "_topic_Einstellungen")
-                WaitForLines(sNote, 2)
+                Assert.Equal(1, WaitForWindows("Dillo: VCModul - VC-Einstellungen", 1))
                 MyHelpProvider.ShowVCHelp(basMain.MymdiVC, "NoSuchTopic")
-                Dim sOpened As String() = WaitForLines(sNote, 3)
-                Assert.Equal({"index.htm", "_topic_Einstellungen.htm", "index.htm"}, sOpened.Select(Function(s) Path.GetFileName(s)).ToArray())
-                Assert.All(sOpened, Sub(s) Assert.True(File.Exists(s), s))
-                Assert.Contains("VCModul", File.ReadAllText(sOpened(0)))
+                Assert.Equal(2, WaitForWindows("Dillo: VCModul - Hilfe", 2))
             Finally
                 Environment.SetEnvironmentVariable("PATH", sPath)
+                CloseViewers()
                 StopMain()
             End Try
             Assert.Empty(guard.Shown)
@@ -75,7 +83,7 @@ Public Class HelpSettingsTests
     Public Sub CommLog_ShowsLiveTraceAndSavesLogFile()
         Dim sDir As String = TestData.NewDataDir()
         Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
-        Dim sNote As String = FakeOpener(sDir)
+        UseDesktopOpener()
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Using guard As New DialogGuard()
@@ -113,10 +121,9 @@ Public Class HelpSettingsTests
                     log.btnSave.PerformClick()
                     Assert.Equal(1, answer.Count)
                 End Using
-                Dim sOpened As String() = WaitForLines(sNote, 1)
                 Dim sLog As String = Assert.Single(Directory.GetFiles(sDir, "LOG_*.TXT"))
                 Assert.Matches("^LOG_\d{14}\.TXT$", Path.GetFileName(sLog))
-                Assert.Equal(sLog, Assert.Single(sOpened))
+                Assert.Equal(1, WaitForWindows("Dillo: " & Path.GetFileName(sLog), 1))
                 Dim sText As String = File.ReadAllText(sLog)
                 Assert.Contains("TX: /?!<13><10>", sText)
                 Assert.Contains("RX: AB<13>", sText)
@@ -124,6 +131,7 @@ Public Class HelpSettingsTests
             Finally
                 listener.Stop()
                 Environment.SetEnvironmentVariable("PATH", sPath)
+                CloseViewers()
                 StopMain()
             End Try
             Assert.Empty(guard.Shown)
