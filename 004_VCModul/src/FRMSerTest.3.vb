@@ -205,6 +205,7 @@ Partial Friend Class frmSerTest
                                                 "Device.ini fehlt", MessageBoxButtons.OK, MessageBoxIcon.Error))
             Exit Sub
         End If
+        sNormalID = Trim(sNormalID & " " & devices(iNormal))
         Dim sznd_ini As Object
         sznd_ini = ReadAllText(sNormalfile)
 

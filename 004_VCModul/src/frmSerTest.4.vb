@@ -7,6 +7,7 @@ Partial Class frmSerTest
         Dim i As Short
         For i = 1 To 3
             devices(i) = ReadPrivateProfileString(basMain.GetVCIniFile, "Zuordnung", "Normal" & CStr(i), "", True)
+            If devices(i) <> "" And FTLLizenz = basMain.LabVersion Then BestimmeNormalEigenschaften(i)
             ' devices is indexed 1 to 3 and cmdAuto 0 to 2, so devices(i) belongs to cmdAuto(i -
             ' 1). The button only shows for a LabVersion licence with a real device, meaning not
             ' empty and not "device0".

@@ -45,7 +45,7 @@ Public Class SerTestJobTests
                 f.cmdCounterEnd.PerformClick()
                 Assert.Equal("1.000", f.txtVBIstDiff.Text)
 
-                Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, p.CounterMeasure, m.FACTORYNUMBER, m.Art, m.VbStart, m.VbStop, m.VbDiff, m.VkDiff, m.UID FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
+                Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, p.CounterMeasure, m.FACTORYNUMBER, m.Art, m.VbStart, m.VbStop, m.VbDiff, m.VkDiff, m.UID, m.NORMALID FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
                 Assert.True(rows.Count = 3, String.Join(" | ", guard.Shown))
                 Dim r As Object() = rows(1)
                 Assert.Equal(1.5, CDbl(r(0)), 4)
@@ -60,6 +60,7 @@ Public Class SerTestJobTests
                 Assert.Equal(12346.678, CDbl(r(9)), 3)
                 Assert.Equal(1.0, CDbl(r(10)), 3)
                 Assert.Equal(1.0, CDbl(r(11)), 3)
+                Assert.Equal("device2 device3 device1", CStr(r(13)))   ' [Zuordnung] Normal1..3
                 f.cmdEnd.PerformClick()
 
                 ShowInManager(CStr(r(12)), "26081501", "Betriebsprüfung", guard)
