@@ -465,8 +465,8 @@ Partial Friend Class frmSerTest
 
     ' Zyklische Messung auslösen (außerhalb des Countdown-Ticks)
     Private Sub Timer2_Tick(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Timer2.Tick
-        ' Läuft die vorige Messung noch (DoEvents während der Kommunikation), beim nächsten Tick
-        If _bCycleRead Then Exit Sub
+        ' Läuft noch eine Messung (zyklisch, Normale oder Gerät, auch von Hand), beim nächsten Tick
+        If _bCycleRead Or Reading Or Komm.transactionActive Then Exit Sub
         Timer2.Stop()
         txtRepeats.Text = CStr(TimerRepeats - 1)
         _bCycleRead = True

@@ -73,6 +73,40 @@ Public Class SerTestJobTests
     End Sub
 
     ''' <summary>
+    ''' Zyklische Betriebsprüfung (after Start, Intervall 1 s, one repeat): the countdown runs out during
+    ''' a manual Messung; the timed read waits for it, so each read stores one point and no error box shows.
+    ''' </summary>
+    <Fact>
+    Public Sub Betriebspruefung_CountdownEndsDuringManualRead_TimedReadWaits()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), mc5 As New SerialStandIn("SerialNormale", "--type mc5"),
+              dpi As New SerialStandIn("SerialNormale", "--type dpi620"), vcRef As New SerialStandIn("VCSim", ""),
+              guard As New MsgBoxGuard()
+            AssignReferences(vc, mc5, dpi, vcRef)
+            StartProgram()
+            Try
+                basMain.MymdiVC.mnuTestBetrieb_Click(Nothing, EventArgs.Empty)
+                Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
+                f.txtVBSollStart.Text = "100"
+                f.cmdCounterStart.PerformClick()
+                f.txtRepeats.Text = "1"
+                f.txtInterval.Text = "1"
+                GetType(frmSerTest).GetMethod("txtInterval_Validating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                    Invoke(f, {f.txtInterval, New System.ComponentModel.CancelEventArgs()})
+                f.cmdReadData.PerformClick()
+                Dim tEnd As Date = Now.AddSeconds(30)
+                While f.txtRepeats.Text <> "0" And Now < tEnd
+                    Application.DoEvents()
+                End While
+                Assert.Equal(3, TestData.Query(DataFile(), "SELECT ID FROM Messpunkte").Count)   ' Start, Messung, timed
+                Assert.Empty(guard.Shown)
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Neue Serienprüfung: each Messen stores a point under one new series test (Art 1) with the
     ''' device's and the references' values at that moment; marking a point for the pressure
     ''' adjustment stores PVerw; frmManager lists it as Serienprüfung and opens its test record.
