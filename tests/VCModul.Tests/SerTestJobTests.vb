@@ -45,7 +45,7 @@ Public Class SerTestJobTests
                 f.cmdCounterEnd.PerformClick()
                 Assert.Equal("1.000", f.txtVBIstDiff.Text)
 
-                Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, p.CounterMeasure, m.FACTORYNUMBER, m.Art, m.VbStart, m.VbStop, m.VbDiff, m.VkDiff, m.UID FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
+                Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, p.CounterMeasure, m.FACTORYNUMBER, m.Art, m.VbStart, m.VbStop, m.VbDiff, m.VkDiff, m.UID, m.NORMALID FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
                 Assert.True(rows.Count = 3, String.Join(" | ", guard.Shown))
                 Dim r As Object() = rows(1)
                 Assert.Equal(1.5, CDbl(r(0)), 4)
@@ -60,11 +60,46 @@ Public Class SerTestJobTests
                 Assert.Equal(12346.678, CDbl(r(9)), 3)
                 Assert.Equal(1.0, CDbl(r(10)), 3)
                 Assert.Equal(1.0, CDbl(r(11)), 3)
+                Assert.Equal("device2 device3 device1", CStr(r(13)))   ' [Zuordnung] Normal1..3
                 f.cmdEnd.PerformClick()
 
                 ShowInManager(CStr(r(12)), "26081501", "Betriebsprüfung", guard)
                 ' no approval file (..\Global\Zulassung.ini) on this machine: the record is built without it
                 Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Zyklische Betriebsprüfung (after Start, Intervall 1 s, one repeat): the countdown runs out during
+    ''' a manual Messung; the timed read waits for it, so each read stores one point and no error box shows.
+    ''' </summary>
+    <Fact>
+    Public Sub Betriebspruefung_CountdownEndsDuringManualRead_TimedReadWaits()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), mc5 As New SerialStandIn("SerialNormale", "--type mc5"),
+              dpi As New SerialStandIn("SerialNormale", "--type dpi620"), vcRef As New SerialStandIn("VCSim", ""),
+              guard As New MsgBoxGuard()
+            AssignReferences(vc, mc5, dpi, vcRef)
+            StartProgram()
+            Try
+                basMain.MymdiVC.mnuTestBetrieb_Click(Nothing, EventArgs.Empty)
+                Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
+                f.txtVBSollStart.Text = "100"
+                f.cmdCounterStart.PerformClick()
+                f.txtRepeats.Text = "1"
+                f.txtInterval.Text = "1"
+                GetType(frmSerTest).GetMethod("txtInterval_Validating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                    Invoke(f, {f.txtInterval, New System.ComponentModel.CancelEventArgs()})
+                f.cmdReadData.PerformClick()
+                Dim tEnd As Date = Now.AddSeconds(30)
+                While f.txtRepeats.Text <> "0" And Now < tEnd
+                    Application.DoEvents()
+                End While
+                Assert.Equal(3, TestData.Query(DataFile(), "SELECT ID FROM Messpunkte").Count)   ' Start, Messung, timed
+                Assert.Empty(guard.Shown)
             Finally
                 StopProgram()
             End Try
