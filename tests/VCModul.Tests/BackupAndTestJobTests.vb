@@ -71,6 +71,7 @@ Public Class BackupAndTestJobTests
                 Assert.Equal("EEPROM 0 Fehler", f.lblRAMTestResult.Text)
                 f.Close()
                 Dim iZst As Integer = CInt(vc.Get("ORDNRZSTNEW"))
+                basConstants.FTLPW = ""     ' Warmstart needs the open calibration switch (its menu tag), no manufacturer code
                 basMain.MymdiVC.mnuTestWarmstart_Click(Nothing, Nothing)
                 Assert.True(basConstants.VCCommOK, dlg.ToString())
                 Assert.Equal(iZst + 1, CInt(vc.Get("ORDNRZSTNEW")))
@@ -385,7 +386,8 @@ Public Class BackupAndTestJobTests
     End Sub
 
     ''' <summary>
-    ''' Hilfe > Batch erstellen writes a parameter into a .VCB file; Batch starten applies it to the device.
+    ''' Hilfe > Batch erstellen writes a parameter with its value (the measuring place) into a .VCB
+    ''' file; Batch starten applies it to the device.
     ''' </summary>
     <Fact>
     Public Sub Batch_DefinedInVcbFile_AppliedToDevice()
@@ -400,12 +402,12 @@ Public Class BackupAndTestJobTests
                                          End Sub)
                 basMain.MymdiVC.mnubatchdef_Click(Nothing, Nothing)
                 Dim fd As frmBatchDef = VCModul.My.MyProject.Forms.frmBatchDef
-                fd.cboParam.SelectedItem = fd.cboParam.Items.Cast(Of Object)().First(Function(o) CInt(o.ItemData) = 6)
+                fd.cboParam.SelectedItem = fd.cboParam.Items.Cast(Of Object)().First(Function(o) CInt(o.ItemData) = 199)
                 fd.cmdGetParam.PerformClick()
                 fd.DialogSave.FileName = sVcb
                 fd.cmdSave.PerformClick()
                 Assert.True(File.Exists(sVcb), dlg.ToString())
-                Assert.Contains("006=Batch-7", File.ReadAllText(sVcb))
+                Assert.Contains("199=Batch-7", File.ReadAllText(sVcb))
                 fd.Close()
 
                 basMain.MymdiVC.mnubatch_Click(Nothing, Nothing)
@@ -414,7 +416,7 @@ Public Class BackupAndTestJobTests
                 fb.cmdFile.PerformClick()
                 Assert.Equal("Batch-7", fb.lvSelParams.Items(0).SubItems(2).Text)
                 fb.cmdSave.PerformClick()
-                Assert.Equal("Batch-7", vc.Get("CUSTOMERCODE"))
+                Assert.Equal("Batch-7", vc.Get("MEASUREPLACE"))
                 Assert.Empty(dlg.Shown)
                 fb.Close()
             Finally

@@ -167,8 +167,8 @@ Public Class VCFunctionJobTests
     End Sub
 
     ''' <summary>
-    ''' VC-Funktionen > Messwertspeicher MWS: the storage period as in the device; a changed one is
-    ''' written, and Vorbelegen presets the memory.
+    ''' VC-Funktionen > Messwertspeicher MWS: the storage period as in the device; a changed one and
+    ''' a changed IEC password (block 111) are written, and Vorbelegen presets the memory.
     ''' </summary>
     <Fact>
     Public Sub MWS_ShowsAndWritesPeriod_Preset()
@@ -180,9 +180,11 @@ Public Class VCFunctionJobTests
 
                 f.cboMP1.SelectedIndex = If(f.cboMP1.SelectedIndex = 1, 2, 1)
                 Dim iNew As Integer = f.cboMP1.SelectedIndex
+                f.txtIECPassWord.Text = "135790"
                 Click(f, "cmdOK_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Assert.Equal(CStr(iNew + 1), vc.Get("MP1"))
+                Assert.Equal("135790", vc.Get("IECPASSWORD"))
 
                 Click(f, "cmdMWSPreset_Click")
                 Assert.Contains(guard.Shown, Function(s) s.Contains(FLanguageUtils.GetItem(1982, "Messwertspeicher erfolgreich vorbesetzt", "")))
