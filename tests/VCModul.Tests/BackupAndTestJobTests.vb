@@ -149,6 +149,7 @@ Public Class BackupAndTestJobTests
                 Dim fe As frmMWSEnd = VCModul.My.MyProject.Forms.frmMWSEnd
                 fe.cmdOK.PerformClick()
                 Assert.Equal({"7", "5", "2"}, {vc.Get("DAYCHANGE"), vc.Get("MP1"), vc.Get("MP2")})
+                Assert.Equal(0.1, Val(vc.Get("IMPULSIONVALUEVB")))
                 Assert.Equal(Today.ToString("dd.MM.yyyy"), vc.Get("GETDATE"))
                 Assert.Equal(0.0, Val(vc.Get("VB")))
                 Assert.Empty(dlg.Shown)
