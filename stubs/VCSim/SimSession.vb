@@ -243,6 +243,7 @@ Public Class SimSession
                 _dev.bCalSwitchOpen = False
                 _dev.AddZst(13)
             Case "CLOCKFAST" : _dev.SetVC2CodeBits(192, Val(sData) <> 0)
+            Case "SETIECMODE" : _dev.SetVC2CodeBits(32, Val(sData) <> 0)     ' VC2CODE bit 5: IEC fest
             Case "MWSSTART" : _dev.SetVC2CodeBits(8, True)
             Case "MWSSTOP" : _dev.SetVC2CodeBits(8, False)
             Case "MWSBUILDIN" : _dev.SetVC2CodeBits(16, True)
@@ -408,6 +409,13 @@ Public Class SimSession
         Return _dev.GetValue(sFunction) & ""
     End Function
 
+    ''' <summary>A stored date (dd.MM.yyyy[ HH:mm:ss]) as IEC telegrams carry it: year first, yy-MM-dd[ HH:mm:ss].</summary>
+    Private Function D(ByVal sFunction As String) As String
+        Dim s As String = V(sFunction), dt As Date
+        If Not Date.TryParseExact(s, {"dd.MM.yyyy", "dd.MM.yyyy HH:mm:ss"}, SimDevice.Inv, DateTimeStyles.None, dt) Then Return s
+        Return dt.ToString(If(s.Length > 10, "yy-MM-dd HH:mm:ss", "yy-MM-dd"), SimDevice.Inv)
+    End Function
+
     Private Function C(ByVal sFunction As String) As String
         Return Num(_dev.GetNumber(sFunction), "0.000")
     End Function
@@ -427,7 +435,7 @@ Public Class SimSession
                 sb.Append(vbCrLf & "F.F(00)" & vbCrLf)
                 Line(sb, "0.0.", V("MEASUREPLACE"))
                 Line(sb, "0.1.", V("CUSTOMERCODE"))
-                Line(sb, "0.2.", V("FACTORYNUMBER") & ";" & V("FACTORYYEAR") & ";" & Mid(V("FIRMWARE"), 7) & ";" & _dev.RightsValue())
+                Line(sb, "0.2.", V("FACTORYNUMBER") & ";" & D("FACTORYYEAR") & ";" & Mid(V("FIRMWARE"), 7) & ";" & _dev.RightsValue())
                 Line(sb, "0.4.", V("VVOSCALENUMBER"))
                 Line(sb, "0.5.", V("VVOCUSTOMERNUMBER"))
                 Line(sb, "0.6.1", V("PSENSID") & ";" & V("PMIN") & ";" & V("PMAX"))
@@ -451,12 +459,12 @@ Public Class SimSession
                 Line(sb, "7.10.16", "0")
                 Line(sb, "7.10.17", "0")
                 Line(sb, "7.10.27", V("HON") & ";" & V("RHON") & ";" & V("CO2") & ";" & V("H2"))
-                Line(sb, "27.", V("TIMEZONEACTIVE") & ";" & V("ACTIVETIMEZONE") & ";" & V("TIMEZONEDATE1") & ";1;" & V("TIMEZONEDATE2") & ";0;;")
+                Line(sb, "27.", V("TIMEZONEACTIVE") & ";" & V("ACTIVETIMEZONE") & ";" & D("TIMEZONEDATE1") & ";1;" & D("TIMEZONEDATE2") & ";0;;")
                 Line(sb, "28.", dNow.ToString("HH:mm:ss"))
-                Line(sb, "29.", dNow.ToString("dd.MM.yy"))
-                Line(sb, "34.", V("BATTERYRESTCAPACITY") & ";" & V("BATTERYCHANGEDATEFORECAST") & ";" & V("BATTERYINSERTDATE"))
+                Line(sb, "29.", dNow.ToString("yy-MM-dd"))
+                Line(sb, "34.", V("BATTERYRESTCAPACITY") & ";" & D("BATTERYCHANGEDATEFORECAST") & ";" & D("BATTERYINSERTDATE"))
                 Line(sb, "94.", V("DAYCHANGE"))
-                Line(sb, "98.", V("DATELASTPARAM"))
+                Line(sb, "98.", D("DATELASTPARAM"))
             Case "21"
                 sb.Append("F.F(00)" & vbCrLf)
                 For i As Integer = 0 To DEAMap.GetUpperBound(0)

@@ -261,7 +261,7 @@ Public Class VCFunctionJobTests
 
     ''' <summary>
     ''' VC-Funktionen > Schnittstellen: the optical interface's baud rate as in the device; a changed
-    ''' one is written.
+    ''' one is written, and the IEC mode "fest" is written and read back.
     ''' </summary>
     <Fact>
     Public Sub Interfaces_ShowsAndWritesBaudrate()
@@ -274,9 +274,11 @@ Public Class VCFunctionJobTests
 
                 cbo.SelectedIndex = If(cbo.SelectedIndex = 1, 2, 1)
                 Dim iNew As Integer = cbo.SelectedIndex
+                f._optTransfer_1.Checked = True     ' IEC fest
                 Click(f, "cmdOK_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Assert.Equal(CStr(iNew + 1), vc.Get("BAUDRATE"))
+                Assert.True(f._optTransfer_1.Checked)   ' read back from the device's code
             Finally
                 StopProgram()
             End Try
@@ -319,7 +321,7 @@ Public Class VCFunctionJobTests
 
     ''' <summary>
     ''' VC-Funktionen > Übersicht (behind the licence check, opened as its handler does): the first
-    ''' IEC read shows the device's pressure.
+    ''' IEC read shows the device's pressure and date.
     ''' </summary>
     <Fact>
     Public Sub Dashboard_ShowsIecValues()
@@ -330,6 +332,8 @@ Public Class VCFunctionJobTests
                 Dim f As frmAktuell = Application.OpenForms.OfType(Of frmAktuell)().Single()
                 Dim lbl As Control = FindTagged(f, "PRESSURE")
                 Assert.True(WaitFor(Function() lbl.Text.Contains("1.432") OrElse lbl.Text.Contains("1,432")), lbl.Text & " " & guard.ToString())
+                Dim sDate As String = vc.Get("GETDATE")
+                Assert.True(WaitFor(Function() FindTagged(f, "GETDATE").Text = sDate), FindTagged(f, "GETDATE").Text)
             Finally
                 StopProgram()
             End Try
