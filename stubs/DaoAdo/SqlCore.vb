@@ -161,7 +161,7 @@ Namespace DaoAdoCore
             Return Convert.ToDouble(v, CultureInfo.InvariantCulture) <> 0
         End Function
 
-        ''' <summary>Value read from SQLite, turned into the .NET type DAO gives for the column type.</summary>
+        ''' <summary>Value read from SQLite or assigned, turned into the .NET type DAO gives for the column type (text as Jet converts it, with the regional settings).</summary>
         Friend Function FromDb(v As Object, t As Integer) As Object
             If v Is Nothing OrElse v Is DBNull.Value Then Return DBNull.Value
             Try
@@ -169,18 +169,18 @@ Namespace DaoAdoCore
                     Case dbBoolean
                         Return ToBool(v)
                     Case dbByte, dbInteger, dbLong
-                        Dim d As Double = If(TypeOf v Is String, Double.Parse(CStr(v), CultureInfo.InvariantCulture), Convert.ToDouble(v, CultureInfo.InvariantCulture))
+                        Dim d As Double = If(TypeOf v Is String, Double.Parse(CStr(v), CultureInfo.CurrentCulture), Convert.ToDouble(v, CultureInfo.InvariantCulture))
                         If d <> Math.Floor(d) Then Return d
                         If t = dbByte AndAlso d >= 0 AndAlso d <= 255 Then Return CByte(d)
                         If t <> dbLong AndAlso d >= Short.MinValue AndAlso d <= Short.MaxValue Then Return CShort(d)
                         If d >= Integer.MinValue AndAlso d <= Integer.MaxValue Then Return CInt(d)
                         Return CLng(d)
                     Case dbCurrency
-                        Return Convert.ToDecimal(v, CultureInfo.InvariantCulture)
+                        Return Convert.ToDecimal(v, CultureInfo.CurrentCulture)
                     Case dbSingle
-                        Return Convert.ToSingle(v, CultureInfo.InvariantCulture)
+                        Return Convert.ToSingle(v, CultureInfo.CurrentCulture)
                     Case dbDouble
-                        Return Convert.ToDouble(v, CultureInfo.InvariantCulture)
+                        Return Convert.ToDouble(v, CultureInfo.CurrentCulture)
                     Case dbDate
                         Dim d As DateTime
                         If TryDate(v, d) Then Return d
@@ -189,7 +189,7 @@ Namespace DaoAdoCore
                         If TypeOf v Is String Then Return v
                         If TypeOf v Is DateTime Then Return CType(v, DateTime).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
                         If TypeOf v Is Byte() Then Return Encoding.UTF8.GetString(CType(v, Byte()))
-                        Return Convert.ToString(v, CultureInfo.InvariantCulture)
+                        Return Convert.ToString(v, CultureInfo.CurrentCulture)
                     Case Else
                         If TypeOf v Is Long AndAlso CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue Then Return CInt(v)
                         Return v

@@ -41,9 +41,13 @@ Public Class SerTestJobTests
                 Assert.Equal("1.4985", f.PSoll.Text)
                 Assert.Equal("20.200", f.TSoll.Text)
                 vc.Send("set VB 12346.678")
-                f.txtVBSollEnd.Text = "101"
+                ' the end count as a German user enters it (regional settings de-DE)
+                Dim ci As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                f.txtVBSollEnd.Text = "101,000"
                 f.cmdCounterEnd.PerformClick()
-                Assert.Equal("1.000", f.txtVBIstDiff.Text)
+                Threading.Thread.CurrentThread.CurrentCulture = ci
+                Assert.Equal("1,000", f.txtVBIstDiff.Text)
 
                 Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, p.CounterMeasure, m.FACTORYNUMBER, m.Art, m.VbStart, m.VbStop, m.VbDiff, m.VkDiff, m.UID FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
                 Assert.True(rows.Count = 3, String.Join(" | ", guard.Shown))
