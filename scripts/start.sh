@@ -15,10 +15,11 @@ for db in FirmwareDB Daten; do
     sqlite3 "$data/$db.mdb" < "$root/004_VCModul/db/$db.sql"
   fi
 done
-# The PDF template and a data file, where the program looks for them (MIROZO\Global\Vorlagen ...).
+# The PDF template, a data file and the approval texts, where the program looks for them (MIROZO\Global ...).
 mirozo="$(dirname "$data")"
 mkdir -p "$mirozo/Global/Vorlagen" "$mirozo/PDF-Ausdrucke/MWSEich_Protokolle/XML" "$mirozo/PDF-Ausdrucke/Export_Protokolle"
 cp -n "$root/004_VCModul/src/Vorlagen/Betriebsdatenblatt.xml" "$mirozo/Global/Vorlagen/"
+cp -n "$root/004_VCModul/src/Vorlagen/Zulassung.ini" "$mirozo/Global/"
 cp -n "$root/004_VCModul/src/Vorlagen/210444_KMU-C_20221117_Eich.xml" "$mirozo/PDF-Ausdrucke/MWSEich_Protokolle/XML/"
 export MONO_IOMAP=all
 # The program writes and reads dates and numbers in the German form (dd.MM.yyyy) its users run it in.

@@ -66,9 +66,12 @@ Public Class SerTestJobTests
                 Assert.Equal(1.0, CDbl(r(11)), 3)
                 f.cmdEnd.PerformClick()
 
+                ' the shipped approval texts, placed as scripts/start.sh places them
+                Dim sIni As String = Path.Combine(Directory.CreateDirectory(Path.Combine(PathUtils.GetGlobalDataDir(), "Global")).FullName, "Zulassung.ini")
+                If Not File.Exists(sIni) Then File.Copy(ReportTests.ShippedFile("Zulassung.ini"), sIni)
                 ShowInManager(CStr(r(12)), "26081501", "Betriebsprüfung", guard)
-                ' no approval file (..\Global\Zulassung.ini) on this machine: the record is built without it
-                Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
+                Assert.Empty(guard.Shown)
+                Assert.Contains("Zulassung: Bauartzulassung VC3, Firmware 01.00", File.ReadAllText(Directory.GetFiles(basConstants.ProtDir.Replace("\"c, "/"c), "*.htm")(0)))
             Finally
                 StopProgram()
             End Try
@@ -119,7 +122,7 @@ Public Class SerTestJobTests
                 f.cmdEnd.PerformClick()
 
                 ShowInManager(CStr(rows(0)(0)), "26081501", "Serienprüfung", guard)
-                ' no approval file (..\Global\Zulassung.ini) on this machine: the record is built without it
+                ' where no approval file (..\Global\Zulassung.ini) is installed, the record is built without it
                 Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
             Finally
                 StopProgram()
