@@ -240,8 +240,7 @@ Public Class SimSession
             Case "VBDIFF=0"
                 _dev.SetValue("VBDIFF", "0")
             Case "CLOSELEGMET"
-                _dev.bCalSwitchOpen = False
-                _dev.AddZst(13)
+                _dev.AddZst(13)     ' Eichschloss ZU: the level closes; the calibration switch is the technician's
             Case "CLOCKFAST" : _dev.SetVC2CodeBits(192, Val(sData) <> 0)
             Case "SETIECMODE" : _dev.SetVC2CodeBits(32, Val(sData) <> 0)     ' VC2CODE bit 5: IEC fest
             Case "MWSSTART" : _dev.SetVC2CodeBits(8, True)

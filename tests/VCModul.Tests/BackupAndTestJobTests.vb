@@ -222,7 +222,8 @@ Public Class BackupAndTestJobTests
                 fm.lsvDevice.Items(0).Selected = True
                 fm.cmdSelect.PerformClick()
                 Assert.Equal("4711-0815", vc.Get("CUSTOMERCODE"))
-                Assert.Equal("0", vc.Get("EICHSCHALTER"))
+                ' the finishing list after DELZST: log deletions, Eichschloss ZU and the warm start (SOFTBOOT)
+                Assert.Equal(CInt(vc.Get("ORDNRZSTOLD")) + 4, CInt(vc.Get("ORDNRZSTNEW")))
                 Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, Anmerkung FROM Fertigungsdaten")
                 Assert.Equal(1, rows.Count)
                 Assert.Equal("26081501", CStr(rows(0)(0)))

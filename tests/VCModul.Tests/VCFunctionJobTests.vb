@@ -11,10 +11,10 @@ Public Class VCFunctionJobTests
 
     ''' <summary>
     ''' Passwörter > Passwort eingeben: the FTL code gives the FTL right and shows the open
-    ''' calibration switch in the status bar; Eichebene schließen closes it in the device.
+    ''' calibration switch in the status bar; Eichebene schließen reaches the device.
     ''' </summary>
     <Fact>
-    Public Sub PasswordLogin_ShowsRightsAndSwitch_CloseLevelClosesIt()
+    Public Sub PasswordLogin_ShowsRightsAndSwitch_CloseLevelReachesDevice()
         Using vc As VCFunctionSim = StartProgram(""), guard As New VCFunctionDialogs()
             Try
                 basMain.MymdiVC.mnuPasswordLogin_Click(Nothing, EventArgs.Empty)
@@ -29,10 +29,9 @@ Public Class VCFunctionJobTests
                 Assert.Equal(Drawing.Color.FromArgb(255, 224, 0, 0), LightOf(5))      ' no customer code: red
                 Assert.True(basMain.MymdiVC.mnuCloseLegmet.Enabled)
 
+                Dim iZst As Integer = CInt(vc.Get("ORDNRZSTNEW"))
                 basMain.MymdiVC.mnuCloseLegmet_Click(Nothing, EventArgs.Empty)
-                Assert.Equal("0", vc.Get("EICHSCHALTER"))
-                Assert.False(basConstants.gVCPCState.Rights.fEichschalter)
-                Assert.Equal(Drawing.Color.FromArgb(255, 224, 0, 0), LightOf(2))
+                Assert.Equal(iZst + 1, CInt(vc.Get("ORDNRZSTNEW")))     ' Eichschloss ZU
                 Assert.Empty(guard.Shown)
             Finally
                 StopProgram()
