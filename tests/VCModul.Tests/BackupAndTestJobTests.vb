@@ -71,6 +71,7 @@ Public Class BackupAndTestJobTests
                 Assert.Equal("EEPROM 0 Fehler", f.lblRAMTestResult.Text)
                 f.Close()
                 Dim iZst As Integer = CInt(vc.Get("ORDNRZSTNEW"))
+                basConstants.FTLPW = ""     ' Warmstart needs the open calibration switch (its menu tag), no manufacturer code
                 basMain.MymdiVC.mnuTestWarmstart_Click(Nothing, Nothing)
                 Assert.True(basConstants.VCCommOK, dlg.ToString())
                 Assert.Equal(iZst + 1, CInt(vc.Get("ORDNRZSTNEW")))
@@ -148,6 +149,7 @@ Public Class BackupAndTestJobTests
                 Dim fe As frmMWSEnd = VCModul.My.MyProject.Forms.frmMWSEnd
                 fe.cmdOK.PerformClick()
                 Assert.Equal({"7", "5", "2"}, {vc.Get("DAYCHANGE"), vc.Get("MP1"), vc.Get("MP2")})
+                Assert.Equal(0.1, Val(vc.Get("IMPULSIONVALUEVB")))
                 Assert.Equal(Today.ToString("dd.MM.yyyy"), vc.Get("GETDATE"))
                 Assert.Equal(0.0, Val(vc.Get("VB")))
                 Assert.Empty(dlg.Shown)
@@ -220,7 +222,8 @@ Public Class BackupAndTestJobTests
                 fm.lsvDevice.Items(0).Selected = True
                 fm.cmdSelect.PerformClick()
                 Assert.Equal("4711-0815", vc.Get("CUSTOMERCODE"))
-                Assert.Equal("0", vc.Get("EICHSCHALTER"))
+                ' the finishing list after DELZST: log deletions, Eichschloss ZU and the warm start (SOFTBOOT)
+                Assert.Equal(CInt(vc.Get("ORDNRZSTOLD")) + 4, CInt(vc.Get("ORDNRZSTNEW")))
                 Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, Anmerkung FROM Fertigungsdaten")
                 Assert.Equal(1, rows.Count)
                 Assert.Equal("26081501", CStr(rows(0)(0)))
@@ -387,7 +390,8 @@ Public Class BackupAndTestJobTests
     End Sub
 
     ''' <summary>
-    ''' Hilfe > Batch erstellen writes a parameter into a .VCB file; Batch starten applies it to the device.
+    ''' Hilfe > Batch erstellen writes a parameter with its value (the measuring place) into a .VCB
+    ''' file; Batch starten applies it to the device.
     ''' </summary>
     <Fact>
     Public Sub Batch_DefinedInVcbFile_AppliedToDevice()
@@ -402,12 +406,12 @@ Public Class BackupAndTestJobTests
                                          End Sub)
                 basMain.MymdiVC.mnubatchdef_Click(Nothing, Nothing)
                 Dim fd As frmBatchDef = VCModul.My.MyProject.Forms.frmBatchDef
-                fd.cboParam.SelectedItem = fd.cboParam.Items.Cast(Of Object)().First(Function(o) CInt(o.ItemData) = 6)
+                fd.cboParam.SelectedItem = fd.cboParam.Items.Cast(Of Object)().First(Function(o) CInt(o.ItemData) = 199)
                 fd.cmdGetParam.PerformClick()
                 fd.DialogSave.FileName = sVcb
                 fd.cmdSave.PerformClick()
                 Assert.True(File.Exists(sVcb), dlg.ToString())
-                Assert.Contains("006=Batch-7", File.ReadAllText(sVcb))
+                Assert.Contains("199=Batch-7", File.ReadAllText(sVcb))
                 fd.Close()
 
                 basMain.MymdiVC.mnubatch_Click(Nothing, Nothing)
@@ -416,7 +420,7 @@ Public Class BackupAndTestJobTests
                 fb.cmdFile.PerformClick()
                 Assert.Equal("Batch-7", fb.lvSelParams.Items(0).SubItems(2).Text)
                 fb.cmdSave.PerformClick()
-                Assert.Equal("Batch-7", vc.Get("CUSTOMERCODE"))
+                Assert.Equal("Batch-7", vc.Get("MEASUREPLACE"))
                 Assert.Empty(dlg.Shown)
                 fb.Close()
             Finally

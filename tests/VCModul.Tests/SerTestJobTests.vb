@@ -41,9 +41,13 @@ Public Class SerTestJobTests
                 Assert.Equal("1.4985", f.PSoll.Text)
                 Assert.Equal("20.200", f.TSoll.Text)
                 vc.Send("set VB 12346.678")
-                f.txtVBSollEnd.Text = "101"
+                ' the end count as a German user enters it (regional settings de-DE)
+                Dim ci As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                f.txtVBSollEnd.Text = "101,000"
                 f.cmdCounterEnd.PerformClick()
-                Assert.Equal("1.000", f.txtVBIstDiff.Text)
+                Threading.Thread.CurrentThread.CurrentCulture = ci
+                Assert.Equal("1,000", f.txtVBIstDiff.Text)
 
                 Dim rows = TestData.Query(DataFile(), "SELECT p.PRESSURE, p.TEMPERATURE, p.PSoll, p.TSoll, p.PErr, p.CounterMeasure, m.FACTORYNUMBER, m.Art, m.VbStart, m.VbStop, m.VbDiff, m.VkDiff, m.UID, m.NORMALID FROM Messpunkte p JOIN Messungen m ON m.UID = p.UID ORDER BY p.ID")
                 Assert.True(rows.Count = 3, String.Join(" | ", guard.Shown))
@@ -63,9 +67,12 @@ Public Class SerTestJobTests
                 Assert.Equal("device2 device3 device1", CStr(r(13)))   ' [Zuordnung] Normal1..3
                 f.cmdEnd.PerformClick()
 
+                ' the shipped approval texts, placed as scripts/start.sh places them
+                Dim sIni As String = Path.Combine(Directory.CreateDirectory(Path.Combine(PathUtils.GetGlobalDataDir(), "Global")).FullName, "Zulassung.ini")
+                If Not File.Exists(sIni) Then File.Copy(ReportTests.ShippedFile("Zulassung.ini"), sIni)
                 ShowInManager(CStr(r(12)), "26081501", "Betriebsprüfung", guard)
-                ' no approval file (..\Global\Zulassung.ini) on this machine: the record is built without it
-                Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
+                Assert.Empty(guard.Shown)
+                Assert.Contains("Zulassung: Bauartzulassung VC3, Firmware 01.00", File.ReadAllText(Directory.GetFiles(basConstants.ProtDir.Replace("\"c, "/"c), "*.htm")(0)))
             Finally
                 StopProgram()
             End Try
@@ -150,7 +157,7 @@ Public Class SerTestJobTests
                 f.cmdEnd.PerformClick()
 
                 ShowInManager(CStr(rows(0)(0)), "26081501", "Serienprüfung", guard)
-                ' no approval file (..\Global\Zulassung.ini) on this machine: the record is built without it
+                ' where no approval file (..\Global\Zulassung.ini) is installed, the record is built without it
                 Assert.All(guard.Shown, Sub(m) Assert.Contains("Zulassung.ini", m))
             Finally
                 StopProgram()

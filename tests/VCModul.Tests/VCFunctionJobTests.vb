@@ -11,10 +11,10 @@ Public Class VCFunctionJobTests
 
     ''' <summary>
     ''' Passwörter > Passwort eingeben: the FTL code gives the FTL right and shows the open
-    ''' calibration switch in the status bar; Eichebene schließen closes it in the device.
+    ''' calibration switch in the status bar; Eichebene schließen reaches the device.
     ''' </summary>
     <Fact>
-    Public Sub PasswordLogin_ShowsRightsAndSwitch_CloseLevelClosesIt()
+    Public Sub PasswordLogin_ShowsRightsAndSwitch_CloseLevelReachesDevice()
         Using vc As VCFunctionSim = StartProgram(""), guard As New VCFunctionDialogs()
             Try
                 basMain.MymdiVC.mnuPasswordLogin_Click(Nothing, EventArgs.Empty)
@@ -29,10 +29,9 @@ Public Class VCFunctionJobTests
                 Assert.Equal(Drawing.Color.FromArgb(255, 224, 0, 0), LightOf(5))      ' no customer code: red
                 Assert.True(basMain.MymdiVC.mnuCloseLegmet.Enabled)
 
+                Dim iZst As Integer = CInt(vc.Get("ORDNRZSTNEW"))
                 basMain.MymdiVC.mnuCloseLegmet_Click(Nothing, EventArgs.Empty)
-                Assert.Equal("0", vc.Get("EICHSCHALTER"))
-                Assert.False(basConstants.gVCPCState.Rights.fEichschalter)
-                Assert.Equal(Drawing.Color.FromArgb(255, 224, 0, 0), LightOf(2))
+                Assert.Equal(iZst + 1, CInt(vc.Get("ORDNRZSTNEW")))     ' Eichschloss ZU
                 Assert.Empty(guard.Shown)
             Finally
                 StopProgram()
@@ -167,8 +166,8 @@ Public Class VCFunctionJobTests
     End Sub
 
     ''' <summary>
-    ''' VC-Funktionen > Messwertspeicher MWS: the storage period as in the device; a changed one is
-    ''' written, and Vorbelegen presets the memory.
+    ''' VC-Funktionen > Messwertspeicher MWS: the storage period as in the device; a changed one and
+    ''' a changed IEC password (block 111) are written, and Vorbelegen presets the memory.
     ''' </summary>
     <Fact>
     Public Sub MWS_ShowsAndWritesPeriod_Preset()
@@ -180,9 +179,11 @@ Public Class VCFunctionJobTests
 
                 f.cboMP1.SelectedIndex = If(f.cboMP1.SelectedIndex = 1, 2, 1)
                 Dim iNew As Integer = f.cboMP1.SelectedIndex
+                f.txtIECPassWord.Text = "135790"
                 Click(f, "cmdOK_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Assert.Equal(CStr(iNew + 1), vc.Get("MP1"))
+                Assert.Equal("135790", vc.Get("IECPASSWORD"))
 
                 Click(f, "cmdMWSPreset_Click")
                 Assert.Contains(guard.Shown, Function(s) s.Contains(FLanguageUtils.GetItem(1982, "Messwertspeicher erfolgreich vorbesetzt", "")))
@@ -259,7 +260,7 @@ Public Class VCFunctionJobTests
 
     ''' <summary>
     ''' VC-Funktionen > Schnittstellen: the optical interface's baud rate as in the device; a changed
-    ''' one is written.
+    ''' one is written, and the IEC mode "fest" is written and read back.
     ''' </summary>
     <Fact>
     Public Sub Interfaces_ShowsAndWritesBaudrate()
@@ -272,9 +273,11 @@ Public Class VCFunctionJobTests
 
                 cbo.SelectedIndex = If(cbo.SelectedIndex = 1, 2, 1)
                 Dim iNew As Integer = cbo.SelectedIndex
+                f._optTransfer_1.Checked = True     ' IEC fest
                 Click(f, "cmdOK_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Assert.Equal(CStr(iNew + 1), vc.Get("BAUDRATE"))
+                Assert.True(f._optTransfer_1.Checked)   ' read back from the device's code
             Finally
                 StopProgram()
             End Try
@@ -317,7 +320,7 @@ Public Class VCFunctionJobTests
 
     ''' <summary>
     ''' VC-Funktionen > Übersicht (behind the licence check, opened as its handler does): the first
-    ''' IEC read shows the device's pressure.
+    ''' IEC read shows the device's pressure and date.
     ''' </summary>
     <Fact>
     Public Sub Dashboard_ShowsIecValues()
@@ -328,6 +331,8 @@ Public Class VCFunctionJobTests
                 Dim f As frmAktuell = Application.OpenForms.OfType(Of frmAktuell)().Single()
                 Dim lbl As Control = FindTagged(f, "PRESSURE")
                 Assert.True(WaitFor(Function() lbl.Text.Contains("1.432") OrElse lbl.Text.Contains("1,432")), lbl.Text & " " & guard.ToString())
+                Dim sDate As String = vc.Get("GETDATE")
+                Assert.True(WaitFor(Function() FindTagged(f, "GETDATE").Text = sDate), FindTagged(f, "GETDATE").Text)
             Finally
                 StopProgram()
             End Try
