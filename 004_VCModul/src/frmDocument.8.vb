@@ -78,9 +78,10 @@ Partial Friend Class frmDocument
                     Using dlg As New PrintPreviewDialog
                         dlg.Document = pd
                         dlg.ClientSize = New Size(800, 600)
-                        ' Mono's preview (a ToolBar) leaves its printer button without action: it prints here.
+                        ' Mono's preview (a ToolBar) leaves its printer button without action: it prints here,
+                        ' to the printer and not to the preview the document was last drawn for.
                         For Each tb As ToolBar In dlg.Controls.OfType(Of ToolBar)()
-                            AddHandler tb.ButtonClick, Sub(s, ev) If ev.Button Is tb.Buttons(0) Then pd.Print()
+                            AddHandler tb.ButtonClick, Sub(s, ev) If ev.Button Is tb.Buttons(0) Then pd.PrintController = New StandardPrintController() : pd.Print()
                         Next
                         dlg.ShowDialog(Me)
                     End Using
