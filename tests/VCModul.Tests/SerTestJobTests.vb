@@ -267,6 +267,32 @@ Public Class SerTestJobTests
     End Sub
 
     ''' <summary>
+    ''' A reference instrument assigned in Normale zuordnen without its definition (device&lt;n&gt;.ini) is
+    ''' reported as the series test takes up its instruments.
+    ''' </summary>
+    <Fact>
+    Public Sub Serienpruefung_AssignedInstrumentWithoutDefinition_IsReported()
+        TestData.NewDataDir()
+        Using guard As New MsgBoxGuard(),
+              header As New DialogAnswer(Of frmHeaderData)(Sub(d)
+                                                                 d.cboTyp.SelectedIndex = 0
+                                                                 d.txtVersion.Text = "1.00"
+                                                                 d.txtFactoryNumber.Text = "98765432"
+                                                                 d.cmdOK.PerformClick()
+                                                             End Sub)
+            WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Manuell", "True")
+            WriteIni(basMain.GetVCIniFile(), "Zuordnung", "Normal1", "device7")
+            StartProgram()
+            Try
+                basMain.MymdiVC.mnuTestNewSerial_Click(Nothing, EventArgs.Empty)
+                Assert.Contains(guard.Shown, Function(m) m.Contains("device7.ini nicht gefunden!"))
+            Finally
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Serienprüfung of a device read over IEC only (identification KMU-C, stubs/VCSim with
     ''' DEVICETYPE 3): frmSerTest keeps CIECKomm, takes the header from telegram 05 and the values
     ''' of Messen from telegrams 05/07 (temperature in °C), shows the energy counters of a COR
