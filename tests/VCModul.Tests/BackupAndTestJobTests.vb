@@ -200,6 +200,7 @@ Public Class BackupAndTestJobTests
         Using vc As New VCSimProcess(""), dlg As New ModalDriver()
             StartWith(vc)
             Try
+                vc.Ask("set IMPULSIONVALUEVB 0.01")
                 Dim fa As New frmAllData
                 fa.NoShow = True
                 fa.Work()
@@ -215,6 +216,7 @@ Public Class BackupAndTestJobTests
                 vc.Ask("set CUSTOMERCODE 9999-0000")
                 vc.Ask("set BOARDNUMBER PL-NEU-01")
                 vc.Ask("set PSENSB00 0.5")
+                vc.Ask("set IMPULSIONVALUEVB 1")
                 ' the manufacturer password the program sends for cloning
                 vc.Ask("set PASSWORDCHANGEFTL FTL1")
                 basMain.MymdiVC.mnuDataClone_Click(Nothing, Nothing)
@@ -222,6 +224,7 @@ Public Class BackupAndTestJobTests
                 fm.lsvDevice.Items(0).Selected = True
                 fm.cmdSelect.PerformClick()
                 Assert.Equal("4711-0815", vc.Get("CUSTOMERCODE"))
+                Assert.Equal(0.01, Val(vc.Get("IMPULSIONVALUEVB")))
                 ' the finishing list after DELZST: log deletions, Eichschloss ZU and the warm start (SOFTBOOT)
                 Assert.Equal(CInt(vc.Get("ORDNRZSTOLD")) + 4, CInt(vc.Get("ORDNRZSTNEW")))
                 Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, Anmerkung FROM Fertigungsdaten")
