@@ -227,6 +227,7 @@ Friend Class frmModemControl
                 Connected = True
                 cmdHangup.Enabled = True
             Else
+                gVCPCState.sCommunication = FLanguageUtils.GetItem("gcCommDirect", "VC-Schnittstelle", "")
                 cmdDial.Enabled = True
             End If
 
@@ -234,6 +235,7 @@ Friend Class frmModemControl
             dummy = FLanguageUtils.GetItem(8436, "Keine IP-Verbindung!", "")
             tellMessage(dummy)
             disconnect()
+            gVCPCState.sCommunication = FLanguageUtils.GetItem("gcCommDirect", "VC-Schnittstelle", "")
             cmdDial.Enabled = True
             Connected = False
         End If

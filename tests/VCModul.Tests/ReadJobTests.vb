@@ -76,6 +76,35 @@ Public Class ReadJobTests
     End Sub
 
     ''' <summary>
+    ''' An Internet connect that finds no station leaves the program on the serial line: the next
+    ''' readout reaches the device on COM1.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadVCData_AfterFailedInternetConnect_UsesSerialLine()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard()
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
+            StartProgram()
+            Try
+                basMain.MymdiVC.mnuInternet_Click(Nothing, EventArgs.Empty)
+                Dim f As frmModemControl = Application.OpenForms.OfType(Of frmModemControl)().Last()
+                f.remote = True
+                f.txtIP.Text = "127.0.0.1"
+                f.txtPort.Text = CStr(FreePort())
+                f.cmdDial.PerformClick()
+                Assert.False(f.Connected)
+                f.Close()
+                basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
+                Assert.True(basConstants.VCCommOK, basConstants.gVCPCState.sCommunication & ": " & String.Join(" | ", guard.Shown))
+                Assert.Equal(1, TestData.Query(SerTestJobTests.DataFile(), "SELECT UID FROM Auslesungen").Count)
+            Finally
+                SerTestJobTests.StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' VC-Funktionen > Meldungen/Logbücher over TCP: the IEC read (frmIECCom's TCP branch, fed by
     ''' basVCTCP's poller) ends with the device's entries, and a second read after it still ends.
     ''' </summary>
