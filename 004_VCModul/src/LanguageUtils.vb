@@ -8,7 +8,9 @@ Imports System.Text
 ''' The German text is the default each caller passes; the other languages come from the text file
 ''' Language\VCModul.lng beside the program. Its lines are
 ''' ID [Tab] Deutsch [Tab] Français [Tab] English; lines starting with # are comments. The German
-''' column is for the translator only. An ID or language without text gives the German default.
+''' column is for the translator only, except where the caller's default starts with "?" (a
+''' placeholder, e.g. "?Prüfung"): then German, too, comes from the file. An ID or language without
+''' text gives the caller's default.
 ''' All instances share the texts and the active language.
 ''' </summary>
 Public Class LanguageUtils
@@ -58,7 +60,7 @@ Public Class LanguageUtils
 
         ' FLanguageUtils.GetItem does not evaluate FLanguageUtils, so the texts may not be loaded yet.
         If _Texts Is Nothing Then _Texts = LoadTexts(GetLanguageFile())
-        If _iActiveLanguage <> C_LngGerman AndAlso _Texts.TryGetValue(CStr(id), sFields) Then
+        If (_iActiveLanguage <> C_LngGerman OrElse Left(sDefault, 1) = "?") AndAlso _Texts.TryGetValue(CStr(id), sFields) Then
             If sFields.Length > _iActiveLanguage AndAlso sFields(_iActiveLanguage) <> "" Then
                 sText = sFields(_iActiveLanguage)
             End If

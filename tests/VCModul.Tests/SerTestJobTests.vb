@@ -33,6 +33,7 @@ Public Class SerTestJobTests
 
                 basMain.MymdiVC.mnuTestBetrieb_Click(Nothing, EventArgs.Empty)
                 Dim f As frmSerTest = Application.OpenForms.OfType(Of frmSerTest)().Single()
+                Assert.Equal("Betriebsprüfung", f.Text)
                 Assert.Equal("26081501", f.FactoryNumber.Text)
                 f.txtVBSollStart.Text = "100"
                 f.cmdCounterStart.PerformClick()
