@@ -37,6 +37,16 @@ Module MyHelper
     ''' </summary>
     Public Function InitThisForm(ByVal frm As Form, ByVal bKeepColors As Boolean) As Boolean
         If frm Is Nothing Then Return False
+        ' Ein mit ShowDialog gezeigtes Fenster (auch eine MsgBox) bleibt unfreigegeben mit seinem Besitzer
+        ' verknüpft. Monos Finalizer (Form.Dispose(False)) löst die Verknüpfung und ordnet dabei ein
+        ' Fenster neu an; GDI+ scheitert dort und beendet das Programm. Wie unter Windows wird ein Fenster
+        ' daher nur eingesammelt, und was es besitzt, wird beim Schließen von ihm gelöst.
+        GC.SuppressFinalize(frm)
+        AddHandler frm.FormClosed, Sub()
+                                       For Each fOwned As Form In frm.OwnedForms
+                                           fOwned.Owner = Nothing
+                                       Next
+                                   End Sub
 
         If Not bKeepColors Then
             Dim pControls As New List(Of Control)

@@ -263,6 +263,46 @@ Public Class HelpSettingsTests
     End Sub
 
     ''' <summary>
+    ''' Einstellungen > Benutzer/Messort shows its empty-field box and is closed; the dialog, which the
+    ''' program drops without disposing it, is collected and the program goes on (Passwort ändern opens).
+    ''' </summary>
+    <Fact>
+    Public Sub UserDialog_DroppedAfterMessageBox_ProgramSurvivesCollection()
+        TestData.NewDataDir()
+        basMain.MymdiVC = New mdivc()
+        basConstants.gCInit()
+        Try
+            ShowUserDialogWithEmptyField()
+            For i As Integer = 1 To 3
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+                Application.DoEvents()
+            Next
+            Assert.False(_userDialog.IsAlive)
+            basMain.MymdiVC.mnuPasswordChange_Click(Nothing, EventArgs.Empty)
+            Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is frmPasswordChange)
+        Finally
+            StopMain()
+        End Try
+    End Sub
+
+    Private Shared _userDialog As WeakReference
+
+    Private Shared Sub ShowUserDialogWithEmptyField()
+        Using dlg As New ModalDriver()
+            ' the clicks run after the driver's tick, which answers the box
+            dlg.On(Of frmUser)(Sub(f) f.BeginInvoke(Sub()
+                                                         _userDialog = New WeakReference(f)
+                                                         f.txtName.Text = ""
+                                                         f.cmdUserOK.PerformClick()
+                                                         f.cmd_Cancel.PerformClick()
+                                                     End Sub))
+            basMain.MymdiVC.mnuBenutzer_Click(Nothing, EventArgs.Empty)
+            Assert.Contains(dlg.Shown, Function(s) s.Contains("Bitte füllen Sie alle Felder aus!"))
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Einstellungen > PC-Schnittstelle: the baud rate and the manual mode are stored; manual mode
     ''' becomes the way of communication.
     ''' </summary>
