@@ -419,7 +419,7 @@ Public Class SimSession
         Return Num(_dev.GetNumber(sFunction), "0.000")
     End Function
 
-    ''' <summary>Data block of telegram 05/07 (values), 21 (IEC addresses), 27/28 (logbooks), 29 (counter archive) or 99 (MWS).</summary>
+    ''' <summary>Data block of telegram 05/07 (values), 21 (IEC addresses), 27/28 (logbooks), 29 (counter archive) or 99 (MWS), with its end line.</summary>
     Private Function Telegram(ByVal sTel As String, ByVal sInterval As String) As String
         Dim sb As New StringBuilder
         Dim dtFrom As Date = Date.MinValue, dtTo As Date = Date.MaxValue
@@ -500,6 +500,8 @@ Public Class SimSession
                 Next
                 sb.Append(")" & vbCrLf)
         End Select
+        ' IEC data blocks end with the end line "!" CR LF before ETX (frmAktuell saves telegram 05 without its last six characters).
+        sb.Append("!" & vbCrLf)
         Return sb.ToString()
     End Function
 
