@@ -87,12 +87,7 @@ Public Class ReadJobTests
             SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
             StartProgram()
             Try
-                basMain.MymdiVC.mnuInternet_Click(Nothing, EventArgs.Empty)
-                Dim f As frmModemControl = Application.OpenForms.OfType(Of frmModemControl)().Last()
-                f.remote = True
-                f.txtIP.Text = "127.0.0.1"
-                f.txtPort.Text = CStr(FreePort())
-                f.cmdDial.PerformClick()
+                Dim f As frmModemControl = DialInternet(FreePort())
                 Assert.False(f.Connected)
                 f.Close()
                 basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
@@ -189,13 +184,19 @@ Public Class ReadJobTests
     ''' <summary>
     ''' Fern-Übertragung > Internet (mdivc.mnuInternet_Click) and its Verbinden button.
     ''' </summary>
-    Private Shared Function ConnectInternet(ByVal iPort As Integer) As frmModemControl
+    Private Shared Function DialInternet(ByVal iPort As Integer) As frmModemControl
         basMain.MymdiVC.mnuInternet_Click(Nothing, EventArgs.Empty)
         Dim f As frmModemControl = Application.OpenForms.OfType(Of frmModemControl)().Last()
         f.remote = True     ' its messages go to Message instead of a message box
         f.txtIP.Text = "127.0.0.1"
         f.txtPort.Text = CStr(iPort)
         f.cmdDial.PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>The same, to a station that answers.</summary>
+    Private Shared Function ConnectInternet(ByVal iPort As Integer) As frmModemControl
+        Dim f As frmModemControl = DialInternet(iPort)
         Assert.True(f.Connected, f.Message)
         Assert.Equal("TCP", basConstants.gVCPCState.sCommunication)
         Return f
