@@ -189,7 +189,7 @@ Friend Partial Class frmHelloVC
             MymdiVC.ClosePort()
             _HandleMethod = Nothing
             MsgBox(FLanguageUtils.GetItem(4873, "Keine Antwort vom Umwerter! Überprüfen Sie bitte die Kommunikationseinstellungen und das Passwort.", ""))
-            Me.Dispose()
+            Close() ' a modal dialog disposed in its own loop does not give its owner back under Mono
         Else
             Send()
             Tries = Tries + 1

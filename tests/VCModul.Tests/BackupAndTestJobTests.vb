@@ -367,6 +367,29 @@ Public Class BackupAndTestJobTests
         End Using
     End Sub
 
+    ''' <summary>Hilfe > Hallo VC with a device that stops answering: after the message the program is usable.</summary>
+    <Fact>
+    Public Sub HelloVC_DeviceStopsAnswering_MainWindowUsableAfterMessage()
+        TestData.NewDataDir()
+        Using vc As New VCSimProcess(""), dlg As New ModalDriver()
+            StartWith(vc)
+            Try
+                dlg.On(Of frmHelloVC)(Sub(f)
+                                          WaitFor(Function() f.txtHelloVCDisplay.Text.StartsWith("Vb"))
+                                          vc.Signal("STOP")
+                                      End Sub)
+                basMain.MymdiVC.Show()     ' a modal dialog under Mono disables the visible windows only
+                basMain.MymdiVC.mnuHallo_Click(Nothing, Nothing)
+                WaitFor(Function() dlg.Shown.Count > 0, 60)
+                Assert.Contains("Keine Antwort vom Umwerter", dlg.ToString())
+                Assert.True(WaitFor(Function() basMain.MymdiVC.Enabled), "main window stays disabled")
+            Finally
+                vc.Signal("CONT")
+                StopProgram()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Hilfe > Expert-Mode: a block read by number and written by function name.</summary>
     <Fact>
     Public Sub Expert_ReadsAndWritesRawBlocks()
@@ -640,6 +663,11 @@ Friend NotInheritable Class VCSimProcess
         Loop Until sAnswer.StartsWith("OK") OrElse sAnswer.StartsWith("ERR")
         Return sAnswer
     End Function
+
+    ''' <summary>Sends a signal to the device process (STOP: it stops answering; CONT: it goes on).</summary>
+    Public Sub Signal(ByVal sSignal As String)
+        Process.Start("kill", "-" & sSignal & " " & _p.Id).WaitForExit()
+    End Sub
 
     ''' <summary>A value of the device memory ("get FUNCTION").</summary>
     Public Function [Get](ByVal sFunction As String) As String
