@@ -52,7 +52,14 @@ Public Class MyTCPSocket
 
     Public Sub SendData(ByVal sData As String)
         Dim aBytes As Byte() = _encoding.GetBytes(sData)
-        _socket.Send(aBytes)
+        Try
+            _socket.Send(aBytes)
+        Catch ex As Exception
+            ' As in Connect: traced, and the connection is closed, so IsConnected tells the callers.
+            WriteTrace("ERROR: Senden " & _sRemote & ": " & ex.Message)
+            Me.Close()
+            Exit Sub
+        End Try
         WriteTrace("TX: " & MySerialCom.Visible(sData))
     End Sub
 

@@ -100,6 +100,51 @@ Public Class ReadJobTests
     End Sub
 
     ''' <summary>
+    ''' Started as Main starts it with CONNECT 127.0.0.1:&lt;port&gt; SSU 2, to a station that takes the
+    ''' connection and closes it: the multiplexer does not switch, and the next readout reaches the
+    ''' device on COM1.
+    ''' </summary>
+    <Fact>
+    Public Sub StartWithConnect_StationCloses_MultiplexerFails_ReadoutUsesSerialLine()
+        TestData.NewDataDir()
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim station As New Threading.Thread(Sub()
+                                                Try
+                                                    Do
+                                                        listener.AcceptTcpClient().Close()
+                                                    Loop
+                                                Catch ex As SocketException
+                                                End Try
+                                            End Sub) With {.IsBackground = True}
+        station.Start()
+        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard()
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
+            StartProgram()
+            Try
+                basConstants.LastIP = "127.0.0.1"
+                basConstants.LastPort = CStr(CType(listener.LocalEndpoint, IPEndPoint).Port)
+                basConstants.LastMux = "SSU"
+                basConstants.LastMuxChannel = 2
+                Dim mdlg As New frmModemControl()
+                mdlg.IPMode = True
+                mdlg.Show()
+                mdlg.Connect()
+                Assert.Contains(guard.Shown, Function(s) s.Contains("Der Multiplexer schaltet nicht durch!"))
+                mdlg.Close()
+                basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
+                Assert.True(basConstants.VCCommOK, basConstants.gVCPCState.sCommunication & ": " & String.Join(" | ", guard.Shown))
+            Finally
+                basConstants.LastMux = ""
+                basConstants.LastMuxChannel = 0
+                SerTestJobTests.StopProgram()
+                listener.Stop()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' VC-Funktionen > Meldungen/Logbücher over TCP: the IEC read (frmIECCom's TCP branch, fed by
     ''' basVCTCP's poller) ends with the device's entries, and a second read after it still ends.
     ''' </summary>
