@@ -142,6 +142,7 @@ Public Class BackupAndTestJobTests
                 Assert.Equal(1, rows.Count)
                 Assert.Equal({"26081501", "7", "5", "2"}, rows(0).Select(Function(x) CStr(x)).ToArray())
                 Assert.Equal({"6", "4", "4"}, {vc.Get("DAYCHANGE"), vc.Get("MP1"), vc.Get("MP2")})
+                Assert.Equal(9.0, Val(vc.Get("IMPULSIONVALUEVB")))   ' pulse-value code 9: 1 m3/imp
                 Assert.EndsWith("1996", vc.Get("GETDATE"))
                 fs.Close()
 
@@ -149,7 +150,7 @@ Public Class BackupAndTestJobTests
                 Dim fe As frmMWSEnd = VCModul.My.MyProject.Forms.frmMWSEnd
                 fe.cmdOK.PerformClick()
                 Assert.Equal({"7", "5", "2"}, {vc.Get("DAYCHANGE"), vc.Get("MP1"), vc.Get("MP2")})
-                Assert.Equal(0.1, Val(vc.Get("IMPULSIONVALUEVB")))
+                Assert.Equal(6.0, Val(vc.Get("IMPULSIONVALUEVB")))   ' code 6 (0,1 m3/imp) back
                 Assert.Equal(Today.ToString("dd.MM.yyyy"), vc.Get("GETDATE"))
                 Assert.Equal(0.0, Val(vc.Get("VB")))
                 Assert.Empty(dlg.Shown)
@@ -200,7 +201,7 @@ Public Class BackupAndTestJobTests
         Using vc As New VCSimProcess(""), dlg As New ModalDriver()
             StartWith(vc)
             Try
-                vc.Ask("set IMPULSIONVALUEVB 0.01")
+                vc.Ask("set IMPULSIONVALUEVB 3")     ' pulse-value code 3: 0,01 m3/imp
                 Dim fa As New frmAllData
                 fa.NoShow = True
                 fa.Work()
@@ -216,7 +217,7 @@ Public Class BackupAndTestJobTests
                 vc.Ask("set CUSTOMERCODE 9999-0000")
                 vc.Ask("set BOARDNUMBER PL-NEU-01")
                 vc.Ask("set PSENSB00 0.5")
-                vc.Ask("set IMPULSIONVALUEVB 1")
+                vc.Ask("set IMPULSIONVALUEVB 9")
                 ' the manufacturer password the program sends for cloning
                 vc.Ask("set PASSWORDCHANGEFTL FTL1")
                 basMain.MymdiVC.mnuDataClone_Click(Nothing, Nothing)
@@ -224,7 +225,7 @@ Public Class BackupAndTestJobTests
                 fm.lsvDevice.Items(0).Selected = True
                 fm.cmdSelect.PerformClick()
                 Assert.Equal("4711-0815", vc.Get("CUSTOMERCODE"))
-                Assert.Equal(0.01, Val(vc.Get("IMPULSIONVALUEVB")))
+                Assert.Equal(3.0, Val(vc.Get("IMPULSIONVALUEVB")))
                 ' the finishing list after DELZST: log deletions, Eichschloss ZU and the warm start (SOFTBOOT)
                 Assert.Equal(CInt(vc.Get("ORDNRZSTOLD")) + 4, CInt(vc.Get("ORDNRZSTNEW")))
                 Dim rows = TestData.Query(SerTestJobTests.DataFile(), "SELECT FACTORYNUMBER, Anmerkung FROM Fertigungsdaten")
