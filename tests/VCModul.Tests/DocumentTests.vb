@@ -165,6 +165,7 @@ Public Class DocumentTests
                                                   p.Close()
                                               End Sub)
                 doc.cmdPrint.PerformClick()
+                Assert.True(dlg.Shown.Count = 0, dlg.ToString())
                 Dim sPdf As String = WaitForNewPdf(sOut, aBefore)
                 Dim sText As String = ReportTests.PdfText(sPdf)
                 Assert.Contains("66666666", sText)
@@ -172,7 +173,6 @@ Public Class DocumentTests
             Finally
                 StopProgram()
             End Try
-            Assert.Empty(dlg.Shown)
         End Using
     End Sub
 
