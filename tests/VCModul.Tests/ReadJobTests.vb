@@ -83,15 +83,12 @@ Public Class ReadJobTests
     Public Sub ReadVCData_AfterFailedInternetConnect_UsesSerialLine()
         TestData.NewDataDir()
         Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard()
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
-            StartProgram()
+            StartOnSerialLine(vc)
             Try
                 Dim f As frmModemControl = DialInternet(FreePort())
                 Assert.False(f.Connected)
                 f.Close()
-                basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
-                Assert.True(basConstants.VCCommOK, basConstants.gVCPCState.sCommunication & ": " & String.Join(" | ", guard.Shown))
+                ReadOnSerialLine(guard)
                 Assert.Equal(1, TestData.Query(SerTestJobTests.DataFile(), "SELECT UID FROM Auslesungen").Count)
             Finally
                 SerTestJobTests.StopProgram()
@@ -119,9 +116,7 @@ Public Class ReadJobTests
                                             End Sub) With {.IsBackground = True}
         station.Start()
         Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard()
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
-            StartProgram()
+            StartOnSerialLine(vc)
             Try
                 basConstants.LastIP = "127.0.0.1"
                 basConstants.LastPort = CStr(CType(listener.LocalEndpoint, IPEndPoint).Port)
@@ -133,8 +128,7 @@ Public Class ReadJobTests
                 mdlg.Connect()
                 Assert.Contains(guard.Shown, Function(s) s.Contains("Der Multiplexer schaltet nicht durch!"))
                 mdlg.Close()
-                basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
-                Assert.True(basConstants.VCCommOK, basConstants.gVCPCState.sCommunication & ": " & String.Join(" | ", guard.Shown))
+                ReadOnSerialLine(guard)
             Finally
                 basConstants.LastMux = ""
                 basConstants.LastMuxChannel = 0
@@ -224,6 +218,19 @@ Public Class ReadJobTests
         basMain.SetProtDir()
         Directory.CreateDirectory(basConstants.ProtDir.Replace("\"c, Path.DirectorySeparatorChar))
         basMain.ADODatenDB = New clsADOData("")
+    End Sub
+
+    ''' <summary>StartProgram with the stand-in's line as COM1, the direct interface.</summary>
+    Private Shared Sub StartOnSerialLine(ByVal vc As SerialStandIn)
+        SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
+        SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
+        StartProgram()
+    End Sub
+
+    ''' <summary>VC-Daten lesen, which reaches the device on COM1.</summary>
+    Private Shared Sub ReadOnSerialLine(ByVal guard As MsgBoxGuard)
+        basMain.MymdiVC.mnuDataSourceReadDataVC_Click(Nothing, EventArgs.Empty)
+        Assert.True(basConstants.VCCommOK, basConstants.gVCPCState.sCommunication & ": " & String.Join(" | ", guard.Shown))
     End Sub
 
     ''' <summary>
