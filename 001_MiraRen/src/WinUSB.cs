@@ -646,7 +646,8 @@ namespace MiraRen
                             {
                                 // Timed out: the transfer is cancelled, the mutex released and
                                 // WAIT_TIMEOUT returned.
-                                Win.CancelIoEx(m_MyInterfaceHandle, native_overlapped_obj);
+                                WinUsb_AbortPipe(m_MyInterfaceHandle, m_BulkInPipe.PipeId);
+                                async_result.AsyncWaitHandle.WaitOne();
                                 Overlapped.Unpack(native_overlapped_obj);
                                 Overlapped.Free(native_overlapped_obj);
                                 async_result.Dispose();
@@ -794,7 +795,8 @@ namespace MiraRen
                             // Wait for operation to complete and receive length of write.
                             if (async_result.IsCompleted == false && async_result.AsyncWaitHandle.WaitOne(timeout_ms) == false)
                             {
-                                Win.CancelIoEx(m_MyInterfaceHandle, native_overlapped_obj);
+                                WinUsb_AbortPipe(m_MyInterfaceHandle, m_BulkOutPipe.PipeId);
+                                async_result.AsyncWaitHandle.WaitOne();
                                 Overlapped.Unpack(native_overlapped_obj);
                                 Overlapped.Free(native_overlapped_obj);
                                 async_result.Dispose();
