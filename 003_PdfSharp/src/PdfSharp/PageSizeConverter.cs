@@ -33,8 +33,8 @@ namespace PdfSharp
                 case PageSize.B1: return new PdfSharp.Drawing.XSize(2004, 2835); // (707 mm x 1,000 mm)
                 case PageSize.B2: return new PdfSharp.Drawing.XSize(1417, 2004); // (500 mm x 707 mm)
                 case PageSize.B3: return new PdfSharp.Drawing.XSize(1001, 1417); // (353 mm x 500 mm)
-                case PageSize.B4: return new PdfSharp.Drawing.XSize(729, 1032); // (250 mm x 353 mm)
-                case PageSize.B5: return new PdfSharp.Drawing.XSize(516, 729); // (176 mm x 250 mm)
+                case PageSize.B4: return new PdfSharp.Drawing.XSize(709, 1001); // (250 mm x 353 mm)
+                case PageSize.B5: return new PdfSharp.Drawing.XSize(499, 709); // (176 mm x 250 mm)
                 case PageSize.Quarto: return new PdfSharp.Drawing.XSize(576, 720); //8
                 case PageSize.Foolscap: return new PdfSharp.Drawing.XSize(576, 936); //9
                 case PageSize.Executive: return new PdfSharp.Drawing.XSize(540, 720); //7.5
