@@ -61,6 +61,8 @@ namespace CSharpParts.Tests
             Assert.Contains("Seriennummer 4711", sText);
             Assert.Contains("Prüfer Meier geprüft", sText);
             Assert.Contains("1013.25 mbar", sText);
+            // A txtlist without {x} gives its text once.
+            Assert.Equal(1, Regex.Matches(sText, @"Bemerkung\s+Meier").Count);
             Assert.Matches(@"1\s*/\s*1", sText);
         }
 

@@ -1083,7 +1083,7 @@ namespace Utilities
                 int iIndex = 0;
 
                 // Visibility does not change between passes. A hidden txtlist gives an empty list,
-                // and a visible one relies on the empty-text break to end the loop.
+                // and a visible one ends at the empty-text break, or after one pass without {x}.
                 while (IsVisible(pNode))
                 {
                     string sTxt = GetTextAttribute(pNode, "txt", iIndex);
@@ -1099,6 +1099,11 @@ namespace Utilities
                     }
 
                     pTextList.Add(pParagraph);
+
+                    if (!pNode.GetAttribute("txt").Contains("{x}"))
+                    {
+                        break;
+                    }
 
                     iIndex++;
                 }
