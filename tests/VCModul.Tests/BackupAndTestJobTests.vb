@@ -5,7 +5,7 @@ Imports System.Threading
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Datensicherung, Prüfung, Hilfe and status-bar jobs of the main window (issue 8), each run from its
+''' Datensicherung, Prüfung, Hilfe and status-bar jobs of the main window, each run from its
 ''' menu handler (the lab-licence jobs as a lab licence lets them run; no key is made) against the
 ''' volume corrector stand-in stubs/VCSim; the device's memory is looked at through its stdin.
 ''' </summary>
