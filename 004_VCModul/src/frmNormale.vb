@@ -72,13 +72,13 @@ Friend Class frmNormale
 		DevID = basSystem.ReadPrivateProfileString(DevFilename, "General", "Devicetype", "-1", True)
         ' Port and baud rate are shown only for device types other than 1, 2, 7 and -1. Type 7
         ' still gets the test button.
-        Dim IsIssueAvailable As Boolean = (DevID <> 1) And (DevID <> 2) And (DevID <> 7) And (DevID <> -1)
-		lblInterface(Index).Visible = IsIssueAvailable
-		cboInterface(Index).Visible = IsIssueAvailable
-		lblBaudrate(Index).Visible = IsIssueAvailable
-		cboBaudrate(Index).Visible = IsIssueAvailable
-        cmdAuto(Index - 1).Visible = IsIssueAvailable OrElse DevID = 7
-		If IsIssueAvailable Then
+        Dim HasSerialInterface As Boolean = (DevID <> 1) And (DevID <> 2) And (DevID <> 7) And (DevID <> -1)
+		lblInterface(Index).Visible = HasSerialInterface
+		cboInterface(Index).Visible = HasSerialInterface
+		lblBaudrate(Index).Visible = HasSerialInterface
+		cboBaudrate(Index).Visible = HasSerialInterface
+        cmdAuto(Index - 1).Visible = HasSerialInterface OrElse DevID = 7
+		If HasSerialInterface Then
             Dim found As Boolean = False
             Dim i As Short
 			For i = 1 To AnzNormale
