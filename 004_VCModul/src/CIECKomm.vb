@@ -144,6 +144,7 @@ Friend Class CIECKomm
         MyTransactionActive = True
 
         Dim frm As New frmIECCom
+        Try
 
         'ACHTUNG: Dem Originaltreiber wurde scheinbar das FALLBACK_BCC case beim Kennungslesen nicht mitgegeben,
         '         Der Grund ist wohl der, dass manchmal der BCC Wert 0x5e statt 0x1c übertragen wurde.
@@ -169,6 +170,10 @@ Friend Class CIECKomm
             Dim frm05 As New frmIECCom
             frm05.myComm = MyComm
             frm05.TelNr = "05"
+            frm05.ReadNormal = ReadNormal
+            If NoMessage Then frm05.NoMessage = True
+            If NoShow Then frm05.Left = -3333
+            Try
             If Not frm05.Cancel Then
                 frm05.ShowDialog()
 
@@ -184,7 +189,10 @@ Friend Class CIECKomm
 
             End If
 
-            frm05.Close()
+            Finally
+                frm05.Close()
+                frm05.Dispose()
+            End Try
 
         Else
 
@@ -221,7 +229,10 @@ Friend Class CIECKomm
             MyCancel = True
         End If
 
-        frm.Close()
+        Finally
+            frm.Close()
+            frm.Dispose()
+        End Try
 
         MyTransactionActive = False
 
@@ -245,9 +256,9 @@ Friend Class CIECKomm
                 DELs(i).Value = Mid(Firmware, 1, InStr(Firmware, vbCrLf) - 1)
             Else
                 If Modus21 Then
-                    ' In mode 21 only fields that are still Nothing are filled, so values from an
-                    ' earlier read on this instance are kept and not refreshed.
-                    If IsNothing(DELs(i).Value) Then
+                    ' In mode 21 a field is filled whenever its DEA code is in the telegram; a
+                    ' field whose code is missing keeps the value it already had.
+                    If Not IsNothing(GetDEAValue(Tel, DELs(i).DEA)) Then
                         DELs(i).Value = GetDEAValue(Tel, DELs(i).DEA)
                     End If
                 ElseIf DELs(i).Name = "DISTURBATIONSTATE" Then
@@ -294,9 +305,9 @@ Friend Class CIECKomm
                 If Position Then
                     ' Moves past Position - 1 semicolons, so the count is 1-based: for "A;B;C",
                     ' Position 2 leaves "B;C" and returns "B". When Position exceeds the number of
-                    ' tokens, InStr gives 0, Mid keeps the whole remainder, and the last token is
-                    ' returned instead of nothing.
+                    ' tokens, the token is Nothing.
                     For i = 1 To Position - 1
+                        If InStr(Temp, ";") = 0 Then Return Nothing
                         Temp = Mid(Temp, InStr(Temp, ";") + 1)
                     Next
                     If InStr(Temp, ";") > 0 Then
