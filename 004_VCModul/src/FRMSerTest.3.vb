@@ -21,14 +21,14 @@ Partial Friend Class frmSerTest
 
     ''' <summary>
     ''' Only the first call after the form loads shows the prompt and returns the answer. Every
-    ''' later call returns True without asking.
+    ''' later call returns that same answer without asking.
     ''' </summary>
     Private Function AskForAppend()
         If _bAskForAppend Then
             _bAskForAppend = False
             _bDoAppend = (MsgBox(FLanguageUtils.GetItem(4892, "Messung innerhalb der letzten 36 Stunden gefunden! Ergänzen?", ""), MsgBoxStyle.YesNo) = MsgBoxResult.Yes)
         Else
-            Return True
+            Return _bDoAppend
         End If
         Return _bDoAppend
     End Function
@@ -220,11 +220,11 @@ Partial Friend Class frmSerTest
 
         ' The key of the first range marked "_Normal=2" names the range. Example:
         ' "Bereich3_Normal=2" gives bereich "Bereich3". The search for "Bereich" starts 12
-        ' characters before the match, so the match must not sit within the first 12 characters.
+        ' characters before the match, or at the start of the text if the match is nearer.
         iState = InStr(1, CStr(sznd_ini), "_Normal=2", CompareMethod.Text)
         iStateEnd = iState
         If iState > 0 Then
-            iEndPos = InStr(iState - 12, CStr(sznd_ini), "Bereich", CompareMethod.Text)
+            iEndPos = InStr(Math.Max(1, iState - 12), CStr(sznd_ini), "Bereich", CompareMethod.Text)
             bereich = Mid(CStr(sznd_ini), iEndPos, iState - iEndPos)
             iState = InStr(1, CStr(sznd_ini), bereich & "=", CompareMethod.Text)
             iStart = InStr(iState, CStr(sznd_ini), "=", CompareMethod.Text)
