@@ -18,9 +18,9 @@ Public Class FileUtils
         Dim files As FileInfo() = New DirectoryInfo(sDirFrom).GetFiles(sMask, pSearchOption)
         For Each pFile As FileInfo In files
             Try
-                ' Substring test on the lower-cased list: exclusions "config.xml;log.txt" also
-                ' skip a file named "g.txt". A Nothing list throws per file, so nothing is copied.
-                If Not (sExcludeFilenames.ToLower().Contains(pFile.Name.ToLower())) Then
+                ' Each name of the ';'-separated list, e.g. "config.xml;log.txt", is compared with
+                ' the file name, ignoring case. A Nothing list throws per file, so nothing is copied.
+                If Not Array.Exists(sExcludeFilenames.Split(";"c), Function(s) s.Trim().Equals(pFile.Name, StringComparison.OrdinalIgnoreCase)) Then
                     MyLogging.WriteLog($"Kopiere Datei '{pFile.FullName}'", "INFO")
                     Dim pCopy As FileInfo = pFile.CopyTo(Path.Combine(sDirTo, Path.GetFileName(pFile.Name)), bOverwrite)
                     If pCopy IsNot Nothing Then
@@ -48,6 +48,7 @@ Public Class FileUtils
         ' data.mdb_yyyyMMddHHmmss.bak; two backups in the same second overwrite.
         If bTimestamp Then sBakFile = sBakFile & "_" & Now().ToString("yyyyMMddHHmmss") & ".bak"
         sBakFile = Path.GetFullPath(sBakFile)
+        If String.Equals(sBakFile, Path.GetFullPath(sFile), StringComparison.OrdinalIgnoreCase) Then sBakFile &= ".bak"
 
         File.Copy(sFile, sBakFile, True)
 
