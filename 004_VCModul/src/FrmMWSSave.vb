@@ -100,9 +100,9 @@ Friend Class frmMWSSave
                                                          Baudswitched = True
                                                      End If
                                                  End If
-                                                 ' ETX ends the block. Only the current chunk is
-                                                 ' searched, so the ETX must arrive within it.
-                                                 If InStr(S, Chr(3)) > 0 Then
+                                                 ' ETX ends the block. The buffer is checked once the
+                                                 ' ETX and the BCC character after it have both arrived.
+                                                 If InStr(sReceiveBuf, Chr(3)) > 0 AndAlso Len(sReceiveBuf) > InStr(sReceiveBuf, Chr(3)) Then
                                                      txtSave.SelectionStart = Len(txtSave.Rtf)
                                                      MymdiVC.ClosePort()
                                                      ' The BCC is the single character after ETX. It is
@@ -124,8 +124,11 @@ Friend Class frmMWSSave
                                                      Try
                                                          ' Jetzt wird die Datei auf Platte gesichert
                                                          FileOpen(1, SaveDir & "\" & FileName, OpenMode.Output)
-                                                         PrintLine(1, (sReceiveBuf))
-                                                         FileClose(1)
+                                                         Try
+                                                             PrintLine(1, (sReceiveBuf))
+                                                         Finally
+                                                             FileClose(1)
+                                                         End Try
 
                                                          MsgBox(FLanguageUtils.GetItem(6999, "Datei gespeichert unter: ", "") & SaveDir & "\" & FileName)
                                                          cmdOK.Enabled = True
