@@ -240,7 +240,7 @@ Public Class KundenTyp
 						If iZeichen <> 90 AndAlso (iZeichen < 49 OrElse iZeichen > 55) Then _sCsvErr = "Syntaxfehler im Feld 'Kanal'." & Environment.NewLine
 						sZeichen = CStr(sFeld(iPos))
 						iZeichen = KanNrToStrRev(GerIdx, sZeichen)
-						If iZeichen >= 0 And iZeichen <= 6 Then _pKan(iZeichen) = True
+						If iZeichen >= 0 AndAlso iZeichen < _pKan.Length Then _pKan(iZeichen) = True
 					Next
 			End Select
 		Next
