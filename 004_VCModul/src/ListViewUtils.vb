@@ -226,7 +226,7 @@ Public Class ListViewUtils
 
                 ' Keeps the high byte. For example, 0x0201 gives 2, "Ersatzwert". Only the
                 ' exact values below add text.
-                iStatus = iStatus \ 256
+                iStatus = iStatus >> 8
                 sTxt = ""
                 Select Case iStatus
                     Case 1
@@ -255,7 +255,7 @@ Public Class ListViewUtils
                             sTxt = pLangUtil.GetItem(3472, sTxt, "")
                         End If
                     ' Reached through the negative parse. For example, "8000" gives -32768,
-                    ' and -32768 \ 256 = -128.
+                    ' and -32768 >> 8 = -128.
                     Case -128
                         sTxt = "Kanal deaktiviert"
                         If pLangUtil IsNot Nothing Then
@@ -388,8 +388,8 @@ Public Class ListViewUtils
         Dim mintBit As Int32
 
         For i = 0 To 32
-            mintBit = CInt(mlngRights Mod 2)
-            mlngRights = mlngRights \ 2
+            mintBit = CInt(mlngRights And 1)
+            mlngRights = mlngRights >> 1
 
             If i = mintPos Then
                 If mintBit = 1 Then
