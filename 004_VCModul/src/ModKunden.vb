@@ -221,6 +221,7 @@ L5:
             FileClose(ik)
             KunTabIstGeändert = False
         Catch ex As Exception
+            If ik <> 0 Then FileClose(ik)
             MsgBox("Datei " & KunCsvDateiName & " konnte nicht gespeichert werden.", MsgBoxStyle.Exclamation)
         End Try
     End Sub
@@ -401,6 +402,8 @@ L0: ' Datei leer oder gelöscht
         Exit Sub
         Resume Next
 L2: ' Kill und/oder Rename Fehler
+        If AnzBak <> 0 Then FileClose(AnzBak)
+        If FreNr <> 0 Then FileClose(FreNr)
         MsgBox("Datei " & KunTabDateiName & " konnte nicht konvertiert werden." & vbLf & "Bitte Kundenliste löschen und neu eingeben.", MsgBoxStyle.Critical, "Kundenliste")
         Exit Sub
         Resume Next
