@@ -449,10 +449,13 @@ Public Class MoTeKuLi
     End Function
 
     Public Function EditKunde() As Boolean
-        Dim frKuEd As FrmKunEdit = New FrmKunEdit()
-        frKuEd.FFrmKunden = New FrmKunden(_sKundenPath, _sGerFilter, _iLizAnzahl)
-        ' True only when the edit dialog closes with OK.
-        Return (frKuEd.ShowDialog() = DialogResult.OK)
+        Using frKuEd As FrmKunEdit = New FrmKunEdit()
+            Using frKu As FrmKunden = New FrmKunden(_sKundenPath, _sGerFilter, _iLizAnzahl)
+                frKuEd.FFrmKunden = frKu
+                ' True only when the edit dialog closes with OK.
+                Return (frKuEd.ShowDialog() = DialogResult.OK)
+            End Using
+        End Using
     End Function
 
     Public Sub PrintKuLi()
@@ -555,7 +558,7 @@ Public Class MoTeKuLi
 
     Public Sub SetKuLiSortSettings(ByVal sValue As String)
         Dim sPath As String = IniFileUtils.GetConfigFilePath
-        Dim sIniFile As String = Path.Combine(sPath, My.Application.Info.AssemblyName & ".ini")
+        Dim sIniFile As String = Path.Combine(sPath, My.Application.Info.AssemblyName.Replace("FTL", "") & ".ini")
         Kernel32.WritePrivateProfileString("Settings", "KuLiSort", sValue, sIniFile)
     End Sub
 
