@@ -35,11 +35,6 @@ L0:
             On Error GoTo L0
             Dim pDir As IO.DirectoryInfo = New IO.DirectoryInfo(sPath)
             bExist = pDir.Exists
-            ' A three-character path such as a drive root is reported as existing whatever
-            ' DirectoryInfo says.
-            If Len(sPath) = 3 Then
-                bExist = True
-            End If
             Return bExist
 L0:
             ' Blocks on a modal prompt; Retry re-runs the failing statement, Cancel returns False.
