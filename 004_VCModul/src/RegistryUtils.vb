@@ -9,10 +9,11 @@ Public Class RegistryUtils
 
         Dim xRes As Object = Nothing
         Try
-            Dim keyread As RegistryKey = rootKey.OpenSubKey(sKey)
-            If Not keyread Is Nothing Then
-                xRes = keyread.GetValue(sValue)
-            End If
+            Using keyread As RegistryKey = rootKey.OpenSubKey(sKey)
+                If Not keyread Is Nothing Then
+                    xRes = keyread.GetValue(sValue)
+                End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -28,11 +29,12 @@ Public Class RegistryUtils
 
         Dim bRes As Boolean = False
         Try
-            Dim keyread As RegistryKey = rootKey.OpenSubKey(sKey, True)
-            If Not keyread Is Nothing Then
-                keyread.SetValue(sValue, pValue)
-                bRes = True
-            End If
+            Using keyread As RegistryKey = rootKey.OpenSubKey(sKey, True)
+                If Not keyread Is Nothing Then
+                    keyread.SetValue(sValue, pValue)
+                    bRes = True
+                End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
