@@ -153,9 +153,9 @@ Friend Class TimeZoneInfo
             Case 5
                 ' Day 0 of the next month is the last day of wMonth.
                 TempDate = DateSerial(InYear, Data.wMonth + 1, 0)
-                ' Stepping back Weekday minus one days lands on the Sunday on or before it: a
-                ' Thursday 31st (5) gives 31 + 1 - 5 = 27.
-                Res = Date.FromOADate(TempDate.ToOADate + 1 - Weekday(TempDate, FirstDayOfWeek.Sunday) + TimeSerial(Data.wHour, Data.wMinute, Data.wSecond).ToOADate)
+                ' Stepping back (Weekday - 1 - wDayOfWeek + 7) Mod 7 days lands on that weekday on or
+                ' before it: a Thursday 31st (5) with Sunday gives 31 - (5 - 1 - 0 + 7) Mod 7 = 27.
+                Res = Date.FromOADate(TempDate.ToOADate - (Weekday(TempDate, FirstDayOfWeek.Sunday) - 1 - Data.wDayOfWeek + 7) Mod 7 + TimeSerial(Data.wHour, Data.wMinute, Data.wSecond).ToOADate)
         End Select
         Return Res
     End Function
