@@ -122,8 +122,8 @@ Public Class UsrCtrl_StammTree
             pGeraet = oNode.Tag
             If IsNothing(pGeraet) Then Continue For
 
-            ' Sub-devices are moved under their parent device: a new node with the same item is
-            ' added and the top-level node is removed.
+            ' Sub-devices are moved under their parent device: the top-level node is removed and
+            ' added again under the parent device node.
             For Each iId As Integer In pGeraet.FSubIDs
                 UpdateChildNode(pGeraeteNodes, oNode, iId)
             Next
@@ -148,9 +148,8 @@ Public Class UsrCtrl_StammTree
             Dim pItem As StammBase = CType(oChild.Tag, StammBase)
             If pItem.FID <> iId Then Continue For
 
-            Dim pNode As TreeNode = pParent.Nodes.Add(pItem.GetDisplayTxt)
-            pNode.Tag = pItem
             oChild.Remove()
+            pParent.Nodes.Add(oChild)
             Return
         Next
     End Sub
@@ -183,7 +182,6 @@ Public Class UsrCtrl_StammTree
         Else
             _pSelected = FTree.SelectedNode
         End If
-        _pSelected = FTree.SelectedNode
 
         _iSelLvl = -1
         _iSelId = -1
@@ -208,6 +206,7 @@ Public Class UsrCtrl_StammTree
     Private Sub SelectItemFromDetails()
         If _iSelLvl = 0 Then
             FTree.SelectedNode = _pSelected
+            Exit Sub
         ElseIf _iSelId > 0 AndAlso IsNothing(_pSelType) = False Then
             ' The search runs depth-first from the first root and the first match wins. A plant
             ' selected under its operator is therefore reselected under the plants root.
