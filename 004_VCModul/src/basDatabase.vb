@@ -241,6 +241,7 @@ Module basDatabase
                             grsFirmware.MoveNext()
                         Loop
 
+                        grsFirmware.Close()
                         grsFirmware = Nothing
 
 
@@ -635,6 +636,7 @@ Module basDatabase
                     ' that is stored always comes from OpenDatabase.
                     db_loc = GetLocalWorkspace().CreateDatabase(sDBFile, ";LANGID=0x0409;CP=1252;COUNTRY=0" & C_DBConnect_Daten)
                     retValue = Not (db_loc Is Nothing)
+                    If db_loc IsNot Nothing Then db_loc.Close()
                 End If
             End If
             db_loc = GetLocalWorkspace().OpenDatabase(sDBFile,
@@ -786,6 +788,7 @@ Module basDatabase
                 Message = ex.Message
             End Try
         Else
+            rs.Close()
             rs = _dbDaten.OpenRecordset("Auslesungen")
             rs.Index = "PrimaryKey"
             rs.Seek("=", key)
@@ -808,6 +811,7 @@ Module basDatabase
             End If
         End If
 
+        rs.Close()
         Return returnValue
 
     End Function
@@ -829,7 +833,7 @@ Module basDatabase
 
         ' PCTIME is compared as text with both bounds excluded, so VonDatum and BisDatum must use
         ' a format whose text order matches date order.
-        strDatumWhere = " WHERE PCTIME > '" & Replace(VonDatum, "'", "''") & "' AND PCTIME < '" & Replace(BisDatum, "'", "''") & " ';"
+        strDatumWhere = " WHERE PCTIME > '" & Replace(VonDatum, "'", "''") & "' AND PCTIME < '" & Replace(BisDatum, "'", "''") & "';"
         dbFrom.Execute("INSERT INTO [" & dbTo.Name & "].[" & TableName & "] SELECT * FROM " & TableName & strDatumWhere,
                        DAO.RecordsetOptionEnum.dbConsistent)
 
@@ -844,7 +848,7 @@ Module basDatabase
                 MTd = dbFrom.TableDefs("Messpunkte")
                 CopyTableDef(MTd, dbTo, "Messpunkte")
             End If
-            dbFrom.Execute("INSERT INTO [" & dbTo.Name & "].[Messpunkte] SELECT * FROM Messpunkte" & TblName, DAO.RecordsetOptionEnum.dbConsistent)
+            dbFrom.Execute("INSERT INTO [" & dbTo.Name & "].[Messpunkte] SELECT * FROM Messpunkte WHERE UID IN (SELECT UID FROM " & TableName & Replace(strDatumWhere, ";", "") & ")", DAO.RecordsetOptionEnum.dbConsistent)
         End If
     End Function
 
