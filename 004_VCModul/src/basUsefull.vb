@@ -11,6 +11,7 @@ Module basUsefull
 
     Function VCDbl(ByRef sValue As String) As Double ' Ziffer kann auch ein Punkt sein, egal welche Locale-Einstellungen
         If String.IsNullOrEmpty(sValue) Then Return 0.0
+        Dim sOriginal As String = sValue
 
         Dim numdec As String = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
 
@@ -25,8 +26,7 @@ Module basUsefull
 
         numdec = LocaleString(LocaleStringConstants.locDecimal)   ' Original-locale wieder herstellen
 
-        sValue = sValue.Replace(",", numdec)
-        sValue = sValue.Replace(".", numdec)
+        sValue = sOriginal
 
         Return result
 
@@ -191,6 +191,7 @@ Module basUsefull
         Dim iFiles As Short = 0
         Dim ZeileVSign As String
         FileOpen(1, GetSensorDir() & SrcFileName, OpenMode.Input)
+        Try
         For i = 1 To (ZeilenNr - 1)
             Line = LineInput(1)
         Next i
@@ -208,7 +209,9 @@ Module basUsefull
             End If
 
         End While
+        Finally
         FileClose(1)
+        End Try
         ' The new name swaps the last three characters for PMD, and Append adds a block on every
         ' run.
         NewFileName = SrcFileName : Mid(NewFileName, Len(NewFileName) - 2, 3) = "PMD"
