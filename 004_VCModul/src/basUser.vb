@@ -275,6 +275,7 @@ Module basUser
                 Next
             End If
         End With
+        rs.Close()
 
 
     End Sub
@@ -330,8 +331,8 @@ Module basUser
         ADORes.Open(ADOCommand, , CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
         ' With no earlier entry for this factory number, both carried-over numbers stay empty.
         If Not ADORes.EOF Then
-            PressGNr = ADORes.Fields("PsensGNr").Value
-            BatteryNr = ADORes.Fields("BatteriesatzNr").Value
+            PressGNr = ADORes.Fields("PsensGNr").Value.ToString()
+            BatteryNr = ADORes.Fields("BatteriesatzNr").Value.ToString()
         End If
 
 
