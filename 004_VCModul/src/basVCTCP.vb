@@ -77,6 +77,7 @@ Module basVCTCP
 
         Public Sub InitDataTimer(ByVal bState As Boolean)
             If bState Then
+                _bStopTimer = False
                 _timerGetData = New Timer
                 _timerGetData.Interval = 100
                 AddHandler _timerGetData.Tick, AddressOf CheckForData
