@@ -28,6 +28,7 @@ Public Class clsADOData
     'Hält den Namen der zuletzt-aktivierten Tabelle.
 
     Private _sActiveTable As String = ""
+    Private _sActiveUID As String = ""
 
     'Database name (full text)
 
@@ -132,6 +133,7 @@ Public Class clsADOData
         ' Closing the shared recordset drops whatever row other methods or properties had
         ' selected.
         If grsData.State Then grsData.Close()
+        _sActiveTable = ""
         ' This open runs outside the Try, so a bad table name or a closed connection throws to the
         ' caller instead of returning "".
         grsData.Open(sTblName, gdbdata, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
@@ -218,9 +220,10 @@ Public Class clsADOData
             grsData.Open(cmd, Type.Missing, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
 
             FindRec = (Not grsData.EOF)
-            ' Recorded only on success; ReadValue compares against it to decide whether to search
-            ' again.
+            ' Recorded only on success; ReadValue compares against table and UID to decide whether
+            ' to search again.
             _sActiveTable = sTblName
+            _sActiveUID = sUID
             Exit Function
 
         Catch ex As Exception
@@ -247,6 +250,7 @@ Public Class clsADOData
 
         Try
             If grsData.State Then grsData.Close()
+            _sActiveTable = ""
             grsData.Open(cmd, Type.Missing, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
 
             ' Only the newest measurement for this factory number is examined. Its UID is returned
@@ -303,6 +307,7 @@ Public Class clsADOData
 
         Try
             If grsData.State Then grsData.Close()
+            _sActiveTable = ""
             grsData.Open(cmd, Type.Missing, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
             iRecCount = 0
             While Not grsData.EOF
@@ -325,10 +330,10 @@ Public Class clsADOData
     Public Sub putAvg(ByRef PSoll As Double, ByRef TSoll As Double, ByRef KSoll As Double, ByRef ZSoll As Double, ByRef key As String)
         Dim Index As Short
 
-        ' Every point of the measurement in sUID gets the same set values and its own error.
+        ' Every point of the measurement in key gets the same set values and its own error.
         ' DirectCast needs each measured field to hold a Double. A DBNull or other type throws,
         ' and with no Try here the error reaches the caller.
-        FindRec("Messpunkte", sUID)
+        FindRec("Messpunkte", key)
         While Not grsData.EOF
             grsData("PSoll").Value = PSoll
 
@@ -373,6 +378,7 @@ Public Class clsADOData
 
         Try
             If grsData.State Then grsData.Close()
+            _sActiveTable = ""
             grsData.Open(cmd, Type.Missing, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
             While Not grsData.EOF
                 If Not IsDBNull(grsData.Fields(FieldName).Value) Then
@@ -402,10 +408,10 @@ Public Class clsADOData
 
         Try
             ' Neu positionieren ...
-            If _sActiveTable <> TableName Then
-                ' The lookup only runs when the table changes. Repeated reads from the same table
-                ' reuse the row grsData is already on. Changing sUID or iID without switching
-                ' tables is therefore not noticed until another table has been read in between.
+            If _sActiveTable <> TableName OrElse _sActiveUID <> sUID Then
+                ' The lookup runs when the table or sUID differs from the last lookup, or when
+                ' another method has reopened grsData since. Otherwise repeated reads reuse the
+                ' row grsData is already on, so a loop over the rows of one FindRec reads each row.
                 FindRec(TableName, sUID, iID)
             End If
 
@@ -494,6 +500,7 @@ Public Class clsADOData
         If SeekRecSet("Messpunkte", key, rs, ID) Then
             rs.Delete()
         End If
+        If rs.State Then rs.Close()
     End Sub
 
     ' Delete complete measr.
