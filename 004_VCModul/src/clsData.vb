@@ -297,7 +297,7 @@ Friend Class clsData
 	Public Property ImpWert() As String
 		Get
 			ImpWert = ReadValue("Messungen", "IMPULSIONVALUEVB")
-			If IsDbNull(ImpWert) Then
+			If String.IsNullOrEmpty(ImpWert) Then
 				ImpWert = -1
 			End If
 		End Get
@@ -768,7 +768,7 @@ Friend Class clsData
 	Public Property PSoll() As String
 		Get
 			oTmp = ReadValue("Messpunkte", "PSoll")
-			If IsDbNull(oTmp) Then
+			If IsDbNull(oTmp) OrElse String.IsNullOrEmpty(CStr(oTmp)) Then
 				PSoll = ""
 			Else
 				PSoll = CSng(oTmp).ToString("F3")
@@ -978,7 +978,7 @@ Friend Class clsData
         ' call short; Resume Next carries on with the next statement here. Versions are compared
         ' as text, character by character, so the order holds only while every part of the version
         ' is a single digit.
-        If DatabaseVersion < "2.0.0" Then
+        If DatabaseVersion < "2.0.0" OrElse DatabaseVersion = "n/a" Then
             gtdData = gdbData.TableDefs("Messungen")
             If Err.Number = 0 Then
                 ' sFLD and dft swap roles from call to call. Whichever holds the column name is
@@ -1948,8 +1948,8 @@ Friend Class clsData
         Catch ex1 As Exception
             Try
                 gtdData = gdbData.TableDefs("Messungen")
-                SetKCalcMethod()
                 AppendKCalcParams()
+                SetKCalcMethod()
             Catch ex2 As Exception
                 MsgBox(ex2.Message)
             End Try
@@ -2100,7 +2100,8 @@ Friend Class clsData
 
 	''' <summary>
 	''' Returns one field of the current row as text. The recordset is reopened only when it belongs
-	''' to another table. A row that already carries sUID is read without a seek. Otherwise
+	''' to another table. A row that already carries sUID, and for points also iID or an iID of 0,
+	''' is read without a seek. Otherwise
 	''' Messungen seeks by UID and Messpunkte by ID. If the row reached does not belong to sUID,
 	''' nothing is returned. Errors, a missing field included, are swallowed and also return
 	''' nothing.
@@ -2120,7 +2121,7 @@ Friend Class clsData
 			grsData = gdbData.OpenRecordset(mstrTable)
 		End If
 		tmpUID = grsData.Fields("UID").Value
-		If tmpUID = sUID Then
+		If tmpUID = sUID AndAlso (mstrTable <> "Messpunkte" OrElse iID = 0 OrElse grsData.Fields("ID").Value = iID) Then
 			Select Case mstrTable
 				Case "Messungen"
 					If grsData.Fields("UID").Value = sUID Then
@@ -2214,6 +2215,12 @@ Friend Class clsData
 						End If
 					Case "Messpunkte"
 						If grsData.Fields("ID").Value = iID Then
+						Else
+							grsData.Index = "ID"
+							Call grsData.Seek("=", iID)
+							If grsData.Fields("UID").Value <> sUID Then
+								Exit Sub
+							End If
 						End If
 				End Select
 
@@ -2286,7 +2293,7 @@ Friend Class clsData
             'UPGRADE_WARNING: Dokumentation für 1047DA4C-50A3-46BA-A3C2-4214D117B77A beachten.
             If Err.Number > 0 Then
                 Exit Function
-            ElseIf sFabrNr = grsData.Fields("FACTORYNUMBER").Value And tmpTime < grsData.Fields("PCTIME").Value And sTime < grsData.Fields("PCTIME").Value And grsData.Fields("Art").Value = Art Then
+            ElseIf sFabrNr = grsData.Fields("FACTORYNUMBER").Value And (tmpTime = "" OrElse tmpTime < grsData.Fields("PCTIME").Value) And sTime < grsData.Fields("PCTIME").Value And grsData.Fields("Art").Value = Art Then
                 tmpTime = grsData.Fields("PCTIME").Value
                 sUID = grsData.Fields("UID").Value
             End If
@@ -2316,7 +2323,7 @@ Friend Class clsData
         If Not grsData.NoMatch Then
             Do Until grsData.EOF
                 If grsData.Fields("FACTORYNUMBER").Value = sFabrNr Then
-                    If tmpTime < grsData.Fields("PCTime").Value Then
+                    If tmpTime = "" OrElse tmpTime < grsData.Fields("PCTime").Value Then
                         tmpTime = grsData.Fields("PCTime").Value
                         tsUID = grsData.Fields("UID").Value
                     End If
