@@ -132,6 +132,7 @@ Public Class clsVCNormal
 		sTmp = CStr(Komm.Item("TEMPERATURE"))
 		Dim MyDoub As Single
 		MyDoub = CSng(ConvertDecimalSeparator(sTmp))
+		success = True
 		korrValue(MyDoub, 3, TSoll)
 		sTmp = CStr(Komm.Item("PRESSURE"))
 		MyDoub = CSng(ConvertDecimalSeparator(sTmp))
@@ -139,7 +140,6 @@ Public Class clsVCNormal
 		' searching for one range.
 		korrValue(MyDoub, 2, Me.Result, dummy2, dummy3)
 		Me.PSoll = Me.Result
-		success = True
 	End Sub
 	'---------------------------------------------------------------
 	' Liest Temperatur vom Normal
@@ -150,6 +150,7 @@ Public Class clsVCNormal
 		sTmp = CStr(Komm.Item("TEMPERATURE"))
 		Dim MyDoub As Single
 		MyDoub = CSng(ConvertDecimalSeparator(sTmp))
+		success = True
 		korrValue(MyDoub, 3, Me.Result)
 		Me.TSoll = Me.Result
 	End Sub
@@ -161,24 +162,28 @@ Public Class clsVCNormal
 		frmMeld.MyText = FLanguageUtils.GetItem(3967,
 		 "Werte der Normale werden eingelesen - Bitte warten!", "")
 		frmMeld.Show()
-		Call buildCOMVC()  ' COM-Port-Konfig.
-		Call ReadTel()  ' Telegrammidentifikation lesen
-		If Not ComError Then
-			' Only 2 and 3 deliver a value. For 1 a message is shown and for other values
-			' nothing is read, and in both cases success keeps its previous value.
-			Select Case Normal
-				Case 1
-					Call MsgBox("Luftdruck kann von diesem Normal nicht geliefert werden.")
-				Case 2
-					Call Command2_Click() ' Luftdruck lesen
-				Case 3
-					Call Command3_Click() ' Temperatur lesen
-			End Select
-		Else
-			success = False
-		End If
-		ComVCNormal.ClosePort()
-		frmMeld.Hide()
+		Try
+			Call buildCOMVC()  ' COM-Port-Konfig.
+			Call ReadTel()  ' Telegrammidentifikation lesen
+			If Not ComError Then
+				' Only 2 and 3 deliver a value. For 1 a message is shown and for other values
+				' nothing is read, and in both cases success keeps its previous value.
+				Select Case Normal
+					Case 1
+						Call MsgBox("Luftdruck kann von diesem Normal nicht geliefert werden.")
+					Case 2
+						Call Command2_Click() ' Luftdruck lesen
+					Case 3
+						Call Command3_Click() ' Temperatur lesen
+				End Select
+			Else
+				success = False
+			End If
+		Finally
+			frmMeld.Hide()
+			frmMeld.Close()
+			ComVCNormal.ClosePort()
+		End Try
 	End Sub
 
 	Private Function getNormal() As String
