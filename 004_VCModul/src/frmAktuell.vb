@@ -29,6 +29,7 @@ Friend Class frmAktuell
     End Sub
     Private Sub cmdNav_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim Index As Short = MyHelper.GetIndexOfSender(cmdNav, eventSender)
+        If TelList Is Nothing Then Exit Sub
         Select Case Index
             Case 1
                 If UBound(TelList) < MaxBuffer Then
@@ -81,9 +82,15 @@ Friend Class frmAktuell
         FileOpen(1, SaveDir & "\" & filename, OpenMode.Output)
         If Err.Number = 0 Then
             If optSaveType(0).Checked Then
+                ' A full ring first writes the slots after FillPointer, so the oldest comes first.
+                If TelList IsNot Nothing AndAlso UBound(TelList) = MaxBuffer Then
+                    For j = FillPointer + 1 To MaxBuffer
+                        PrintLine(1, Mid(TelList(j), 1, Len(TelList(j)) - 6))
+                    Next j
+                End If
                 For j = 1 To FillPointer
-                    ' The last six characters of each stored telegram are left out. "All" writes
-                    ' slots 1 to FillPointer in slot order.
+                    ' The last six characters of each stored telegram are left out. "All" then
+                    ' writes slots 1 to FillPointer in slot order.
                     PrintLine(1, Mid(TelList(j), 1, Len(TelList(j)) - 6))
                 Next j
             Else
@@ -235,7 +242,7 @@ Friend Class frmAktuell
         Dim iStateBitWert As Short
         Dim sysRemember As TimeZoneInfo
         sysRemember = New TimeZoneInfo
-        lblDatePC.Text = Date.Now.ToString("dd:MM:yyyy")
+        lblDatePC.Text = Date.Now.ToString("dd.MM.yyyy")
         lblTimePC.Text = DateTime.Now.ToString("HH:mm:ss")
         If sysRemember.DaylightSaving Then
             lblPCTimezone.Text = FLanguageUtils.GetItem(791, "MESZ", "")
@@ -329,6 +336,7 @@ Friend Class frmAktuell
         iState = Val("&H" & Komm.Item("DISTURBATIONSTATE"))
 
         If iState = 0 Then
+            ToolTip1.SetToolTip(lblStatus, "")
             ShpDisturbationState.FillColor = Color.Lime
         Else
             ToolTip1.SetToolTip(lblStatus, "")
