@@ -36,7 +36,7 @@ Friend Class frmAllData
     ''' <summary>
     ''' The order matters. The job list is built first, then the send dialog runs modally, and only
     ''' then is VCCommOK read. FillForm and WriteData both decode from the same sRealAnswer values.
-    ''' WriteData shows its own errors in a message box and never changes OK.
+    ''' WriteData shows its own errors in a message box and clears OK when storing fails.
     ''' </summary>
     Public Sub Work()
 
@@ -44,11 +44,11 @@ Friend Class frmAllData
         MymdiVC.MySendForm.ShowDialog()
         If VCCommOK Then
             FillForm()
-            WriteData()
-            ' With NoShow set, the readout is still stored but no PDF report is produced.
-            If Not NoShow Then ShowData()
             OK = True
             Message = "Datensicherung erfolgreich"
+            WriteData()
+            ' With NoShow set, the readout is still stored but no PDF report is produced.
+            If OK And Not NoShow Then ShowData()
         Else
             OK = False
             Message = "Fehler bei der Datensicherung"
@@ -160,6 +160,8 @@ Friend Class frmAllData
             Kernel32.WritePrivateProfileString("Auslesung", "UID", AktAuslesung.UID, GetVCIniFile)
         Catch ex As Exception
             MsgBox(ex.Message)
+            OK = False
+            Message = "Fehler bei der Datensicherung"
 
         Finally
             ' This runs on success and on error, so the reopened recordset is always closed.
