@@ -178,7 +178,7 @@ Partial Class frmBatch
         'frmBatch
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
-        Me.CancelButton = Me.cmdFile
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(658, 348)
         Me.Controls.Add(Me.cmdChange)
         Me.Controls.Add(Me.cmdDelete)
