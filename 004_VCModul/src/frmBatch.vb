@@ -32,7 +32,7 @@ Friend Class frmBatch
 		End If
         DialogOpen.Filter = FLanguageUtils.GetItem(6047, "VC-Batch-Konfiguration |" & "*.VCB", "")
 		DialogOpen.ShowReadOnly = False
-		DialogOpen.ShowDialog()
+		If DialogOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then DialogOpen.FileName = ""
 		
 		' sLog keeps the trailing backslash, so it is the folder path stored under
 		' Directories/Batch.
@@ -63,7 +63,8 @@ Friend Class frmBatch
         ' NUL, with at most 1024 characters read.
         lReturnSize = Kernel32.GetPrivateProfileSection("Parameter", sProfStrings, 1024, txtFile.Text)
 
-        sParams = System.Runtime.InteropServices.Marshal.PtrToStringAnsi(sProfStrings, CInt(lReturnSize))
+        sParams = System.Runtime.InteropServices.Marshal.PtrToStringAnsi(sProfStrings, CInt(lReturnSize)) & Chr(0)
+        System.Runtime.InteropServices.Marshal.FreeHGlobal(sProfStrings)
         lvSelParams.Items.Clear()
         Do While InStr(sParams, "=") > 0
             Dim sNr As String
@@ -214,6 +215,7 @@ Friend Class frmBatch
     End Sub
 
     Private Sub cmdChange_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChange.Click
+        If lvSelParams.FocusedItem Is Nothing Then Exit Sub
         frmParamEnter.sBlockNr = lvSelParams.Items(lvSelParams.FocusedItem.Index).Text
         frmParamEnter.value = lvSelParams.Items(lvSelParams.FocusedItem.Index).SubItems(2).Text
         frmParamEnter.ShowDialog()
