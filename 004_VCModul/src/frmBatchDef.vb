@@ -102,10 +102,12 @@ Friend Class frmBatchDef
 			MyItems.Sort(Function(s1 As ComboItem, s2 As ComboItem) s1.ItemData.CompareTo(s2.ItemData))
 		End If
 		'Liste neu aufbauen
+		Dim selItem As Object = cboParam.SelectedItem
 		cboParam.Items.Clear()
 		For Each itm In MyItems
             cboParam.Items.Add(itm)
 		Next
+		cboParam.SelectedItem = selItem
 		
 	End Sub
 	
@@ -158,7 +160,8 @@ Friend Class frmBatchDef
         ' GetPrivateProfileSection fills the buffer with key=value pairs, each ending in Chr(0),
         ' and returns the character count, so only that many characters are turned into the
         ' string. The buffer holds 1024 characters, so a longer section is cut short.
-        strText = Marshal.PtrToStringAnsi(fileReadBuffer, CInt(exports))
+        strText = Marshal.PtrToStringAnsi(fileReadBuffer, CInt(exports)) & Chr(0)
+        Marshal.FreeHGlobal(fileReadBuffer)
         lvSelParams.Items.Clear()
         While InStr(strText, "=") > 0
             ' The block number is taken as the three characters before "=". This only works for
@@ -223,7 +226,7 @@ Friend Class frmBatchDef
         DialogSave.Filter = FLanguageUtils.GetItem(6047, "VC-Batch-Konfiguration |*.VCB", "")
         DialogOpen.ShowReadOnly = False
         On Error Resume Next
-        DialogSave.ShowDialog()
+        If DialogSave.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Function
         ' The name is copied into DialogOpen so both dialogs start on the same file next time.
         DialogOpen.FileName = DialogSave.FileName
 
@@ -249,7 +252,7 @@ Friend Class frmBatchDef
         DialogSave.Filter = FLanguageUtils.GetItem(6047, "VC-Batch-Konfiguration |*.VCB", "")
         DialogOpen.ShowReadOnly = False
         On Error Resume Next
-        DialogOpen.ShowDialog()
+        If DialogOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then OpenFile = False : Exit Function
         ' Keeps DialogSave on the opened file so Save As starts there.
         DialogSave.FileName = DialogOpen.FileName
 
@@ -345,6 +348,7 @@ Friend Class frmBatchDef
 
     Private Sub cmdChange_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChange.Click
         'Aendert einen Parameter-Wert in der Tabelle
+        If lvSelParams.FocusedItem Is Nothing Then Exit Sub
 
         frmParamEnter.sBlockNr = lvSelParams.Items(lvSelParams.FocusedItem.Index).Text
         frmParamEnter.value = lvSelParams.Items(lvSelParams.FocusedItem.Index).SubItems(2).Text
