@@ -846,7 +846,7 @@ Partial Class frmBattery
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultBounds
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultLocation
         Me.Text = "Stromversorgung"
         Me.Frame1.ResumeLayout(False)
         Me.Frame1.PerformLayout()
