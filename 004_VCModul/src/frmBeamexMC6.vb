@@ -123,10 +123,10 @@ Friend Class frmBeamexMC6
                     FSuccess = False
                     _bDoCancel = True
                 Else
-                    ' With _iTrys set to C_MaxTrys (4) by Init, this branch is not taken. The loop
-                    ' reads at most four times, sleeping one second after each failure (iCount 1
-                    ' to 5), then ends with no message and FReady unchanged.
-                    If (_iTrys = 1) Then
+                    ' With _iTrys set to C_MaxTrys (4) by Init, the loop reads at most four times,
+                    ' sleeping one second after each failure. After the last failed read it shows
+                    ' the no-answer message and ends with FReady set.
+                    If (iCount >= _iTrys) Then
                         MsgBox(FLanguageUtils.GetItem(3964, "Keine Antwort vom Prüfkoffer!", "") & vbCr & vbCr &
                                FLanguageUtils.GetItem(4324, "Bitte überprüfen Sie die Verbindung und die Kommunikationseinstellungen.", ""))
                         FReady = True 'Wert ist gescheitert und deshalb Reading abgeschlossen
