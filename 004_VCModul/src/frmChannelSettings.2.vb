@@ -90,7 +90,7 @@ Partial Friend Class frmChannelSettings
 			fraIGVref.Visible = True
 			fraEncVref.Visible = False
 			If cboInputTypeVB.SelectedIndex > -1 Then
-				If cboInputTypeVRef.Items(cboInputTypeVRef.SelectedIndex).itemdata < 2 Then fraEncoderAccessRate.Visible = False
+				If cboInputTypeVB.SelectedIndex < 2 Then fraEncoderAccessRate.Visible = False
 			End If
 		Else
 			fraIGVref.Visible = False
