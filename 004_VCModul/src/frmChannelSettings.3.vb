@@ -305,7 +305,7 @@ Partial Friend Class frmChannelSettings
                 Case "PMAX"
                     If gaJobList(i).sRealAnswer > "" Then rPmax = VCGetValue(gaJobList(i).sRealAnswer, gaJobList(i).sDataType)
                 Case "TMIN"
-                    If gaJobList(i).sRealAnswer > "" Then rTMin = VCGetValue(gaJobList(i).sRealAnswer, gaJobList(i).sDataType) + 273.15
+                    If gaJobList(i).sRealAnswer > "" Then rTMin = VCGetValue(gaJobList(i).sRealAnswer, gaJobList(i).sDataType) - 273.15
                 Case "TRANGE"
                     iTRangeIndex = CShort(VCGetValue(gaJobList(i).sRealAnswer, "BYTE"))
                 Case "KVALUE"
@@ -322,7 +322,7 @@ Partial Friend Class frmChannelSettings
 
         If iTRangeIndex < 5 Then rTMin = gcVCPC.aTRange(iTRangeIndex)(0)
 
-        ' rTMin is in kelvin here plus the added 273.15. Example: rPmax 10, TNorm 273.15, rTMin
+        ' rTMin is in °C here (TMIN is read in kelvin). Example: rPmax 10, TNorm 273.15, rTMin
         ' -10 and rK 1 give (10/1.01325)*273.15/263.15 ≈ 10.245. If KVALUE gave 0, the Double
         ' division yields Infinity or NaN rather than an error.
         ZMax = ((rPmax / 1.01325) * TNorm) / (rTMin + 273.15) / rK
