@@ -30,9 +30,9 @@ Partial Class frmChannelSettings
         If optHex.Checked Then
             ' Prefixing "&H" makes Val read the text as hex, so "FFF" gives 4095. Empty text gives
             ' 0.
-            iCRCOffset = CShort(Val("&H" & txtCRCOffset.Text))
+            iCRCOffset = CShort(Math.Min(Math.Max(Val("&H" & txtCRCOffset.Text), Short.MinValue), Short.MaxValue))
         Else
-            iCRCOffset = CShort(Val(txtCRCOffset.Text))
+            iCRCOffset = CShort(Math.Min(Math.Max(Val(txtCRCOffset.Text), Short.MinValue), Short.MaxValue))
         End If
     End Sub
 
