@@ -14,6 +14,7 @@ Friend Class frmClockFast
 		CreateJobList(Direction)
 		FillSendValues()
 		frmS.ShowDialog()
+		frmS.Dispose()
 		' If communication failed, the form keeps the values it showed before.
 		If VCCommOK Then
             FillForm()
@@ -103,14 +104,14 @@ Friend Class frmClockFast
 				If iOffset = 2 Then
 					If fMESZ Then
 						lblVCTimezone.Text = FLanguageUtils.GetItem(791, "MESZ", "")
-						lblGetTime.Text = DateTime.FromOADate(TimeValue(lblGetTime.Text).ToOADate() + TimeValue("01:00:00").ToOADate())
+						lblGetTime.Text = DateTime.FromOADate((TimeValue(lblGetTime.Text).ToOADate() + TimeValue("01:00:00").ToOADate()) Mod 1)
 					Else
 						lblVCTimezone.Text = FLanguageUtils.GetItem(792, "MEZ", "")
 					End If
 				Else
 					If fMESZ Then
 						lblVCTimezone.Text = "UTC+" & iOffset
-						lblGetTime.Text = DateTime.FromOADate(TimeValue(lblGetTime.Text).ToOADate() + TimeValue("01:00:00").ToOADate())
+						lblGetTime.Text = DateTime.FromOADate((TimeValue(lblGetTime.Text).ToOADate() + TimeValue("01:00:00").ToOADate()) Mod 1)
 					Else
 						' The subtraction binds tighter than the concatenation, so this appends
 						' the number iOffset - 1.
@@ -152,7 +153,8 @@ Friend Class frmClockFast
 		_optClockisFast_0.Text = FLanguageUtils.GetItem(7588, "Normalmodus", "")
 		cmdOK.Text = FLanguageUtils.GetItem(2593, "&Übertragen", "")
         cmdCancel.Text = FLanguageUtils.GetItem(7956, "&Schließen", "")
-		Text = FLanguageUtils.GetItem(7576, "Uhrenschnelllauf", "")
+		MyCaption = FLanguageUtils.GetItem(7576, "Uhrenschnelllauf", "")
+		Text = MyCaption
 	End Sub
 	
 	Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancel.Click
