@@ -22,8 +22,8 @@ Friend Class frmCounterReplace
         If VCCommOK Then
             cmdReplaceVB(0).Enabled = Not WriteLocked("COUNTERREPLACEVB")
             cmdReplaceVB(1).Enabled = Not WriteLocked("COUNTERREPLACEVB")
-            cmdReplaceVRef(0).Enabled = Not WriteLocked("COUNTERREPLACEVB")
-            cmdReplaceVRef(1).Enabled = Not WriteLocked("COUNTERREPLACEVB")
+            cmdReplaceVRef(0).Enabled = Not WriteLocked("COUNTERREPLACEVREF")
+            cmdReplaceVRef(1).Enabled = Not WriteLocked("COUNTERREPLACEVREF")
         Else
             Me.Close()
         End If
