@@ -386,7 +386,11 @@ Friend Class frmDateTime
                         If (sValue <> "00.00.1980" And sValue <> "") And GetBlocNumber(gaJobList(Index).sFunction) > "" Then
                             chkSwitch(Temp).CheckState = System.Windows.Forms.CheckState.Checked
                             optSwitchType(2).Checked = True
+                            ' The handlers above set MinDate to tomorrow; a stored date may be older.
+                            RemoveHandler dtpSwitchDate(Temp).ValueChanged, AddressOf dtpSwitchDate_Change
+                            dtpSwitchDate(Temp).MinDate = DateTimePicker.MinimumDateTime
                             dtpSwitchDate(Temp).Value = CDate(VCGetValue(gaJobList(Index).sRealAnswer, gaJobList(Index).sDataType))
+                            AddHandler dtpSwitchDate(Temp).ValueChanged, AddressOf dtpSwitchDate_Change
                             lblType(Temp).Visible = True
                             SetChangeType(Temp)
                             sSwitchDate(Temp) = sValue
@@ -406,6 +410,9 @@ Friend Class frmDateTime
                                 ' The device time is held in winter time. In MESZ the shown time
                                 ' is one hour later, and FillSendValues subtracts it again.
                                 dtpTimeVC.Value = dtpTimeVC.Value.AddHours(1)
+                                ' The added hour may pass midnight, so the date picker follows it.
+                                dtpDateVC.Value = dtpTimeVC.Value.Date
+                                sOldDate = dtpDateVC.Value
                             Else
                                 lblVCTimezone.Text = FLanguageUtils.GetItem(792, "MEZ", "")
                             End If

@@ -122,7 +122,8 @@ Public Class VCFunctionJobTests
     End Sub
 
     ''' <summary>
-    ''' VC-Funktionen > Datum/Uhrzeit: the device's clock is shown; Sync sets it to the PC clock.
+    ''' VC-Funktionen > Datum/Uhrzeit: the device's clock is shown, in summer mode one hour later and so
+    ''' on the next day when that passes midnight; Sync sets it to the PC clock.
     ''' </summary>
     <Fact>
     Public Sub DateTime_ShowsDeviceClock_SyncSetsPcTime()
@@ -137,6 +138,14 @@ Public Class VCFunctionJobTests
                 Assert.True(basConstants.VCCommOK, guard.ToString())
                 Assert.Equal(Today, CDate(vc.Get("GETDATE")).Date)
                 Assert.Equal(Today, f.dtpDateVC.Value.Date)
+                f.Close()
+
+                ' Summer mode at 23:30 device time: shown one hour later, so on the next day.
+                vc.Ask("set ACTIVETIMEZONE 1")
+                vc.Ask("set PUTDATETIME 01.03.2025 23:30:00")
+                basMain.MymdiVC.mnuVCFunctionsDateTime_Click(Nothing, EventArgs.Empty)
+                f = Application.OpenForms.OfType(Of frmDateTime)().Single()
+                Assert.Equal(New Date(2025, 3, 2, 0, 30, 0), f.dtpDateVC.Value.Date + f.dtpTimeVC.Value.TimeOfDay, TimeSpan.FromMinutes(5))
             Finally
                 StopProgram()
             End Try
