@@ -26,6 +26,10 @@ Friend Class frmDevSelect
     Private Sub cmdSelect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSelect.Click
         ' The caller reads the serial number from the first column after DialogResult OK. On
         ' cancel it stays Nothing.
+        If lsvDevice.FocusedItem Is Nothing Then
+            cmdSelect.Enabled = False
+            Exit Sub
+        End If
         selectedDevice = lsvDevice.FocusedItem.Text
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -37,6 +41,7 @@ Friend Class frmDevSelect
     End Sub
 
     Private Sub lsvDevice_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If DialogResult = Windows.Forms.DialogResult.OK Then Exit Sub
         cmdSelect_Click(cmdSelect, New EventArgs)
     End Sub
 
@@ -183,9 +188,9 @@ Friend Class frmDevSelect
 
             oRs = _DB.gdbData.OpenRecordset(sSql, DAO.RecordsetTypeEnum.dbOpenSnapshot)
 
-            ' On an empty recordset MoveFirst raises a DAO error. The outer Catch swallows it, the
-            ' list stays empty, and the search box does not get focus.
-            oRs.MoveFirst()
+            ' On an empty recordset MoveFirst would raise a DAO error, so it runs only when there are
+            ' rows. Other errors are shown by the outer Catch, and the list stays empty.
+            If Not oRs.EOF Then oRs.MoveFirst()
             Do While Not oRs.EOF
                 ' A failing row shows its message, and the loop goes on with the next record.
                 Try
@@ -220,7 +225,7 @@ Friend Class frmDevSelect
             tbSearch.Select()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             ' Runs on success and on failure alike.
             _DB.CloseDB()
