@@ -105,6 +105,7 @@ Friend Class frmDeviceSelect
             DeviceName = Dir(DataDir & "\device" & i & ".ini", FileAttribute.Normal)
         Loop Until (DeviceName = "") Or (i = C_MaxDevice)
 
+        If DeviceName <> "" Then Exit Sub
         DeviceName = "device" & i
 
         ' Konfigurierungsoberfläche mit leerer Datei starten
@@ -118,6 +119,7 @@ Friend Class frmDeviceSelect
 
         NoError = True
 
+        If lstDeviceNames.SelectedIndex < 0 Then Exit Sub
         DeviceName = "device" & lstDeviceNames.Items(lstDeviceNames.SelectedIndex).itemdata
 
         frmConfigNormal.FDeviceName = DeviceName
