@@ -20,9 +20,12 @@ Friend Class frmDocSelect
 	
 	
 	Private Sub cmdSelect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSelect.Click
-		' The item name is the record's UID, so key holds the UID of the focused row. Key is set
+		' The item name is the record's UID, so key holds the UID of the focused row, or of the
+		' selected row when none is focused. Key is set
 		' only here, so cancel or closing the window leaves it unchanged.
-		key = lsvProc.FocusedItem.Name
+		Dim item As System.Windows.Forms.ListViewItem = lsvProc.FocusedItem
+		If item Is Nothing AndAlso lsvProc.SelectedItems.Count > 0 Then item = lsvProc.SelectedItems(0)
+		If item IsNot Nothing Then key = item.Name
 		Me.Close()
 	End Sub
 	
@@ -39,7 +42,7 @@ Friend Class frmDocSelect
 		With DatenDB
 			.grsData = .gdbData.OpenRecordset("Messungen")
 			
-			.grsData.MoveFirst()
+			If Not .grsData.EOF Then .grsData.MoveFirst()
 			Do While Not .grsData.EOF
 				
 				' Only records for this form's factory number with Art = 1 are listed, and every
@@ -68,7 +71,7 @@ Friend Class frmDocSelect
 			lsvProc.Items(0).Selected = True
 		End If
 
-        Text = MyCaption & " " & FLanguageUtils.GetItem("gsFnr", "Fabriknummer: ", "") & gVCPCState.FactoryNumber
+        Text = MyCaption & " " & FLanguageUtils.GetItem("gsFnr", "Fabriknummer: ", "") & FactoryNumber
 	End Sub
 	
 	Private Sub frmDocSelect_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
