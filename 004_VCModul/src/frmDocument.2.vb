@@ -73,6 +73,8 @@ Partial Friend Class frmDocument
         End If
 
         ADODatenDB.SeekRecSet("Meldungen", sUID, adoRoh, Nothing, True)
+        If adoRoh IsNot Nothing AndAlso adoRoh.State <> ADODB.ObjectStateEnum.adStateClosed Then adoRoh.Close()
+        adoRoh = Nothing
 
 
         ' BEGIN HEAD
@@ -154,7 +156,7 @@ Partial Friend Class frmDocument
                 ' In summer mode the device time is shown one hour later. The OLE date values
                 ' are fractions of a day, so adding TimeValue("01:00:00") adds exactly one
                 ' hour, for example 12:30:00 becomes 13:30:00.
-                sActiveTimeZone = Date.FromOADate(TimeValue(RS.Fields("GETTIME").Value).ToOADate() + TimeValue("01:00:00").ToOADate())
+                sActiveTimeZone = Date.FromOADate((TimeValue(RS.Fields("GETTIME").Value).ToOADate() + TimeValue("01:00:00").ToOADate()) Mod 1.0)
 
             Else
                 sSource = FLanguageUtils.GetItem(792, "MEZ", "")
@@ -241,7 +243,7 @@ Partial Friend Class frmDocument
         ' TIMEZONEACTIVE values 1 and 255 both count as active. "00.00.1980" marks a switch
         ' point that is not set. If both points are unset, the statutory rule text is shown
         ' instead of the two dates.
-        If RS.Fields("TIMEZONEACTIVE").Value = 1 Or RS.Fields("TIMEZONEACTIVE").Value = 255 Then
+        If Not IsDBNull(RS.Fields("TIMEZONEACTIVE").Value) AndAlso (RS.Fields("TIMEZONEACTIVE").Value = 1 Or RS.Fields("TIMEZONEACTIVE").Value = 255) Then
             sSource = "Aktiv"
             If RS.Fields("TIMEZONEDATE1").Value <> "00.00.1980" Or RS.Fields("TIMEZONEDATE2").Value <> "00.00.1980" Then
                 If RS.Fields("TIMEZONEDATE1").Value <> "00.00.1980" Then
@@ -864,13 +866,14 @@ Partial Friend Class frmDocument
         VC3Auslesung = VC3Auslesung & "</tr>"
 
         ' The fill level is the number of entries divided by the archive size, times 100. For
-        ' example, 250 entries of 1000 gives 25.00. Only error 6 (overflow) replaces the
-        ' percentage with "---"; any other error leaves sSource as it was. The meter-reading
+        ' example, 250 entries of 1000 gives 25.00. Error 6 (overflow), or for the meter
+        ' readings a zero or missing size, replaces the percentage with "---"; any other
+        ' error leaves sSource as it was. The meter-reading
         ' count is new minus old, without the +1 used for the two logs below.
         sActiveTimeZone = CStr(CInt(RS.Fields("ORDNRZSTNEW").Value - RS.Fields("ORDNRZSTOLD").Value))
         On Error Resume Next
         sSource = (CInt(sActiveTimeZone) / CInt(RS.Fields("ZSTSIZE").Value) * 100).ToString("0.00")
-        If Err.Number = 6 Then
+        If Err.Number = 6 Or Val(GetFieldValueAsString(RS, "ZSTSIZE", "")) = 0 Then
             sSource = "---"
         End If
         On Error GoTo 0

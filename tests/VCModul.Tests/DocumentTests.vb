@@ -109,7 +109,8 @@ Public Class DocumentTests
 
     ''' <summary>
     ''' The readout report after VC-Daten lesen (PDFReport.Auslesung, as frmAllData.ShowData calls it):
-    ''' the current readout's document is stored in the Protokoll folder and shown.
+    ''' the current readout's document is stored in the Protokoll folder and shown, with the device time
+    ''' of summer mode as a time of day also when it passes midnight.
     ''' </summary>
     <Fact>
     Public Sub ReadoutReport_ShowsCurrentReadoutDocument()
@@ -117,6 +118,11 @@ Public Class DocumentTests
         Using guard As New DialogGuard()
             Try
                 Dim sUID As String = StoreReadout("55555555", "2026-07-01 12:30:00", "Station 7")
+                ' Device clock at 23:30 winter time in summer mode: shown one hour later, past midnight.
+                Assert.True(basMain.ADODatenDB.FindRec("Auslesungen", sUID, , True))
+                basMain.ADODatenDB.PutValue("GETTIME", "23:30:00")
+                basMain.ADODatenDB.PutValue("ACTIVETIMEZONE", 1)
+                basMain.ADODatenDB.grsData.Close()
                 ' frmAllData.WriteData keeps the readout's identity in AktAuslesung.
                 basAktDaten.AktAuslesung.UID = sUID
                 basAktDaten.AktAuslesung.FactoryNumber = "55555555"
@@ -133,6 +139,8 @@ Public Class DocumentTests
                 Assert.Equal("Auslesung", doc.DocumentType)
                 Assert.Contains("55555555", ShownText(doc))
                 Assert.Contains("K55555555", ShownText(doc))
+                Assert.Contains("00:30:00", ShownText(doc))
+                Assert.DoesNotContain("1899", ShownText(doc))
             Finally
                 StopProgram()
             End Try
