@@ -76,7 +76,7 @@ Partial Friend Class frmDocument
 			sTimePC = basConstants.FLanguageUtils.GetItem(791, "MESZ")
 			' Adds one hour to the device time of day by summing OLE-automation day fractions; one
 			' hour is 1/24, about 0.0417.
-			sTimeVC = System.DateTime.FromOADate(TimeValue(RS.Fields("GETTIME").Value).ToOADate + TimeValue("01:00:00").ToOADate)
+			sTimeVC = System.DateTime.FromOADate((TimeValue(RS.Fields("GETTIME").Value).ToOADate + TimeValue("01:00:00").ToOADate) Mod 1)
 		Else
 			sTimePC = basConstants.FLanguageUtils.GetItem(792, "MEZ")
 			sTimeVC = RS.Fields("GETTIME").Value
@@ -375,6 +375,7 @@ Partial Friend Class frmDocument
 				sHelp = basSystem.ConvertDecimalSeparator(basConstants.ChannelSettings.sOutputImpulsionValue(iHelp))
 				sTabellenInhalt = sTabellenInhalt & "<td> 1 imp = <b>" & sHelp & "</b> m3</td>"
 			End If
+			sTimeVC = ""
 			sHelp = CShort(RS.Fields("IMPULSIONDISTANCEPORT2").Value) * 10
 			If sHelp = "0" Then
 				sHelp = "90"
@@ -394,6 +395,7 @@ Partial Friend Class frmDocument
 				sTabellenInhalt = sTabellenInhalt & "<td> 1 imp = <b>" & sHelp & "</b> m3</td>"
 			End If
 			
+			sTimeVC = ""
 			sHelp = CShort(RS.Fields("IMPULSIONDISTANCEPORT3").Value) * 10
 			If sHelp = "0" Then
 				sHelp = "90"
@@ -412,6 +414,7 @@ Partial Friend Class frmDocument
 				sHelp = basSystem.ConvertDecimalSeparator(basConstants.ChannelSettings.sOutputImpulsionValue(iHelp))
 				sTabellenInhalt = sTabellenInhalt & "<td> 1 imp = <b>" & sHelp & "</b> m3</td>"
 			End If
+			sTimeVC = ""
 			sHelp = CShort(RS.Fields("IMPULSIONDISTANCEPORT4").Value) * 10
 			If sHelp = "0" Then
 				sHelp = "90"
@@ -666,6 +669,8 @@ Partial Friend Class frmDocument
 				sTabellenInhalt = sTabellenInhalt & "<hr>"
 			End If
 			
+			
+			rs2.Close()
 			
 			' From here any runtime error jumps to the label at the end of the With block. The
 			' rest of the statistics section is skipped, but the closing body and html tags are
