@@ -127,6 +127,9 @@ Partial Friend Class frmDocument
                     ' becomes -20.
                     sTemp2 = rsAuslesung.Fields("TMIN").Value - 273.15
                     ypBase = rsAuslesung.Fields("TMAX").Value - 273.15
+                Else
+                    sTemp2 = ""
+                    ypBase = ""
                 End If
             End If
             sTemp1 = sTemp1 & "<td>" & FLanguageUtils.GetItem(1016, "Messbereich:", "") & " <b>" & sTemp2 & " - " & ypBase & "</b> °C</td>"
