@@ -242,7 +242,7 @@ Partial Friend Class frmDocument
             sHelp = sHelp & "<td style='border:1px solid black'>"
             ' A calorific converter certifies its MWS under MessEG, and every other type is
             ' certified for MID conformity.
-            If aktRS.Fields("INPUTTYPEVREF").Value = 3 Then
+            If IsNumeric(aktRS.Fields("INPUTTYPEVREF").Value) AndAlso aktRS.Fields("INPUTTYPEVREF").Value = 3 Then
                 sHelp = sHelp & FLanguageUtils.GetItem(8154, "(DE) MessEG Konformität geprüft: MWS", "") & "</br>"
                 sHelp = sHelp & "SelbeDex </br>"
                 sHelp = sHelp & "-" & FLanguageUtils.GetItem(3172, "Prüfstelle", "") & "-</br>"
@@ -280,6 +280,7 @@ Partial Friend Class frmDocument
         sHelp = sHelp & "</td></tr></table>"
 
         sHelp = sHelp & "</body></html>"
+        aktRS.Close()
         BetriebsTagebuch = sHelp
     End Function
 
@@ -402,6 +403,7 @@ Partial Friend Class frmDocument
 
         ' Drops this method's reference; the caller's object is unaffected.
         dbt = Nothing
+        If ParamDB.State = ObjectStateEnum.adStateOpen Then ParamDB.Close()
         ZaehlwerkeES = sHelp
     End Function
 
