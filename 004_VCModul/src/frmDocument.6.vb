@@ -32,6 +32,7 @@ Partial Friend Class frmDocument
         Dim i As Short
 
         Dim sFirmware As String = ""
+        Dim sFirmwareText As String = ""
         Dim dtFactorydate As Date
 
         cmdDaten = New ADODB.Command
@@ -43,10 +44,12 @@ Partial Friend Class frmDocument
         ' the variable-length parameter.
         cmdDaten.Parameters.Append(cmdDaten.CreateParameter("UID", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(sUID)), sUID))
         recMessung.Open(cmdDaten)
+        Try
 
         ' If the firmware field cannot be read, the user is asked for the device type instead.
         Try
-            sTypen = Mid(recMessung.Fields("FIRMWARE").Value, 1, 5)
+            sFirmwareText = recMessung.Fields("FIRMWARE").Value
+            sTypen = Mid(sFirmwareText, 1, 5)
         Catch ex As Exception
             sTypen = InputBox(basConstants.FLanguageUtils.GetItem(6136, "Bitte geben Sie den Gerätetyp ein!", ""))
         End Try
@@ -56,12 +59,13 @@ Partial Friend Class frmDocument
         ' labels below depend on that space.
         If Mid(sTypen, 1, 3) <> "KMU" Then
             sTypen = Mid(sTypen, 1, 4)
+            If Len(sTypen) = 3 Then sTypen = sTypen & " "
         End If
 
         ' Only VC2, VCx and VC3 take the firmware from characters 7 to 11. MEC, TC2 and KMU read
         ' it from other positions further down.
         If sTypen = "VC2 " Or sTypen = "VCx " Or sTypen = "VC3 " Then
-            sFirmware = Trim(Mid(recMessung.Fields("FIRMWARE").Value, 7, 5))
+            sFirmware = Trim(Mid(sFirmwareText, 7, 5))
         End If
 
         ' KMU and TC2 skip this, so dtFactorydate keeps the default Date value when it is passed
@@ -112,14 +116,14 @@ Partial Friend Class frmDocument
             ' displayed type.
             Case Else
                 If DotLeft(sTypen, 3) = "MEC" Then
-                    sFirmware = Trim(Mid(recMessung.Fields("FIRMWARE").Value, 5, 5))
+                    sFirmware = Trim(Mid(sFirmwareText, 5, 5))
                     ' MEC always passes Date.MinValue, so its factory date never affects the
                     ' approval lookup.
                     sBehoerde = GetZulassung("MEC", sFirmware, Date.MinValue)
                     sPrueftyp = "TD 19"
                 ElseIf DotLeft(sTypen, 3) = "TC2" Then
                     sTypen = "G954/TC2"
-                    sFirmware = Trim(Mid(recMessung.Fields("FIRMWARE").Value, 6, 5))
+                    sFirmware = Trim(Mid(sFirmwareText, 6, 5))
                     '21.11.2011:
                     sBehoerde = GetZulassung("TC2", sFirmware, dtFactorydate)
                     sPrueftyp = "---"
@@ -139,9 +143,10 @@ Partial Friend Class frmDocument
                     sFirmware = Trim(Mid(recMessung.Fields("FIRMWARE").Value, 8, 5))
                     sBehoerde = GetZulassung(sTypen, sFirmware, dtFactorydate)
                 Else
-                    ' An unrecognised type shows the first five firmware characters and gets no
+                    ' An unrecognised type shows the first five firmware characters, or the typed
+                    ' type when the firmware cannot be read, and gets no
                     ' approval lookup. sBehoerde stays empty, so ZulError stays False.
-                    sTypen = Mid(recMessung.Fields("FIRMWARE").Value, 1, 5)
+                    If sFirmwareText <> "" Then sTypen = Mid(sFirmwareText, 1, 5)
                 End If
         End Select
 
@@ -726,5 +731,8 @@ Partial Friend Class frmDocument
 
         Eichprotokoll = Eichprotokoll & "</p>"
         Eichprotokoll = Eichprotokoll & "</body></html>"
+        Finally
+            If recMessung.State <> ADODB.ObjectStateEnum.adStateClosed Then recMessung.Close()
+        End Try
     End Function
 End Class
