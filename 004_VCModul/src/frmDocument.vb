@@ -257,7 +257,9 @@ Partial Friend Class frmDocument
         DialogSave.OverwritePrompt = True
 
         On Error Resume Next
-        DialogSave.ShowDialog()
+        If DialogSave.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            DialogSave.FileName = ""
+        End If
         ' A failing dialog clears the name, so no copy is attempted.
         If Err.Number > 0 Then
             DialogSave.FileName = ""
