@@ -420,8 +420,8 @@ Partial Class frmEncTel
         'udnStartVolume
         '
         Me.udnStartVolume.Location = New System.Drawing.Point(152, 57)
-        Me.udnStartVolume.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
-        Me.udnStartVolume.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.udnStartVolume.Maximum = New Decimal(New Integer() {999999999, 0, 0, 0})
+        Me.udnStartVolume.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.udnStartVolume.Name = "udnStartVolume"
         Me.udnStartVolume.Size = New System.Drawing.Size(88, 23)
         Me.udnStartVolume.TabIndex = 5
