@@ -74,7 +74,7 @@ Partial Friend Class frmEncTel
             Try
                 ' The stored interface number is 1-based. Any conversion failure selects the first
                 ' port.
-                cboInterface.SelectedIndex = CShort(DotRight(Recordset, 1)) - 1
+                cboInterface.SelectedIndex = CShort(Mid(Recordset, Len("Interface") + 1)) - 1
             Catch ex As Exception
 
                 cboInterface.SelectedIndex = 0
@@ -184,13 +184,13 @@ Partial Friend Class frmEncTel
                 EncoderVolume = EncoderVolume + inc
             End If
 
-            ' Rolls over by 10^EncWidth like a counter with EncWidth digits.
-            If EncoderVolume > 10 ^ EncWidth Then EncoderVolume = EncoderVolume - 10 ^ EncWidth
+            ' Rolls over by 10^(EncWidth + Exponent) like a counter with EncWidth digits.
+            If EncoderVolume > 10 ^ (EncWidth + Exponent) Then EncoderVolume = EncoderVolume - 10 ^ (EncWidth + Exponent)
         Else
             EncoderVolume = EncoderVolume + inc
-            ' A negative flow below zero wraps to the top. Example: at width 9, -0.5 becomes 10^9
-            ' - 0.5.
-            If EncoderVolume < 0 Then EncoderVolume = 10 ^ EncWidth + EncoderVolume
+            ' A negative flow below zero wraps to the top. Example: at width 9 and exponent 0, -0.5
+            ' becomes 10^9 - 0.5.
+            If EncoderVolume < 0 Then EncoderVolume = 10 ^ (EncWidth + Exponent) + EncoderVolume
         End If
     End Sub
     ''' <summary>
