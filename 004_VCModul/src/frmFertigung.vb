@@ -107,12 +107,18 @@ Friend Class frmFertigung
 		
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 
-		FillDBFields()
+		Try
+			FillDBFields()
+		Catch
+			Exit Sub
+		End Try
 		
 		Try 
             rst.Update()
-			' FillProtokoll ends on the newest row, not necessarily on the row just saved.
+			' FillProtokoll ends on the newest row, not necessarily on the row just saved, so the
+			' form is refilled from that row.
 			FillProtokoll()
+			FillFormFields()
 		Catch excep As Exception
 			MsgBox(excep.Message)
 		End Try
@@ -146,6 +152,7 @@ Friend Class frmFertigung
 			rst.Fields("Zeit").Value = txtDatum.Text
 		Catch excep As Exception
 			MsgBox(excep.Message & vbCrLf & basConstants.FLanguageUtils.GetItem(6155, "Bitte Datum und ggf. Zeit im Format: TT.MM.JJJJ  SS:MM eingeben", ""))
+			Throw
 		Finally 
 			rst.Fields("PSensGNr").Value = txtPSensGNr.Text
 			rst.Fields("BatteriesatzNr").Value = txtBatteriesatzNr.Text
