@@ -476,7 +476,7 @@ Partial Class frmFitShow
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.ActiveBorder
-        Me.CancelButton = Me.cmdOk
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(573, 611)
         Me.Controls.Add(Me.Frame1)
         Me.Controls.Add(Me.Frame2)
