@@ -33,7 +33,8 @@ Friend Class frmFitShow
 	End Sub
 	
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOk.Click
-		' CDbl throws if the box does not hold a number.
+		' CDbl throws if the box does not hold a number, so such text keeps the dialog open.
+		If Not (IsNumeric(txtOffset.Text) And IsNumeric(txtGain.Text)) Then Exit Sub
 		offset = CDbl(txtOffset.Text)
 		NewGain = CDbl(txtGain.Text)
 		Buttonpressed = 1
@@ -240,14 +241,24 @@ Friend Class frmFitShow
 	Private Sub SetPositions()
         Dim i As Short
 		
+        Dim finite As Boolean
+        ' A point whose error is not finite cannot be plotted and stays hidden.
         For i = 1 To PtCount
-            Points(i).Left = xvalues(i) * xEinh + x0 + Frame1.Left
-            Points(i).Top = yvalues(i) * yEinh + y0 + Frame1.Top
+            finite = Not (Double.IsNaN(yvalues(i)) Or Double.IsInfinity(yvalues(i)))
+            Points(i).Visible = finite
+            If finite Then
+                Points(i).Left = xvalues(i) * xEinh + x0
+                Points(i).Top = yvalues(i) * yEinh + y0
+            End If
         Next
 		
         For i = 1 To PtCount
-            KorrPoints(i).Left = xvalues(i) * xEinh + x0 + Frame1.Left
-            KorrPoints(i).Top = yKorrvalues(i) * yEinh + y0 + Frame1.Top + 2.0#
+            finite = Not (Double.IsNaN(yKorrvalues(i)) Or Double.IsInfinity(yKorrvalues(i)))
+            KorrPoints(i).Visible = finite
+            If finite Then
+                KorrPoints(i).Left = xvalues(i) * xEinh + x0
+                KorrPoints(i).Top = yKorrvalues(i) * yEinh + y0 + 2.0#
+            End If
         Next
 		
 	End Sub
