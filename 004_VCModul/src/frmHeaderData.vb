@@ -49,6 +49,7 @@ Friend Class frmHeaderData
 		fDevSel.ShowDialog()
 
 		strDevice = fDevSel.selectedDevice
+		fDevSel.Dispose()
 
 		' An empty selection means the device dialog was left without a choice, and nothing is
 		' loaded.
@@ -96,8 +97,7 @@ Friend Class frmHeaderData
 		fw = MRS.Fields("FIRMWARE").Value.ToString
 		s = fw.Split("|"c)
 		' Values with three or more "|" parts are split. Otherwise fixed columns are read: type
-		' 1-5, version 6-12, maker 54-69 (5+7+42 = 53 characters precede it) and the comment from
-		' 70.
+		' 1-5, version 6-12, maker 54-69 (53 characters precede it) and the comment from 70.
 		If s.Length > 2 Then
 			cboTyp.Text = s(0)
 		Else
