@@ -96,9 +96,9 @@ Friend Class frmImpulsionOutput
             End If
         Next i
 
-        ' Channels 2 and 3 both follow the PULSEIA2 lock, so sending is blocked only when that
-        ' lock is set. A PULSEIA1 lock alone leaves the button enabled.
-        cmdOK.Enabled = Not udnChannel(1).ReadOnly And Not udnChannel(2).ReadOnly
+        ' Channels 2 to 4 all follow the PULSEIA2 lock, so sending is blocked only when that
+        ' lock and the PULSEIA1 lock are both set. A PULSEIA1 lock alone leaves the button enabled.
+        cmdOK.Enabled = Not udnChannel(0).ReadOnly Or Not udnChannel(1).ReadOnly
 
         Text = MyCaption & " " & FLanguageUtils.GetItem("gsFnr", "Fabriknummer: ") & gVCPCState.FactoryNumber
 
