@@ -316,7 +316,7 @@ Partial Class frmInterfaces
         Me.Name = "frmInterfaces"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultBounds
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultLocation
         Me.Text = "VC-Schnittstellen"
         Me.Frame2.ResumeLayout(False)
         Me.Frame1.ResumeLayout(False)
