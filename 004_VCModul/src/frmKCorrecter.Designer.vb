@@ -145,7 +145,7 @@ Partial Class frmKCorrecter
         '
         Me.cmdLGas.BackColor = System.Drawing.SystemColors.Control
         Me.cmdLGas.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdLGas.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdLGas.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cmdLGas.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdLGas.Location = New System.Drawing.Point(360, 24)
         Me.cmdLGas.Name = "cmdLGas"
@@ -499,7 +499,7 @@ Partial Class frmKCorrecter
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton = Me.cmdLGas
+        Me.CancelButton = Me.cmdKCorrectorCancel
         Me.ClientSize = New System.Drawing.Size(487, 445)
         Me.Controls.Add(Me.cmdKCorrectorCancel)
         Me.Controls.Add(Me.cmdKCorrectorOK)
