@@ -292,7 +292,7 @@ Friend Class frmKCorrecter
 	Private Sub txtCO2_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCO2.Leave
 		txtCO2.Text = ConvertDecimalSeparator(txtCO2.Text)
 		' The bounds are compared numerically against the text after ConvertDecimalSeparator.
-		If txtCO2.Text < CO2MIN Or txtCO2.Text > CO2MAX Then
+		If Not IsNumeric(txtCO2.Text) OrElse CDbl(txtCO2.Text) < CO2MIN OrElse CDbl(txtCO2.Text) > CO2MAX Then
             MsgBox(FLanguageUtils.GetItem(4851, "Der CO2-Anteil muss im Bereich zwischen 0 und 30 mol liegen!", ""), MsgBoxStyle.Exclamation)
 			txtCO2.Text = SaveValue
 		End If
@@ -304,7 +304,7 @@ Friend Class frmKCorrecter
 	
 	Private Sub txtH2_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtH2.Leave
 		txtH2.Text = ConvertDecimalSeparator(txtH2.Text)
-		If txtH2.Text < H2MIN Or txtH2.Text > H2MAX Then
+		If Not IsNumeric(txtH2.Text) OrElse CDbl(txtH2.Text) < H2MIN OrElse CDbl(txtH2.Text) > H2MAX Then
             MsgBox(FLanguageUtils.GetItem(4852, "Der Wasserstoff-Anteil muss im Bereich zwischen 0 und 10 mol liegen!", ""), MsgBoxStyle.Exclamation)
 			txtH2.Text = SaveValue
 		End If
@@ -316,7 +316,7 @@ Friend Class frmKCorrecter
 	
 	Private Sub txtHON_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtHON.Leave
 		txtHON.Text = ConvertDecimalSeparator(txtHON.Text)
-		If txtHON.Text < HoMIN Or txtHON.Text > HoMAX Then
+		If Not IsNumeric(txtHON.Text) OrElse CDbl(txtHON.Text) < HoMIN OrElse CDbl(txtHON.Text) > HoMAX Then
             MsgBox(FLanguageUtils.GetItem(4853, "Hon muss im Bereich zwischen 6 und 13 kWh/m3 liegen!", ""), MsgBoxStyle.Exclamation)
 			txtHON.Text = SaveValue
 		End If
