@@ -200,7 +200,7 @@
         '
         Me.cmdDel.BackColor = System.Drawing.SystemColors.Control
         Me.cmdDel.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdDel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdDel.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cmdDel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.cmdDel.Enabled = False
         Me.cmdDel.ForeColor = System.Drawing.SystemColors.ControlText
@@ -818,7 +818,7 @@
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton = Me.cmdDel
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(664, 681)
         Me.Controls.Add(Me.gbNormal)
         Me.Controls.Add(Me.gpKorrekturbereiche)
