@@ -54,7 +54,8 @@ Friend Class frmKofferConfig
     ''' </summary>
     Private Loading As Boolean
     ''' <summary>
-    ''' 1-based, with slot 0 never used. Nothing when no range exists.
+    ''' 1-based, with slot 0 never used. Nothing before ranges are read, and only slot 0 after
+    ''' every range is deleted.
     ''' </summary>
     Private Bereiche() As TRange
     Private PruefString As String
@@ -93,10 +94,11 @@ Friend Class frmKofferConfig
             ' last one keeps them matching the shifted array.
             cboBereich.Items.RemoveAt(bIndex3 - 1)
 
-            ' bIndex3 = 1 means the only range was deleted. The array becomes Nothing, which
-            ' cmdNeuBereich_Click checks for.
+            ' bIndex3 = 1 means the only range was deleted. The array keeps only the unused slot
+            ' 0, so cmdNeuBereich_Click appends range 1 and the handlers write into slot 0.
             If bIndex3 = 1 Then
-                Erase Bereiche
+                ReDim Bereiche(0)
+                BereichIndexAlt = 0
                 cmdDelBereich.Enabled = False
             Else
                 ReDim Preserve Bereiche(bIndex3 - 1)
@@ -107,16 +109,20 @@ Friend Class frmKofferConfig
                 Loading = False
                 ' The fields are refilled here as well, because no SelectedIndexChanged fires when
                 ' the index stays the same.
+                Dim sEinheit As String = Bereiche(cboBereich.SelectedIndex + 1).Einheit
                 txtVon.Text = CStr(Bereiche(cboBereich.SelectedIndex + 1).Von)
                 txtBis.Text = CStr(Bereiche(cboBereich.SelectedIndex + 1).Bis)
                 cboNormaleBez.SelectedIndex = Bereiche(cboBereich.SelectedIndex + 1).Normal - 1
                 FillKorrView()
+                Dim eIndex As Integer = cboEinheit.Items.IndexOf(sEinheit)
+                If eIndex >= 0 Then cboEinheit.SelectedIndex = eIndex
             End If
         End If
     End Sub
 
     Private Sub cmdNeuBereich_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNeuBereich.Click
         Dim bIndex As Short
+        If Not Loading Then cboBereich_SelectedIndexChanged(cboBereich, New System.EventArgs())
         If IsNothing(Bereiche) = True Then
             bIndex = 1
         Else
@@ -132,8 +138,8 @@ Friend Class frmKofferConfig
         ReDim Bereiche(bIndex).KorrTab(0)
         cboBereich.Items.Add(FLanguageUtils.GetItem(3796, "Bereich", "") & " " & CStr(bIndex))
 
-        ' With Loading set, the handler only shows the empty slot, and the fields of the range
-        ' shown before are not written back. Loading is False on return, also when called from
+        ' The fields of the range shown before were written back above, so with Loading set the
+        ' handler only shows the empty slot. Loading is False on return, also when called from
         ' frmKofferConfig_Load.
         Loading = True
         cboBereich.SelectedIndex = bIndex - 1
@@ -273,8 +279,9 @@ Friend Class frmKofferConfig
     End Sub
 
     Private Sub cmdChange_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChange.Click
-        ' Needs a focused row, while lvKorr1_Click enables this button by row count only. An
-        ' edited row is not re-sorted until the range is shown again.
+        ' Does nothing without a focused row, since lvKorr1_Click enables this button by row count
+        ' only. An edited row is not re-sorted until the range is shown again.
+        If lvKorr1.FocusedItem Is Nothing Then Exit Sub
         frmKorrEntry.txtValue.Text = lvKorr1.Items(lvKorr1.FocusedItem.Index).SubItems(1).Text
         frmKorrEntry.txtKorr.Text = lvKorr1.Items(lvKorr1.FocusedItem.Index).SubItems(2).Text
         frmKorrEntry.ShowDialog()
