@@ -138,6 +138,7 @@ Partial Friend Class frmLogs
         End If
         ' Cancel, BCCOK and ReceiveBuf are all read before the dialog is closed.
         frmIECCom.Close()
+        frmIECCom.Dispose()
 
     End Sub
 	
@@ -197,6 +198,7 @@ Partial Friend Class frmLogs
                     ' The raw text is saved from the first "/FTL" onward, dropping whatever
                     ' precedes it.
                     Dim i As Integer = InStr(txtOrigTel(Tab1.SelectedIndex).Text, "/FTL")
+                    If i = 0 Then i = 1
                     PrintLine(1, Mid(txtOrigTel(Tab1.SelectedIndex).Text, i))
                 End If
                 MsgBox(FLanguageUtils.GetItem(6999, "Datei gespeichert unter: ", "") & targetFile)
