@@ -1516,7 +1516,7 @@ Partial Friend Class frmLogs
 		'
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Control
-		Me.CancelButton = Me.cmdDelAll
+		Me.CancelButton = Me.cmdCancel
 		Me.ClientSize = New System.Drawing.Size(644, 667)
 		Me.Controls.Add(Me.Panel12)
 		Me.Controls.Add(Me.cmdDelAll)
