@@ -83,7 +83,7 @@ Partial Friend Class frmLogs
                     ' read so far already in the list.
                     Dim TmpJahr As Object = CInt(Mid(RecStr, 1, 2))
                     ' Example: year 24 becomes 2024 and year 95 becomes 1995.
-                    If TmpJahr > 80 Then TmpJahr = TmpJahr + 1900
+                    If TmpJahr >= 80 Then TmpJahr = TmpJahr + 1900
                     If TmpJahr < 80 Then TmpJahr = TmpJahr + 2000
                     Dim TmpMonat As Object = CInt(Mid(RecStr, 3, 2))
                     Dim TmpTag As Object = CInt(Mid(RecStr, 5, 2))
@@ -104,7 +104,9 @@ Partial Friend Class frmLogs
                     lvLog(Tab1.SelectedIndex).Items(ListCount).Text = Pruefcode
                     ' DoEvents lets queued UI events run in the middle of this loop, between
                     ' records.
+                    Tab1.Enabled = False
                     Application.DoEvents()
+                    Tab1.Enabled = True
                     lvLog(Tab1.SelectedIndex).Items(ListCount).Text = Pruefcode
                     If lvLog(Tab1.SelectedIndex).Items(ListCount).SubItems().Count > 1 Then
                         lvLog(Tab1.SelectedIndex).Items(ListCount).SubItems(1).Text = Mid(RecStr, 16, 4)
@@ -255,7 +257,7 @@ Partial Friend Class frmLogs
                 RecStr = Mid(ReceiveBuf, 1, InStr(ReceiveBuf, vbCr) - 1)
                 ReceiveBuf = Mid(ReceiveBuf, Len(RecStr) + 3)
                 Dim TmpJahr As Object = CInt(Mid(RecStr, 1, 2))
-                If TmpJahr > 80 Then TmpJahr = TmpJahr + 1900
+                If TmpJahr >= 80 Then TmpJahr = TmpJahr + 1900
                 If TmpJahr < 80 Then TmpJahr = TmpJahr + 2000
                 Dim TmpMonat As Object = CInt(Mid(RecStr, 3, 2))
                 Dim TmpTag As Object = CInt(Mid(RecStr, 5, 2))
