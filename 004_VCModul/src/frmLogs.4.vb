@@ -226,6 +226,8 @@ Partial Class frmLogs
 
     End Sub
 	Private Sub tmrFade_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrFade.Tick
+		ToolTip2.Hide(_lvLog_0)
+		ToolTip2.Hide(_lvLog_1)
 		ToolTip2.Hide(_lvLog_2)
 		tmrFade.Stop()
 	End Sub
