@@ -87,6 +87,7 @@ Friend Class frmMeasurePlace
 		' which is now a duplicate.
 		Section = "MeasurePlace_" & CStr(cboCityNames.Items.Count)
 		DeletePrivateProfileSection(Section, 0, 0, IniFileName)
+		OldCityIndex = -1
 		cboCityNames.Items.RemoveAt(cboCityNames.SelectedIndex)
 		cboCityNames.SelectedIndex = cboCityNames.Items.Count - 1
 		OldCityIndex = cboCityNames.SelectedIndex
@@ -97,6 +98,7 @@ Friend Class frmMeasurePlace
 		' Setting -1 fires SelectedIndexChanged, which saves the shown entry before the boxes are
 		' cleared. The -1 also makes cmdOK treat the name as a new entry.
 		cboCityNames.SelectedIndex = -1
+		OldCityIndex = -1
 		cboCityNames.Focus()
 		txtCityAltitude.Text = ""
 		txtCityLatitudeGrad.Text = ""
@@ -137,6 +139,10 @@ Friend Class frmMeasurePlace
             WritePrivateProfileString("MeasurePlace_" & CStr(NewIndex), "GOrt", txtGOrt.Text, IniFileName)
             WritePrivateProfileString("MeasurePlace_" & CStr(NewIndex), "GOrtCalc", txtCalcg.Text, IniFileName)
 
+            If cboCityNames.SelectedIndex = -1 Then
+                cboCityNames.SelectedIndex = NewIndex - 1
+            End If
+
             cmdOK.Enabled = False
         End If
         
@@ -149,7 +155,7 @@ Friend Class frmMeasurePlace
         ' first call writes nothing.
         OldCityIndex = -1
         FillCityNames(ActCity)
-        cboCityNames.SelectedIndex = cboCityNames.Items.Count - 1
+        If cboCityNames.SelectedIndex = -1 Then cboCityNames.SelectedIndex = cboCityNames.Items.Count - 1
     End Sub
 	
 	Private Sub FillCityNames(ByRef actName As String)
