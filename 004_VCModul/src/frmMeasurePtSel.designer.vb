@@ -149,7 +149,7 @@ Partial Class frmMeasurePtSel
 		Me.lblComment.BackColor = System.Drawing.SystemColors.Control
 		Me.lblComment.Cursor = System.Windows.Forms.Cursors.Default
 		Me.lblComment.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.lblComment.Location = New System.Drawing.Point(16, 216)
+		Me.lblComment.Location = New System.Drawing.Point(16, 274)
 		Me.lblComment.Name = "lblComment"
 		Me.lblComment.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.lblComment.Size = New System.Drawing.Size(169, 33)
