@@ -65,7 +65,7 @@ Friend Class frmMeasurePtSel
         ADODatenDB.sUID = key
         ADODatenDB.FindRec("Messungen", key, Nothing, True)
         Remark = ADODatenDB.Remark
-        Me.Text = Me.Text & ADODatenDB.GeraeteNr & FLanguageUtils.GetItem(3730, " aus ", "") & FLanguageUtils.GetItem("gcSerTest", "Serienprüfung", "") & FLanguageUtils.GetItem(1610, " vom ", "") & CDate(ADODatenDB.Zeit.ToString("dd.MM.yyyy"))
+        Me.Text = Me.Text & ADODatenDB.GeraeteNr & FLanguageUtils.GetItem(3730, " aus ", "") & FLanguageUtils.GetItem("gcSerTest", "Serienprüfung", "") & FLanguageUtils.GetItem(1610, " vom ", "") & ADODatenDB.Zeit.ToString("d")
 
         ' j is the 0-based list index, while GetID takes the 1-based point number.
         j = 0
