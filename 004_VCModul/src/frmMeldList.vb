@@ -102,7 +102,7 @@ Friend Class frmMeldList
 						If TypeOf obj Is System.Windows.Forms.ComboBox Then
 							gaJobList(i).sSendValue = CStr(CType(obj, System.Windows.Forms.ComboBox).SelectedIndex)
 						ElseIf TypeOf obj Is System.Windows.Forms.TextBox Then 
-							If InStr(Me.Controls.Item(j).Tag, "COUNTER") > 0 Then
+							If InStr(obj.Tag, "COUNTER") > 0 Then
 								' Counters go out scaled by 1000, so 1.5 is sent as 1500.
 								gaJobList(i).sSendValue = CStr(CDbl(obj.Text) * 1000)
 							Else
