@@ -317,6 +317,8 @@ Friend Class frmModemControl
         'bsp. die Codierung vom Kunden mit der Kundenliste erhalten
         '----------------------------------------------------------
         IPMode = isIP((Kunde.TelNr), TCPNr, TCPPort)
+        ' Modem settings are read on first switch from IP mode, before the customer's init string.
+        If Not IPMode And ComPort = "" Then Call GetSettings()
         SetModeDisplay(isIP(Kunde.TelNr, TCPNr, TCPPort), Kunde.TelNr)
 
         lblCustomer.Text = Kunde.Name
