@@ -261,7 +261,7 @@ Partial Class frmModemSettings
 		Me.MinimizeBox = False
 		Me.Name = "frmModemSettings"
 		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultBounds
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultLocation
 		Me.Text = "Modem-Übertragung"
 		Me.cntDialtype.ResumeLayout(False)
 		Me.cntInitializationString.ResumeLayout(False)
