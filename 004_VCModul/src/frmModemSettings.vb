@@ -49,7 +49,7 @@ Friend Class frmModemSettings
                 cboModemInterface.Items.Add(ComSettings.sInterface(i))
             Next i
             sTemp = ReadPrivateProfileString(_sIniFile, "CommunicationVC2Modul", "ModemInterface", "Interface1", True)
-            n = CShort(DotRight(sTemp, 1)) - 1
+            n = CShort(Mid(sTemp, 10)) - 1
             ' A stored port number outside the list falls back to the first port.
             If n > -1 And n < cboModemInterface.Items.Count Then
                 cboModemInterface.SelectedIndex = n
