@@ -264,7 +264,7 @@ Partial Class frmMultiBatch
         '
         Me.cmdFile.BackColor = System.Drawing.SystemColors.Control
         Me.cmdFile.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdFile.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdFile.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cmdFile.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdFile.Location = New System.Drawing.Point(462, 16)
         Me.cmdFile.Name = "cmdFile"
@@ -449,7 +449,7 @@ Partial Class frmMultiBatch
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton = Me.cmdFile
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(765, 622)
         Me.Controls.Add(Me.Frame4)
         Me.Controls.Add(Me.cmdBreak)
