@@ -54,6 +54,7 @@ Friend Class frmMultiBatch
 			FileOpen(1, DialogOpen.FileName, OpenMode.Output)
 			PrintLine(1, txtProtokoll.Text)
 			FileClose(1)
+			If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 		End If
 	End Sub
     Private Sub frmMultiBatch_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -75,9 +76,6 @@ Friend Class frmMultiBatch
 		Me.Close()
 	End Sub
 	
-	''' <summary>
-	''' Escape also triggers this handler, because cmdFile is the form's CancelButton.
-	''' </summary>
 	Private Sub cmdFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFile.Click
 		
 		DialogOpen.InitialDirectory = DataDir
@@ -85,10 +83,10 @@ Friend Class frmMultiBatch
 		DialogOpen.Filter = FLanguageUtils.GetItem(6047, "VC-Batch-Konfiguration |*.VCB", "")
         DialogSave.Filter = FLanguageUtils.GetItem(6047, "VC-Batch-Konfiguration |*.VCB", "")
 		DialogOpen.ShowReadOnly = False
-		DialogOpen.ShowDialog()
+		If DialogOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then DialogOpen.FileName = ""
 		DialogSave.FileName = DialogOpen.FileName
-		' The dialog result is not checked. A non-empty FileName alone reloads the parameters and
-		' enables Start.
+		' A cancelled dialog leaves FileName empty, so the list stays as it is. A chosen file
+		' reloads the parameters and enables Start.
 		If DialogOpen.FileName <> "" Then
 			txtFile.Text = DialogOpen.FileName
 			ReadParams()
@@ -112,7 +110,8 @@ Friend Class frmMultiBatch
         ' that point are missing from the list.
         NoOfBytesRead = Kernel32.GetPrivateProfileSection("Parameter", MyPointer, 1024, txtFile.Text)
 
-        Buffer = Marshal.PtrToStringAnsi(MyPointer, NoOfBytesRead)
+        Buffer = Marshal.PtrToStringAnsi(MyPointer, NoOfBytesRead) & vbNullChar
+        Marshal.FreeHGlobal(MyPointer)
 
         lvSelParams.Items.Clear()
         ' GetPrivateProfileSection fills the buffer with "key=value" entries, each ended by a null
@@ -192,6 +191,7 @@ Friend Class frmMultiBatch
             KunTabCsvLaden(777, _sKuLiPath)
 			FillKu()
 		End If
+		Kulifrm.Dispose()
 		
 	End Sub
 
