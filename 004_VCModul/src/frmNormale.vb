@@ -85,7 +85,7 @@ Friend Class frmNormale
                 On Error Resume Next
                 ' If another row already holds this device, its port and baud rate are copied so
                 ' both rows agree.
-                If  Not i = Index And ID = cboNormal(i).Items(cboNormal(i).SelectedIndex).itemdata Then
+                If  Not i = Index AndAlso cboNormal(i).SelectedIndex <> -1 AndAlso ID = cboNormal(i).Items(cboNormal(i).SelectedIndex).itemdata Then
                     cboInterface(Index).SelectedIndex = cboInterface(i).SelectedIndex
 					cboBaudrate(Index).SelectedIndex = cboBaudrate(i).SelectedIndex
                     found = True
