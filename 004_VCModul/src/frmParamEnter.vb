@@ -10,6 +10,7 @@ Friend Class frmParamEnter
 	Public value As String
 	Public Buttonpressed As Short
 	Private DataType As String
+	Private bTenthsApplied As Boolean
 	
 	Private Sub chkactDate_CheckStateChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles chkactDate.CheckStateChanged
 		dtpDate.Visible = Not CBool(chkactDate.CheckState)
@@ -191,12 +192,17 @@ Friend Class frmParamEnter
     Private Sub txtValue_Validating(ByVal eventSender As Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtValue.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim TempVar As Object
+        On Error Resume Next
         ' Counter blocks are compared numerically here, so "020" to "025" match.
         If CShort(sBlockNr) >= 20 And CShort(sBlockNr) <= 25 Then 'Counter
             txtValue.Text = AdjustCounter(txtValue.Text)
         ElseIf (sBlockNr >= "610" And sBlockNr <= "613") Or (sBlockNr >= "618" And sBlockNr <= "623") Then 'nachkomma
             ' These fields are scaled down by ten: "125" becomes 12.5.
-            txtValue.Text = CStr(CLng(txtValue.Text) / 10)
+            If txtValue.Modified Or Not bTenthsApplied Then
+                txtValue.Text = CStr(CLng(txtValue.Text) / 10)
+                bTenthsApplied = (Err.Number = 0)
+                txtValue.Modified = Not bTenthsApplied
+            End If
         End If
         On Error Resume Next
         ' Each conversion only tests whether the text fits the type; "300" overflows BYTE and
