@@ -15,8 +15,9 @@ Public Class frmSelectionDlg
         Me.lSelect.Text = sTitle & ":"
         ' A null list returns Cancel without showing the form, so FIndex keeps its last value.
         If IsNothing(pItems) Then Return DialogResult.Cancel
+        Me.cbItems.Items.Clear()
         For Each s As String In pItems
-            ' Items are appended, so calling ShowThis again on the same instance lists them twice.
+            ' Items replace any list from an earlier call on the same instance.
             Me.cbItems.Items.Add(s)
         Next
         Return Me.ShowDialog()
