@@ -237,6 +237,7 @@ Friend Class frmSend
             Ende = True
             Me.Hide()
         End If
+        fError.Dispose()
     End Sub
     Public Sub CommandGenerator()
         ' A DELAY entry sends nothing. It waits 1200 ms and then moves on to the next command.
