@@ -399,7 +399,7 @@ Partial Class frmSerTest
         ' (temperature) read is skipped when the second read already filled TSoll (NormaleDone) or
         ' when a read was cancelled.
         If Mid(Komm.Kennung, 1, 2) <> "TC" Then cmdAuto_Click(cmdAuto(0), New System.EventArgs())
-        If Mid(Komm.Kennung, 1, 2) <> "TC" Then cmdAuto_Click(cmdAuto(1), New System.EventArgs())
+        If Mid(Komm.Kennung, 1, 2) <> "TC" And Not Cancel Then cmdAuto_Click(cmdAuto(1), New System.EventArgs())
         If Not NormaleDone And Not Cancel Then cmdAuto_Click(cmdAuto(2), New System.EventArgs())
 
         Reading = False
