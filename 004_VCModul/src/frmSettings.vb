@@ -373,9 +373,9 @@ Dim Druckbereich As Short
 	Private Function CheckTempRange() As Boolean
 		' Rule: TMin >= -20, TMax <= 80 and a span of at least 40. A range of -10 to 25 (span 35)
 		' is rejected.
-		Dim Result As Boolean = CSng(txtTMin.Text) < -20
-		Result = Result Or (CSng(txtTMax.Text) > 80)
-		Result = Result Or (CSng(txtTMax.Text) - CSng(txtTMin.Text) < 40)
+		Dim Result As Boolean = Not IsNumeric(txtTMin.Text) OrElse Not IsNumeric(txtTMax.Text) OrElse CSng(txtTMin.Text) < -20
+		Result = Result OrElse (CSng(txtTMax.Text) > 80)
+		Result = Result OrElse (CSng(txtTMax.Text) - CSng(txtTMin.Text) < 40)
         If Result Then MsgBox(FLanguageUtils.GetItem(7680, "Wertebereich", "") & " -20 - 80°C; TMax - TMin >= 40°C")
 		Return Not Result
 
@@ -385,7 +385,7 @@ Dim Druckbereich As Short
 		On Error Resume Next
 		' -273.15 °C is a device value of 0 K, which gets replaced by a default. On Error Resume
 		' Next ignores non-numeric text while typing.
-		If CSng(txtTMax.Text) = -273.15 Then
+		If CDbl(txtTMax.Text) = -273.15 Then
 			txtTMax.Text = "60"
 		End If
 
@@ -393,7 +393,7 @@ Dim Druckbereich As Short
 
 	Private Sub txtTMin_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTMin.TextChanged
 		On Error Resume Next
-		If CSng(txtTMin.Text) = -273.15 Then
+		If CDbl(txtTMin.Text) = -273.15 Then
 			txtTMin.Text = "-10"
 		End If
 
