@@ -170,6 +170,7 @@ Public Class frmStammdaten
                            }) = Windows.Forms.DialogResult.OK Then
             iVal = frmDlg.FIndex
         End If
+        frmDlg.Dispose()
 
         Dim pCtrl As UsrCtrlBase = AddNewItem(iVal)
     End Sub
