@@ -70,7 +70,7 @@ Partial Class frmVCxNormal
         Me.shpComm.BorderWidth = 3
         Me.shpComm.FillColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.shpComm.FillStyle = Microsoft.VisualBasic.PowerPacks.FillStyle.Solid
-        Me.shpComm.Location = New System.Drawing.Point(776, 8)
+        Me.shpComm.Location = New System.Drawing.Point(680, 8)
         Me.shpComm.Name = "shpComm"
         Me.shpComm.Size = New System.Drawing.Size(33, 33)
         Me.shpComm.Tag = "DISTURBATIONSTATE"
