@@ -113,7 +113,6 @@ Friend Class frmdpi620
         Normal = 1
         deviceID = getNormal()
         If deviceID > "" Then
-            deviceID = Answer
             Value = GetBaro()
             If IsNumeric(Value) Then
                 korrValue(ConvertDecimalSeparator(Value), Normal, Result)
@@ -273,9 +272,12 @@ Friend Class frmdpi620
             Value = GetAnswer("IV2?", ErrorCode)
             If CShort(ErrorCode) = 0 Then
                 GetBaro = Value
+            Else
+                success = False
             End If
         Else
             MsgBox(FLanguageUtils.GetItem(3959, "Schnittstelle konnte nicht geöffnet werden! Bitte überprüfen Sie die Einstellungen.", ""))
+            success = False
             Exit Function
         End If
     End Function
@@ -292,7 +294,7 @@ Friend Class frmdpi620
 		FComm1.WriteData("#SF3=16,0" & vbCrLf)
 		Answer = GetAnswer("PI3?")
 		' The channel number is the text before the first comma, so "1,..." gives 1.
-		Channel = CShort(Mid(Answer, 1, VB.InStr(Answer, ",") - 1))
+		Channel = CShort(Val(Mid(Answer, 1, VB.InStr(Answer & ",", ",") - 1)))
 		' The sensor in area 16 on channel 3 is checked first, then the one in area 15 on channel
 		' 2.
 		If Channel = 1 Then
@@ -300,7 +302,7 @@ Friend Class frmdpi620
 		Else
 			FComm1.WriteData("#SF2=15,0" & vbCrLf)
             Answer = GetAnswer("PI2?")
-			Channel = CShort(Mid(Answer, 1, VB.InStr(Answer, ",") - 1))
+			Channel = CShort(Val(Mid(Answer, 1, VB.InStr(Answer & ",", ",") - 1)))
 			If Channel = 1 Then
 				activeChannel = "2"
 			Else
@@ -339,18 +341,22 @@ Friend Class frmdpi620
             Value = GetAnswer("IV0,0?", ErrorCode)
             If CShort(ErrorCode) = 0 Then
                 GetTemperature = Value
+            Else
+                success = False
             End If
+        Else
+            success = False
         End If
     End Function
 
     Private Sub getPressureType(ByRef Min As Single, ByRef Max As Single, ByRef PType As Short)
         Dim Buffer As String
         Buffer = GetAnswer("IS" & activeChannel & "?")
-        Min = CSng(Mid(Buffer, 1, InStr(Buffer, ",") - 1))
+        Min = CSng(ConvertDecimalSeparator(Mid(Buffer, 1, InStr(Buffer, ",") - 1)))
         Buffer = Mid(Buffer, InStr(Buffer, ",") + 1)
         Max = CSng(ConvertDecimalSeparator(Mid(Buffer, 1, InStr(Buffer, ",") - 1)))
         Buffer = Mid(Buffer, InStr(Buffer, ",") + 1)
-        ' A reply of "0,2000,1" gives Min 0, Max 2000 and type 1. Only Max goes through
+        ' A reply of "0,2000,1" gives Min 0, Max 2000 and type 1. Min and Max go through
         ' ConvertDecimalSeparator.
         PType = CShort(Buffer)
         PressureType = CShort(Buffer)
@@ -366,13 +372,11 @@ Friend Class frmdpi620
         Do
             Errors = Errors + 1
             Kernel32.Sleep(50)
-        Loop Until GetAnswer("SG0?", ErrorCode) = "1" Or (Errors > 3)
+            DeviceReady = (GetAnswer("SG0?", ErrorCode) = "1")
+        Loop Until DeviceReady Or (Errors > 3)
 
-        ' Errors < 4 means "1" was received before the fourth poll.
-        If Errors < 4 Then
-            DeviceReady = True
-        Else
-            DeviceReady = False
+        ' DeviceReady means "1" was received within the four polls.
+        If Not DeviceReady Then
             MsgBox("Device not ready!")
             ErrorCode = "1"
         End If
