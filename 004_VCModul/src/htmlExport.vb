@@ -106,14 +106,16 @@ Partial Friend Class htmlExport
             Return sDateiinhalt
         End If
         Try
-            Dim fs As FileStream = New FileStream(sDateiname, FileMode.Open)
-            Dim sr As StreamReader = New StreamReader(fs)
+            Using fs As FileStream = New FileStream(sDateiname, FileMode.Open, FileAccess.Read)
+                Using sr As StreamReader = New StreamReader(fs)
 
-            ' Daten lesen
-            Do While sr.Peek <> -1
-                sDateiinhalt = sr.ReadToEnd()
-            Loop
-            sr.Close()
+                    ' Daten lesen
+                    Do While sr.Peek <> -1
+                        sDateiinhalt = sr.ReadToEnd()
+                    Loop
+                    sr.Close()
+                End Using
+            End Using
         Catch exc As IndexOutOfRangeException
             WriteLog(exc.Message & " Fehler 003", "INFO")
         End Try
@@ -948,8 +950,10 @@ Partial Friend Class htmlExport
                 ' this set. This blocks the calling thread.
                 Dim vals As UInt16() = New UInt16() {4, 5, 10, 12, 13, 14}
                 System.Threading.Thread.Sleep(1000)
+                ob.Refresh_()
                 While vals.Contains(ob.ExtendedPrinterStatus)
                     System.Threading.Thread.Sleep(1000)
+                    ob.Refresh_()
                 End While
             End If
         Next
@@ -1061,7 +1065,7 @@ Partial Friend Class htmlExport
                         Continue For
                     End If
 
-                    Dim sElName As String = kv(0).Replace(CStr(128), "")
+                    Dim sElName As String = kv(0).Replace(ChrW(128), "")
                     ' The last character, the closing ")", is cut off. "zdaa(1)" gives the name
                     ' "zdaa" and the value "1".
                     Dim sElInh As String = kv(1).Substring(0, kv(1).Length - 1) ' Zusätzliche Klammer ")" entfernen
