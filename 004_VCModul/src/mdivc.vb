@@ -889,7 +889,7 @@ Friend Class mdivc
         mnuTestRAMTest.Text = "&" & FLanguageUtils.GetItem(2620, "RAM-Test", "")
         mnuTestEEPROMTest.Text = "&" & FLanguageUtils.GetItem(7707, "Test Parameter-Speicher", "")
         mnuCounterReplace.Text = "&" & FLanguageUtils.GetItem(7708, "Zählertausch", "")
-        mnuTestWarmstart.Text = "&" & FLanguageUtils.GetItem(2572, "&Warmstart", "")
+        mnuTestWarmstart.Text = "&" & FLanguageUtils.GetItem(2572, "Warmstart", "")
         mnuTestImpulsionOutput.Text = "&" & FLanguageUtils.GetItem(2624, "Impulse ausgeben", "")
         mnuEncTel.Text = "&" & FLanguageUtils.GetItem(8385, "Encoder-Telegramm", "")
         mnuHonTel.Text = FLanguageUtils.GetItem(7969, "Brennwert-/&GBH-Telegramm", "")
