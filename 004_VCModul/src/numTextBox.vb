@@ -42,10 +42,10 @@ Public Class numTextBox
     End Sub
 
     Private Sub origTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles origTextBox.KeyPress
-        If e.KeyChar <> vbBack Then
+        If e.KeyChar <> vbBack AndAlso Not Char.IsControl(e.KeyChar) Then
             ' Tests the current text with the key appended at the end, wherever the caret is.
             ' Clearing KeyChar swallows the rejected key.
-            If Not IsNumeric(origTextBox.Text & e.KeyChar) Then
+            If Not IsNumeric(origTextBox.Text & e.KeyChar) AndAlso Not (origTextBox.Text = "" AndAlso e.KeyChar = "-"c) Then
                 Beep()
                 e.KeyChar = ControlChars.NullChar
             End If
