@@ -23,6 +23,7 @@ Module basPMDExport
         Dim hRs = New ADODB.Recordset
         Dim sPMDName As String
         Dim ContExport As Short
+        Dim bFileOpen As Boolean
 
         If ADODatenDB.SeekRecSet("Auslesungen", AktAuslesung.UID, hRs, Nothing, True) Then
             'Feststellen, ob es sich um eine S oder SN Datei handelt
@@ -43,8 +44,9 @@ Module basPMDExport
             ContExport = MsgBox(FLanguageUtils.GetItem(4378, "Export der Drucksensor-Daten von:", "") & " " & vbCr & FLanguageUtils.GetItem("gsFnr", "Fabriknummer: ", "") & AktAuslesung.FactoryNumber & vbCr & FLanguageUtils.GetItem(4380, "Sensor-ID:", "") & " " & hRs.Fields("PSENSID").Value & vbCr & FLanguageUtils.GetItem(4381, "in die Datei:", "") & " " & GetSensorDir() & sPMDName, vbOKCancel)
             If ContExport = vbOK Then
                 Dim Ausgabetext As String
-                On Error Resume Next
+                On Error GoTo ErrWrite
                 FileOpen(1, GetSensorDir() & "\" & sPMDName, OpenMode.Append)
+                bFileOpen = True
                 PrintLine(1)
                 PrintLine(1, hRs.Fields("PSENSID").Value)
                 PrintLine(1)
@@ -82,8 +84,15 @@ Module basPMDExport
                 PrintLine(1, Ausgabetext)
                 PrintLine(1)
                 FileClose(1)
+                WritePMDData = True
             End If
         End If
+        If hRs.State = ADODB.ObjectStateEnum.adStateOpen Then hRs.Close()
+        Exit Function
+ErrWrite:
+        MsgBox(Err.Description, vbExclamation)
+        If bFileOpen Then FileClose(1)
+        If hRs.State = ADODB.ObjectStateEnum.adStateOpen Then hRs.Close()
     End Function
 
 End Module
