@@ -56,13 +56,13 @@ Partial Friend Class frmHonTel
             ' port.
             Recordset = ReadPrivateProfileString(ININame, "CommunicationVC2Modul", "HonInterface", "Interface1", True)
             Try
-                cboInterface.SelectedIndex = CShort(DotRight(Recordset, 1)) - 1
+                cboInterface.SelectedIndex = CShort(Mid(Recordset, Len("Interface") + 1)) - 1
             Catch ex As Exception
                 cboInterface.SelectedIndex = 0
             End Try
             Recordset = ReadPrivateProfileString(ININame, "CommunicationVC2Modul", "HonReceiveInterface", "Interface1", True)
             Try
-                cboReceiveInterface.SelectedIndex = CShort(DotRight(Recordset, 1)) - 1
+                cboReceiveInterface.SelectedIndex = CShort(Mid(Recordset, Len("Interface") + 1)) - 1
             Catch ex As Exception
                 cboReceiveInterface.SelectedIndex = 0
             End Try

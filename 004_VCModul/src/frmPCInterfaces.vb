@@ -17,24 +17,24 @@ Friend Class frmPCInterfaces
 
         Entry = ReadPrivateProfileString(inifile, "CommunicationVC2Modul", "Interface", "Interface1", True)
         ' The number read is 1-based, and sInterface is indexed from 0.
-        z = CShort(DotRight(Entry, 1)) - 1
+        z = CShort(Mid(Entry, Len("Interface") + 1)) - 1
         lblPCInterfaceValue.Text = ComSettings.sInterface(z)
 
         Entry = ReadPrivateProfileString(inifile, "CommunicationVC2Modul", "ModemInterface", "Interface1", True)
-        z = CShort(DotRight(Entry, 1)) - 1
+        z = CShort(Mid(Entry, Len("Interface") + 1)) - 1
         lblModemInterfaceValue.Text = ComSettings.sInterface(z)
 
         'HON
         Entry = ReadPrivateProfileString(inifile, "CommunicationVC2Modul", "HonInterface", "Interface1", True)
-        z = CShort(DotRight(Entry, 1)) - 1
+        z = CShort(Mid(Entry, Len("Interface") + 1)) - 1
         lblHonSendValue.Text = ComSettings.sInterface(z)
         Entry = ReadPrivateProfileString(inifile, "CommunicationVC2Modul", "HonReceiveInterface", "Interface1", True)
-        z = CShort(DotRight(Entry, 1)) - 1
+        z = CShort(Mid(Entry, Len("Interface") + 1)) - 1
         lblHonReceiveValue.Text = ComSettings.sInterface(z)
 
         'S1ENCODER
         Entry = ReadPrivateProfileString(inifile, "CommunicationVC2Modul", "EncInterface", "Interface1", True)
-        z = CShort(DotRight(Entry, 1)) - 1
+        z = CShort(Mid(Entry, Len("Interface") + 1)) - 1
         lblEncSendValue.Text = ComSettings.sInterface(z)
 
         For k = 1 To 3
