@@ -24,9 +24,7 @@ Module basUsefull
 
         If Not Double.TryParse(sValue, result) Then result = 0.0
 
-        numdec = LocaleString(LocaleStringConstants.locDecimal)   ' Original-locale wieder herstellen
-
-        sValue = sOriginal
+        sValue = sOriginal   ' Original wieder herstellen
 
         Return result
 
