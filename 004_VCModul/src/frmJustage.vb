@@ -75,14 +75,14 @@ Friend Class frmJustage
     End Sub
 
     'Als erstes Messungen auswählen und
-    Private Sub frmJustage_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmJustage_Shown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Shown
         InitJustage()
     End Sub
 
     Private Sub InitJustage()
-        ' Runs on every activation of the form, so the points are reread and the computed
-        ' corrections written into the text boxes again each time. Nothing happens while the
-        ' Eichschalter is closed or key is empty.
+        ' Runs when the form is first shown and after Neu lesen, so closing a graph or message
+        ' keeps the values in the text boxes. Nothing happens while the Eichschalter is closed or
+        ' key is empty.
         If gVCPCState.Rights.fEichschalter = False Then
             txtMeldung.Text = FLanguageUtils.GetItem(1389, "Bitte Eichschalter öffnen!")
             cmdStart.Text = "&" + FLanguageUtils.GetItem(1390, "Neu lesen")
@@ -200,7 +200,7 @@ Friend Class frmJustage
     End Sub
 
     ''' <summary>
-    ''' Parses a telegram of entries of the form name(value), starting at the first Chr(2). After
+    ''' Parses a telegram of entries of the form name(value), starting after the first Chr(2). After
     ''' each closing bracket it skips that bracket plus two more characters before the next name. It
     ''' stops once no "(" or no ")" follows.
     ''' </summary>
@@ -212,7 +212,7 @@ Friend Class frmJustage
 
         SOX = Chr(2)
 
-        pos = InStr(1, Tel, SOX)
+        pos = InStr(1, Tel, SOX) + 1
         Do
             DEA = Mid(Tel, pos, InStr(pos, Tel, "(") - pos)
             pos = InStr(pos, Tel, "(") + 1
@@ -574,9 +574,9 @@ Friend Class frmJustage
                 If CheckIECAccept(IECExtfrm.StoreValues) Then
                     ' The reread makes GetValue put the device values into OldValue before the
                     ' checks compare them with NewValue. It also sets iTRange back to 5 and
-                    ' iPRange to 8.
+                    ' iPRange to 8. A cancelled reread leaves the values read before the transfer.
                     Komm.Read(21)
-                    getDEValues(IECKomm.OrigTel)
+                    If Komm.Cancel = False Then getDEValues(IECKomm.OrigTel)
                     'init mit PMD-write
                     If PPoints > 0 Then
                         If CheckPParameter() Then WritePMDFile()
@@ -1194,6 +1194,7 @@ Friend Class frmJustage
 
         ' Only Buttonpressed 1 rereads; any other result leaves the points as they were.
         If Messfrm.Buttonpressed = 1 Then
+            Cancel = False
             ReadKorrekturPunkte()
             If PPoints <> 0 Or TPoints <> 0 Then Berechnen()
             If gVCPCState.Rights.fEichschalter = True Then

@@ -67,6 +67,44 @@ Public Class JustageTests
     End Sub
 
     ''' <summary>
+    ''' Pressure points too close together: the question is answered No and the T correction is not
+    ''' shown; once the pressure points are chosen anew (one left), it is.
+    ''' </summary>
+    <Fact>
+    Public Sub Justage_PressurePointsTooClose_TCorrectionShownOncePointsChosenAnew()
+        TestData.NewDataDir()
+        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard(),
+              docSel As New DialogAnswer(Of frmDocSelect)(Sub(d)
+                                                                d.lsvProc.Items(0).Focused = True
+                                                                d.cmdSelect.PerformClick()
+                                                            End Sub)
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
+            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
+            SerTestJobTests.StartProgram()
+            Try
+                SerTestJobTests.StoreSeriesTest("26081501", {New Double() {1.0, 1.003, 0, 0.3}, New Double() {1.1, 1.1033, 60, 60.3}}, True)
+                basMain.MymdiVC.mnuTestVCJustage_Click(Nothing, EventArgs.Empty)
+                Dim f As frmJustage = Application.OpenForms.OfType(Of frmJustage)().Single()
+                Application.DoEvents()
+                Assert.Contains(guard.Shown, Function(s) s.Contains("P-Messpunkte zu nahe"))
+                Assert.NotEqual("-0.30", f.txtTOffset.Text)
+
+                Using points As New DialogAnswer(Of frmMeasurePtSel)(Sub(d)
+                                                                        d.lvMPSelect.Items(1).Checked = False
+                                                                        d.cmdOK.PerformClick()
+                                                                    End Sub)
+                    f.cmdSelectMeasurePts(0).PerformClick()
+                    Assert.True(points.Done)
+                End Using
+                Assert.Equal("-0.30", f.txtTOffset.Text)
+                Assert.Single(guard.Shown)
+            Finally
+                SerTestJobTests.StopProgram()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' basEichung.fit: points scattered evenly about the line y = 0.002 + 0.001 x give back its
     ''' offset and gain.
     ''' </summary>
