@@ -247,7 +247,8 @@ Module basPrfConst
             'devicebeamexmc5_0.ini
             'devicebeamexmc6_6.ini
             If devName > "" And NormCheck Then
-                Dim ShowDevice As Boolean = True
+                ' Only files named "device" & number are offered, as frmDeviceSelect lists them.
+                Dim ShowDevice As Boolean = IsNumeric(Mid(File, 7, InStr(File, ".") - 7))
 
                 Select Case importDeviceType
                     Case "7"

@@ -179,10 +179,10 @@ Friend Class frmVCxNormal
 
         sInput = Komm.Item("PRESSURE")
         MyVal = basSystem.ConvertDecimalSeparator(sInput)
+        success = True
         Call Me.korrValue(MyVal, 2, Result)
         PSoll = Result
         lblPressure.Text = Result
-        success = True
 
     End Sub
 

@@ -157,10 +157,10 @@ Friend Class frmdpi620
         If deviceID > "" Then
             Value = GetTemperature()
             If IsNumeric(Value) Then
+                success = True
                 korrValue(ConvertDecimalSeparator(Value), Normal, Result)
                 Me.txtAnswer.Text = Result
                 TSoll = Result
-                success = True
             End If
         Else
             success = False

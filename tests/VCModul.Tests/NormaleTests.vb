@@ -27,6 +27,8 @@ Public Class NormaleTests
             WriteDevice(1, "MC5 Prüfstand", 3, "0", "0", "1", "COM1", "9600")
             WriteDevice(2, "dpi620G Prüfstand", 5, "1", "0", "0", "COM2", "19200")
             WriteDevice(3, "VC Referenz", 6, "0", "1", "0", "COM3", "4800")
+            ' a device file without a number is not offered
+            File.Copy(DeviceFile(1), Path.Combine(basMain.DataDir, "devicebeamexmc5_0.ini"))
             WriteIni(sIni, "Zuordnung", "Normal1", "device2")
             WriteIni(sIni, "Zuordnung", "Normal2", "device3")
             WriteIni(sIni, "Zuordnung", "Normal3", "device1")
@@ -35,6 +37,7 @@ Public Class NormaleTests
                 basMain.MymdiVC.mnuNormale_Click(Nothing, EventArgs.Empty)
                 Dim f As frmNormale = Application.OpenForms.OfType(Of frmNormale)().Single()
                 Assert.Equal("VC Referenz", f._cboNormal_2.Text)
+                Assert.Equal(2, f._cboNormal_3.Items.Count)
                 Assert.Equal({"COM2", "COM3", "COM1"}, {f._cboInterface_1.Text, f._cboInterface_2.Text, f._cboInterface_3.Text})
 
                 dpi.Send("set baro 1009.5")
@@ -278,7 +281,7 @@ Public Class NormaleTests
     ''' <summary>
     ''' dpi620G pressure: the range the pressure module reports (IS) selects the correction range of
     ''' the device file; a module whose range has no table gives the question whether to use the value,
-    ''' and the answer other than Yes leaves the read failed.
+    ''' and the answer other than Yes leaves the read failed; so does a temperature without a range.
     ''' </summary>
     <Fact>
     Public Sub Dpi620_SelectsCorrectionRangeByModuleRange()
@@ -312,12 +315,17 @@ Public Class NormaleTests
                 dpi.Send("set range 0 5 1")
                 f.Read()
                 Assert.False(f.success)
+                ' a temperature outside every correction range: asked too, and the read fails
+                f.Normal = 3
+                f.Read()
+                Assert.False(f.success)
                 f.Close()
             Finally
                 StopProgram()
             End Try
-            Assert.Single(guard.Shown)
+            Assert.Equal(2, guard.Shown.Count)
             Assert.Contains("Keine Korrekturtabelle mit passendem Wertebereich", guard.Shown(0))
+            Assert.Contains("Kein Wertebereich zur Korrektur gefunden", guard.Shown(1))
         End Using
     End Sub
 
