@@ -244,11 +244,12 @@ Friend Class frmParamEnter
         With Me.cboTRange
             For count = 0 To .Items.Count - 1 'uebernehme alle Parameter in die Combos
                 If count <= 4 Then
-                    .Items(count) = count
+                    .Items(count) = New ComboItem(.GetItemText(.Items(count)), count)
                 Else
-                    .Items(count) = 0
+                    .Items(count) = New ComboItem(.GetItemText(.Items(count)), 0)
                 End If
             Next count
+            .DisplayMember = "DisplayString"
         End With
 
     End Sub

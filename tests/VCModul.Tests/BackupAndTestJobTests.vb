@@ -427,7 +427,9 @@ Public Class BackupAndTestJobTests
         Using vc As New VCSimProcess(""), dlg As New ModalDriver()
             StartWith(vc)
             Try
+                Dim sTRange As String = ""
                 dlg.On(Of frmParamEnter)(Sub(f)
+                                             sTRange = f.cboTRange.GetItemText(f.cboTRange.Items(0))
                                              f.txtValue.Text = "Batch-7"
                                              f.cmdOK.PerformClick()
                                          End Sub)
@@ -439,6 +441,8 @@ Public Class BackupAndTestJobTests
                 fd.cmdSave.PerformClick()
                 Assert.True(File.Exists(sVcb), dlg.ToString())
                 Assert.Contains("199=Batch-7", File.ReadAllText(sVcb))
+                ' the dialog's temperature ranges keep their names
+                Assert.Equal("-25 -  60", sTRange)
                 fd.Close()
 
                 basMain.MymdiVC.mnubatch_Click(Nothing, Nothing)
