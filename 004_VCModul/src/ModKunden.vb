@@ -277,9 +277,9 @@ L5:
 
     Public Sub KunTabEntfernen()
         If KunTabIstGeladen Then
-            ' The list is reset afterwards whether or not it was saved.
+            ' A failed save keeps the list with its changes; otherwise it is reset afterwards.
             SaveChanges()
-            ResetKunden()
+            If Not KunTabIstGeändert Then ResetKunden()
         End If
     End Sub
 

@@ -186,6 +186,44 @@ Public Class CustomerListTests
     End Sub
 
     ''' <summary>
+    ''' Ctrl+C and Ctrl+V in the customer list add a copy of the chosen customer; the copy is edited
+    ''' alone, and OK stores both.
+    ''' </summary>
+    <Fact>
+    Public Sub CustomerList_CopyPaste_AddsCopyThatIsEditedAlone()
+        Dim sList As String = NewListFolder("K001;Stadtwerke Nord;0;;1;10.0.0.1:4001;;0;VC3;;")
+        Using guard As New DialogGuard()
+            basMain.MymdiVC = New mdivc()
+            Try
+                Dim frm As New FrmKunden(sList, "", 1000)
+                frm.Show()
+                SelectCustomer(frm, "Stadtwerke Nord")
+                Dim keyPress As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                keyPress.Invoke(frm.lvKunden, {New KeyPressEventArgs(ChrW(3))})
+                keyPress.Invoke(frm.lvKunden, {New KeyPressEventArgs(ChrW(22))})
+                Assert.Equal(2, frm.lvKunden.Items.Count)
+                Using script As New ModalScript()
+                    script.Add(Of FrmKunEdit)(Sub(f)
+                                                  f.txtName.Text = "Stadtwerke Süd"
+                                                  f.cmdOK.PerformClick()
+                                              End Sub)
+                    frm.cmdEdit.PerformClick()
+                    Assert.Equal(1, script.Done)
+                End Using
+                frm.cmdOK.PerformClick()
+
+                Dim aCsv As String() = File.ReadAllLines(Path.Combine(sList, "MOTE_KUN.CSV"), Text.Encoding.Default)
+                Assert.Equal(3, aCsv.Length)
+                Assert.Single(aCsv, Function(s) s.StartsWith("K001;Stadtwerke Nord;"))
+                Assert.Single(aCsv, Function(s) s.StartsWith("K001;Stadtwerke Süd;"))
+            Finally
+                HelpSettingsTests.StopMain()
+            End Try
+            Assert.Empty(guard.Shown)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Drucken in the customer list: after the print dialog the list goes to the default printer, one
     ''' line per customer under the list's header.
     ''' </summary>

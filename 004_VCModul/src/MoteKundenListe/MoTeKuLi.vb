@@ -295,7 +295,8 @@ Public Class MoTeKuLi
                         Exit Sub
                     End If
                     bKunNeu = True
-                    KundenAdd(_KunZwa)
+                    ' Each paste adds its own copy, as the list file would hold it.
+                    KundenAdd(New KundenTyp(_KunZwa.ToCsv()))
                 End If
             Case 24 'Entf
                 Dim sz As ListViewItem = GetSelectedItem()
