@@ -139,7 +139,9 @@ Friend Class frmCommLog
             _sDataDir = Path.GetDirectoryName(sFile)
             ' Writes the full stored list, including duplicates, blank lines and lines hidden by
             ' the filter or freeze.
-            File.WriteAllLines(sFile, _pAllLines, System.Text.Encoding.UTF8)
+            SyncLock _pAllLines
+                File.WriteAllLines(sFile, _pAllLines, System.Text.Encoding.UTF8)
+            End SyncLock
             If File.Exists(sFile) Then
                 MyHelper.StartShell(sFile)
             End If
@@ -158,6 +160,7 @@ Friend Class frmCommLog
         lbTraceLog.DataSource = Nothing
         lbTraceLog.Items.Clear()
         _pAllLines = New List(Of String)
+        _pLines = New List(Of String)
     End Sub
 
     Private Sub FilterList()

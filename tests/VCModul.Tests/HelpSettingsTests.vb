@@ -77,7 +77,8 @@ Public Class HelpSettingsTests
 
     ''' <summary>
     ''' Hilfe > Kommunikation shows the live trace of a TCP connection (connect, sent and received
-    ''' data); Speichern writes every line to LOG_&lt;time&gt;.TXT in the data folder and opens it.
+    ''' data); Speichern writes every line to LOG_&lt;time&gt;.TXT in the data folder and opens it;
+    ''' Löschen empties the list.
     ''' </summary>
     <Fact>
     Public Sub CommLog_ShowsLiveTraceAndSavesLogFile()
@@ -127,6 +128,10 @@ Public Class HelpSettingsTests
                 Dim sText As String = File.ReadAllText(sLog)
                 Assert.Contains("TX: /?!<13><10>", sText)
                 Assert.Contains("RX: AB<13>", sText)
+                ' deleted lines stay gone when a filter is chosen
+                log.btnDel.PerformClick()
+                log.btnFilterRxTx.PerformClick()
+                Assert.Empty(log.lbTraceLog.Items)
                 tcp.Close()
             Finally
                 listener.Stop()
