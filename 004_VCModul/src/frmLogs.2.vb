@@ -214,7 +214,7 @@ Partial Friend Class frmLogs
 	
 	''' <summary>
 	''' Appends one comma-separated line per list item to s. With 6 columns and 2 hidden, a row
-	''' holds the item text, then sub-items 0 to 4 each followed by a comma, then sub-item 4 again
+	''' holds the item text, then sub-items 1 to 3 each followed by a comma, then sub-item 4
 	''' ending the line.
 	''' </summary>
 	Private Sub FillCSVString(ByRef s As String)
@@ -230,7 +230,7 @@ Partial Friend Class frmLogs
 
         For LogIndex = 0 To lvLog(Tab1.SelectedIndex).Items.Count - 1
             s = s & lvLog(Tab1.SelectedIndex).Items(LogIndex).Text & ","
-            For Columnindex = 0 To lvLog(Tab1.SelectedIndex).Columns.Count - NotDisplayedCols
+            For Columnindex = 1 To lvLog(Tab1.SelectedIndex).Columns.Count - NotDisplayedCols - 1
                 s = s & lvLog(Tab1.SelectedIndex).Items(LogIndex).SubItems(Columnindex).Text & ","
             Next
             s = s & lvLog(Tab1.SelectedIndex).Items(LogIndex).SubItems(lvLog(Tab1.SelectedIndex).Columns.Count - NotDisplayedCols).Text & vbCrLf

@@ -314,6 +314,8 @@ Public Class VCFunctionJobTests
                 Assert.True(aCsv.Length = 1, guard.ToString())
                 Dim sCsv As String = aCsv(0)
                 Assert.Contains(f._lvLog_1.Items(0).Text, File.ReadAllText(sCsv))
+                ' each row: the entry's text, then its shown columns
+                Assert.StartsWith(f._lvLog_1.Items(0).Text & "," & f._lvLog_1.Items(0).SubItems(1).Text, File.ReadAllLines(sCsv)(0))
 
                 Click(f, "cmdAck_Click")
                 Assert.True(basConstants.VCCommOK, guard.ToString())
