@@ -121,7 +121,7 @@ Module basMain
 
             ElseIf InStr(sOldDBFile, Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)) > 0 Then
                 Dim sVirtualPath As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) + _
-                    "\Appdata\local\VirtualStore\" + Mid(sOldDBFile, 4)
+                    "\Appdata\local\VirtualStore\" + Mid(Path.GetDirectoryName(sOldDBFile), 4)
                 If CopyFiles(sVirtualPath, DataDir, Path.GetFileName(sOldDBFile), SearchOption.TopDirectoryOnly, "", True) > 0 Then
                     Try
                         Dim sPath As String = BackupFile(sOldDBFile, "", True)
@@ -176,13 +176,16 @@ Module basMain
             '***************************************************************************************************
 
             If InStr(sRegBaseDir, Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)) = 0 Then
-                For Each sFile As String In My.Computer.FileSystem.GetFiles(sRegBaseDir,
-                                                             FileIO.SearchOption.SearchTopLevelOnly, "*.ini")
-                    Try
-                        objFSO.MoveFile(sFile, DataDir & "\" & My.Computer.FileSystem.GetName(sFile))
-                    Catch Ex As Exception
-                    End Try
-                Next
+                Try
+                    For Each sFile As String In My.Computer.FileSystem.GetFiles(sRegBaseDir,
+                                                                 FileIO.SearchOption.SearchTopLevelOnly, "*.ini")
+                        Try
+                            objFSO.MoveFile(sFile, DataDir & "\" & My.Computer.FileSystem.GetName(sFile))
+                        Catch Ex As Exception
+                        End Try
+                    Next
+                Catch ex As Exception
+                End Try
 
                 WritePrivateProfileString("Database", "Firmware", DataDir & "\FirmwareDB.mdb",
                                           sIniPfad)
@@ -702,9 +705,9 @@ Module basMain
 
             VCPort = ReadPrivateProfileString(sIniFile, "CommunicationVC2Modul", "Interface", "Interface1", True)
             modemPort = ReadPrivateProfileString(sIniFile, "CommunicationVC2Modul", "ModemInterface", "Interface1", True)
-            For zaehler = 1 To UBound(ComSettings.sInterface)
-                If Mid(ComSettings.sInterface(zaehler), 4) = Mid(VCPort, 10) Then WritePrivateProfileString("CommunicationVC2Modul", "Interface", "Interface" & zaehler, sIniFile)
-                If Mid(ComSettings.sInterface(zaehler), 4) = Mid(modemPort, 10) Then WritePrivateProfileString("CommunicationVC2Modul", "ModemInterface", "Interface" & zaehler, sIniFile)
+            For zaehler = 0 To ComSettings.NrOfComPorts - 1
+                If Mid(ComSettings.sInterface(zaehler), 4) = Mid(VCPort, 10) Then WritePrivateProfileString("CommunicationVC2Modul", "Interface", "Interface" & (zaehler + 1), sIniFile)
+                If Mid(ComSettings.sInterface(zaehler), 4) = Mid(modemPort, 10) Then WritePrivateProfileString("CommunicationVC2Modul", "ModemInterface", "Interface" & (zaehler + 1), sIniFile)
             Next zaehler
         End If
     End Sub

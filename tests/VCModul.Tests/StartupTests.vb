@@ -16,10 +16,17 @@ Public Class StartupTests
         Dim sFw As String = Path.Combine(sDir, "FirmwareDB.mdb")
 
         Using guard As New DialogGuard()
+            ' an ini of the old port numbering: its port COM2 becomes the second port of the list
+            Dim sIni As String = basMain.GetVCIniFile()
+            Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Interface1", "COM1", sIni)
+            Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Devices", "/dev/null;/dev/zero", sIni)
+            Kernel32.WritePrivateProfileString("CommunicationVC2Modul", "Interface", "Interface2", sIni)
+
             ' Main's order: the main window first (gCInit's port list reads its serial port)
             basMain.MymdiVC = New mdivc()
             basConstants.gCInit()
             Assert.Equal("MELDLISTE", basConstants.gcVCPC.DBTable.sMeldlist)
+            Assert.Equal("Interface2", basSystem.ReadPrivateProfileString(sIni, "CommunicationVC2Modul", "Interface", "", False))
 
             ' no key in the ini: base mode, and nothing passes the check
             basConstants.FTLLizenz = "x"
