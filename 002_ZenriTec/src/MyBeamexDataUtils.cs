@@ -342,7 +342,7 @@ namespace ZenriTec
                     break;
                 case (byte)BeamexUnit_Pressure.P_UNIT_at:
                     sUnit = "at";
-                    dValue *= .0098692327;
+                    dValue *= 0.010197162;
                     break;
                 case (byte)BeamexUnit_Pressure.P_UNIT_mH2O:
                     sUnit = "mH2O";

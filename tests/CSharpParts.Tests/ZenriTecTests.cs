@@ -103,6 +103,15 @@ namespace CSharpParts.Tests
             Assert.Equal(new uint[] { 1, 0, 0 }, Words(pDevice.Requests[0].Value));
             Assert.Equal(new uint[] { 1, 2 }, Words(pDevice.Requests[1].Value));
             Assert.Equal(new uint[] { 1, 0xFF }, Words(pDevice.Requests[2].Value));
+
+            // The technical atmosphere (at) is 98.0665 kPa.
+            pDevice = new FakeCalibrator((id, p) => id == C_Reading
+                ? Record(101.325f, (byte)BeamexUnit_Pressure.P_UNIT_at, 0, 101.325f, BeamexFunctionPortMode.FPM_MEASURE_ABSOLUTE_PRESSURE_INT1_P)
+                : null);
+            Assert.True(MyBeamexDataUtils.GetPressure(pDevice, BeamexMeasurementModuleIndex.PressureInternal, BeamexPressureTypes.PT_ABSOLUTE,
+                BeamexUnit_Pressure.P_UNIT_at, BeamexMsgFunction.MGS_CHANNEL_2, ref dValue, ref sUnit, out sInfo, out sError));
+            Assert.Equal(1.0332, dValue, 4);
+            Assert.Equal("at", sUnit);
         }
 
         [Fact]
