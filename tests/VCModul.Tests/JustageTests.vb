@@ -17,14 +17,8 @@ Public Class JustageTests
     <Fact>
     Public Sub Justage_FitsMarkedPoints_WritesCoefficientsAndSensorFiles()
         TestData.NewDataDir()
-        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard(),
-              docSel As New DialogAnswer(Of frmDocSelect)(Sub(d)
-                                                                d.lsvProc.Items(0).Focused = True
-                                                                d.cmdSelect.PerformClick()
-                                                            End Sub)
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
-            SerTestJobTests.StartProgram()
+        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard(), docSel As DialogAnswer(Of frmDocSelect) = FirstSeriesTest()
+            StartWith(vc)
             Try
                 ' {PSoll, PRESSURE, TSoll, TEMPERATURE}: P 2 mbar + 0.1 % high, T 0.3 K high
                 Dim sUID As String = SerTestJobTests.StoreSeriesTest("26081501", {
@@ -73,14 +67,8 @@ Public Class JustageTests
     <Fact>
     Public Sub Justage_PressurePointsTooClose_TCorrectionShownOncePointsChosenAnew()
         TestData.NewDataDir()
-        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard(),
-              docSel As New DialogAnswer(Of frmDocSelect)(Sub(d)
-                                                                d.lsvProc.Items(0).Focused = True
-                                                                d.cmdSelect.PerformClick()
-                                                            End Sub)
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
-            SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
-            SerTestJobTests.StartProgram()
+        Using vc As New SerialStandIn("VCSim", ""), guard As New MsgBoxGuard(), docSel As DialogAnswer(Of frmDocSelect) = FirstSeriesTest()
+            StartWith(vc)
             Try
                 SerTestJobTests.StoreSeriesTest("26081501", {New Double() {1.0, 1.003, 0, 0.3}, New Double() {1.1, 1.1033, 60, 60.3}}, True)
                 basMain.MymdiVC.mnuTestVCJustage_Click(Nothing, EventArgs.Empty)
@@ -102,6 +90,25 @@ Public Class JustageTests
                 SerTestJobTests.StopProgram()
             End Try
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' frmDocSelect answered with its first series test, as a user picks it.
+    ''' </summary>
+    Private Shared Function FirstSeriesTest() As DialogAnswer(Of frmDocSelect)
+        Return New DialogAnswer(Of frmDocSelect)(Sub(d)
+                                                     d.lsvProc.Items(0).Focused = True
+                                                     d.cmdSelect.PerformClick()
+                                                 End Sub)
+    End Function
+
+    ''' <summary>
+    ''' The stand-in on the program's VC port, and the program started.
+    ''' </summary>
+    Private Shared Sub StartWith(ByVal vc As SerialStandIn)
+        SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Devices", vc.Link)
+        SerTestJobTests.WriteIni(basMain.GetVCIniFile(), "CommunicationVC2Modul", "Interface", "Interface1")
+        SerTestJobTests.StartProgram()
     End Sub
 
     ''' <summary>
